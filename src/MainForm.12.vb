@@ -1,0 +1,456 @@
+Imports System.IO
+Imports System.Drawing.Imaging
+
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+#Region "Events to implement selection from listboxes, changes in combo box or listbox selction etc"
+
+    Private Sub OnBrowseClicked(ByVal sender As Object, ByVal e As EventArgs) Handles BrowseButton.Click
+        Dim AllFileNames As New ArrayList
+        FolderPicker.SelectedPath = BaseDirectory
+        FolderPicker.Description = StringPool.DecodeString(28827)
+        If FolderPicker.ShowDialog() = DialogResult.OK Then
+
+            PicturesFolder = FolderPicker.SelectedPath
+            StatusLabel2.Text = PicturesFolder
+
+            CollectSubdirectories(PicturesFolder, AllFileNames)
+            DisplayFolders = DirectCast(AllFileNames.ToArray(GetType(String)), String())
+            ' The first collected folder becomes the initial selection, and SavedPreviousFolder
+            ' keeps a copy of it.
+            PreviousFolder = DisplayFolders(0)
+
+            SavedPreviousFolder = PreviousFolder
+            Dim cnt As Integer = DisplayFolders.Length
+            DisplayedFolderCount = DisplayFolders.Length
+
+            FolderList.Items.Clear()
+            ' The list is cleared before BeginUpdate, and repainting is held off until EndUpdate
+            ' so the adds do not redraw one by one.
+            FolderList.BeginUpdate()
+            For index As Integer = 0 To cnt - 1
+                Dim returnvalue As Integer = FolderList.Items.Add(DisplayFolders(index))
+            Next
+            FolderList.EndUpdate()
+
+            CountLabel.Text = PreviousFolder
+
+            If (Directory.Exists(PreviousFolder)) Then
+                SelectFolder(PreviousFolder)
+            End If
+            LoadImageList()
+
+            ' SelectFolder is called again without the Exists check. It changes nothing when the
+            ' folder is not among DisplayFolders.
+            SelectFolder(PreviousFolder)
+
+        End If
+    End Sub
+
+    Private Sub OnRefreshClicked(ByVal sender As Object, ByVal e As EventArgs) Handles RefreshButton.Click
+        ConfirmExit()
+    End Sub
+
+    Private Sub OnFolderSelected(
+        ByVal sender As System.Object,
+        ByVal e As System.EventArgs) _
+        Handles FolderList.SelectedIndexChanged
+
+
+        If (FolderList.SelectedItems.Count > 0) Then
+
+            Dim ImageFileNameAndPath As String
+            ImageFileNameAndPath = CStr(FolderList.SelectedItems(0))
+            Dim SelectedImageFilePath As String
+            SelectedImageFilePath = ImageFileNameAndPath
+
+            If (Directory.Exists(SelectedImageFilePath)) Then
+                Dim indexFound As Integer = FindFolderIndex(SelectedImageFilePath)
+
+                If indexFound >= 0 Then
+                    ' Folder i owns the range from _beadCounts(i) to _beadCounts(i + 1), so
+                    ' _beadCounts needs one more entry than there are folders.
+                    RefreshSecondFileListBox(_beadCounts(indexFound), _
+                                             _beadCounts(indexFound + 1))
+                    CountLabel.Text = SelectedImageFilePath
+                End If
+            End If
+
+        End If
+
+    End Sub
+
+    Private Function FindFolderIndex(ImageFileFullPath As String) As Integer
+
+        Dim returnvalue As Integer = -1
+        Dim index As Integer = 0
+        ' Setting index to DisplayedFolderCount ends the loop, so the first matching folder wins.
+        ' The function returns -1 when nothing matches.
+        For index = 0 To DisplayedFolderCount - 1
+            If (ImageFileFullPath = DisplayFolders(index)) Then
+                returnvalue = index
+                index = DisplayedFolderCount
+            End If
+        Next
+
+        Return returnvalue
+    End Function
+
+    Private Sub OnFileSelected(
+        ByVal sender As System.Object,
+        ByVal e As System.EventArgs) _
+        Handles ColumnList.SelectedIndexChanged
+
+
+        If (ColumnList.SelectedItems.Count > 0) Then
+
+            Dim ImageFileNameAndDirectory As String
+            Dim selectedItem As String = CStr(ColumnList.SelectedItems(0))
+            ' CountLabel.Text doubles as the current folder path. The selected file name is joined
+            ' to it with the pooled separator.
+            ImageFileNameAndDirectory = CountLabel.Text & StringPool.DecodeString(22479) & selectedItem
+
+            If (File.Exists(ImageFileNameAndDirectory)) Then
+                ThumbnailImage.Image = Nothing
+                ThumbnailImage.Image = Image.FromFile(ImageFileNameAndDirectory)
+            End If
+
+        End If
+
+    End Sub
+
+    Private Sub SelectFolder(directoryName As String)
+        Dim slocation As Integer
+
+        slocation = FindFolderIndex(directoryName)
+
+        If (slocation >= 0) Then
+            RefreshFileListBox(_beadCounts(slocation), _beadCounts(slocation + 1))
+            RefreshSecondFileListBox(_beadCounts(slocation), _beadCounts(slocation + 1))
+            ' The preview counter follows the pattern count of the selected folder.
+            _previewCounter = _patternCounts(slocation)
+        End If
+
+    End Sub
+
+    Private Sub OnPathTextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles GoButton.Click
+        ' PreviousFolder takes the label text even when that path does not exist. Only the folder
+        ' refresh is skipped.
+        PreviousFolder = CountLabel.Text
+        If Directory.Exists(PreviousFolder) Then
+            SelectFolder(PreviousFolder)
+        End If
+    End Sub
+
+    Private Function FindFileDirectory(fileName As String) As String
+
+        Dim returnvalue As String = ""
+        Dim currentFileName As String
+        Dim directoryName As String = ""
+        ' The bound is inclusive, so _imagePaths must hold at least _fileCount + 1 entries. The
+        ' first entry with a matching file name wins, and an empty string is returned when none
+        ' matches.
+        For index As Integer = 0 To _fileCount
+            currentFileName = System.IO.Path.GetFileName(_imagePaths(index))
+            If (fileName = currentFileName) Then
+                directoryName = System.IO.Path.GetDirectoryName(_imagePaths(index))
+                index = _fileCount
+            End If
+        Next
+
+        If directoryName <> "" Then
+            returnvalue = directoryName & StringPool.DecodeString(22479) & fileName
+        End If
+
+        Return returnvalue
+    End Function
+
+#End Region 'Events to implement selection from listboxes, changes in combo box or listbox selection etc
+
+#Region "All Display Image Related Functions"
+
+    Private Sub OnReloadClicked(ByVal sender As Object, ByVal e As EventArgs) Handles ReloadButton.Click
+        PreviousFolder = CountLabel.Text
+        ' The folder is recorded before reloading so that SaveSettings runs last and stores the
+        ' folder that was just reloaded.
+        SavedPreviousFolder = PreviousFolder
+        LoadFolderList()
+        LoadImageList()
+        SaveSettings()
+    End Sub
+
+    Private Sub OnColorDialogClicked(ByVal sender As Object, ByVal e As EventArgs) Handles ColorButton.Click
+        My.Forms.ColorPickerForm.ColorLabel.ForeColor = Color.Black
+        Dim result As DialogResult = My.Forms.ColorPickerForm.ShowDialog()
+    End Sub
+
+    Private Sub OnShowHelpClicked(ByVal sender As Object, ByVal e As EventArgs) Handles ShowHelpButton.Click
+        My.Forms.HelpForm.Show()
+    End Sub
+
+    Private Sub OnRefreshPanelClicked(ByVal sender As Object, ByVal e As EventArgs) Handles RefreshPanelButton.Click
+        SaveSettings()
+    End Sub
+
+    Private Sub OnLayoutOneChecked(ByVal sender As Object, ByVal e As EventArgs) Handles LayoutOneButton.Click
+        ' CurrentRow is set before LoadAllPictures and the slot labels are refreshed. The preview
+        ' is redrawn only in auto-advance mode.
+        CurrentRow = 1
+        LoadAllPictures(1)
+        RadioOption4.Checked = True
+        RefreshSlotLabels()
+        If AutoAdvanceCheckBox.Checked Then
+            RefreshPreview()
+        End If
+    End Sub
+
+    Private Sub OnLayoutTwoChecked(ByVal sender As Object, ByVal e As EventArgs) Handles LayoutTwoButton.Click
+        CurrentRow = 2
+        LoadAllPictures(2)
+        RadioOption3.Checked = True
+        RefreshSlotLabels()
+        If AutoAdvanceCheckBox.Checked Then
+            RefreshPreview()
+        End If
+    End Sub
+
+    Private Sub OnCoordinatesCleared(ByVal sender As Object, ByVal e As EventArgs) _
+        Handles TenthPictureBox.MouseLeave
+        FileCountLabel.Text = ""
+        StatusLabel.Text = ""
+    End Sub
+
+    Private Sub OnMouseCoordinatesChanged(ByVal sender As Object, ByVal e As MouseEventArgs) _
+        Handles TenthPictureBox.MouseMove
+        ' X goes into FileCountLabel and Y into StatusLabel. PlaceBeads reads X back from
+        ' FileCountLabel, so a click relies on a MouseMove having filled it first.
+        FileCountLabel.Text = CStr(e.X)
+        StatusLabel.Text = CStr(e.Y)
+    End Sub
+
+
+    Private Sub OnPlaceOneClicked(ByVal sender As Object, ByVal e As EventArgs) _
+        Handles TenthPictureBox.Click
+        PlaceBeads(1, StringPool.DecodeString(7549))
+    End Sub
+
+    Private Sub OnPreviewCleared(ByVal sender As Object, ByVal e As EventArgs) _
+        Handles PreviewPictureBox.MouseLeave
+        FileCountLabel.Text = ""
+        StatusLabel.Text = ""
+    End Sub
+
+    Private Sub OnPreviewMouseMoved(ByVal sender As Object, ByVal e As MouseEventArgs) _
+        Handles PreviewPictureBox.MouseMove
+        FileCountLabel.Text = CStr(e.X)
+        StatusLabel.Text = CStr(e.Y)
+    End Sub
+
+
+    Private Sub OnPlaceTwoClicked(ByVal sender As Object, ByVal e As EventArgs) _
+        Handles PreviewPictureBox.Click
+        PlaceBeads(2, StringPool.DecodeString(7549))
+    End Sub
+
+    ''' <summary>
+    ''' Width selects the row of _gridLimits and _gridStates. Clicks on TenthPictureBox pass 1 and
+    ''' clicks on PreviewPictureBox pass 2.
+    ''' </summary>
+    Private Sub PlaceBeads(Width As Integer, direction As String)
+        Dim shiftedvalue As Integer = 0
+        Dim RightVisibleEnd, LeftVisibleEnd As Integer
+
+
+        Dim XLocationClicked As Integer = CInt(Me.FileCountLabel.Text)
+
+        ' Nothing is placed unless CountFilledPages reports at least one filled page for this row.
+        shiftedvalue = CountFilledPages(Width)
+
+        If (shiftedvalue > 0) Then
+
+            Dim valueofindex As Integer
+
+            For index As Integer = 1 To DefaultBeadCount
+                ' Slot index spans from limit(index) to limit(index + 1), so the second dimension
+                ' must reach DefaultBeadCount + 1.
+                LeftVisibleEnd = _gridLimits(Width, index)
+                RightVisibleEnd = _gridLimits(Width, index + 1)
+
+                ' A right limit of zero or less means the slot runs to the width of the
+                ' TenthPictureBox image, whichever row is used.
+                If RightVisibleEnd <= 0 Then
+                    RightVisibleEnd = TenthPictureBox.Image.Width
+                End If
+
+                ' Slots with a negative left limit are skipped.
+                If LeftVisibleEnd >= 0 Then
+
+                    Dim RightOfCursorToRightEnd, RightOfCursorToLeftEnd As Integer
+
+                    RightOfCursorToRightEnd = XLocationClicked - LeftVisibleEnd
+                    RightOfCursorToLeftEnd = XLocationClicked - RightVisibleEnd
+
+                    'Image is on the left of the cursor size and RightVisibleEnd has been passed
+                    If RightOfCursorToRightEnd > 0 And RightOfCursorToLeftEnd < 0 Then
+
+                        valueofindex = _gridStates(Width, index)
+                        If valueofindex >= 0 And valueofindex <= MaxImageCount Then
+                            Dim pathtofilename As String = _imagePaths(valueofindex)
+                            If (File.Exists(pathtofilename)) Then
+                                SecondPictureBox.Image = Nothing
+                                SecondPictureBox.Image = Image.FromFile(pathtofilename)
+                                HintTooltip.SetToolTip(SecondPictureBox, System.IO.Path.GetFileName(pathtofilename))
+
+                                ' Row 0, column 0 of the grids holds the picture picked by the
+                                ' last click.
+                                Dim valueZeroBased As Integer = 0
+                                _gridStates(valueZeroBased, 0) = valueofindex
+                                ImagePaths(valueZeroBased, 0) = pathtofilename
+                                ' The bitmap is opened only to read its size, and it is disposed
+                                ' right after.
+                                Dim bt As System.Drawing.Bitmap = New Bitmap(pathtofilename)
+                                ImageWidths(valueZeroBased, 0) = bt.Width
+                                ImageHeights(valueZeroBased, 0) = bt.Height
+                                bt.Dispose()
+
+                            End If
+                            ' The loop stops at the first hit slot, but only when its image index
+                            ' is in range.
+                            index = DefaultBeadCount
+                        End If
+                    End If
+                End If
+            Next
+
+
+        End If
+
+
+    End Sub
+
+    Private Sub OnToolTipToggled(sender As Object, e As EventArgs) Handles ShowHiddenCheckBox.CheckedChanged
+        If ShowHiddenCheckBox.Checked Then
+            Me.HintTooltip.Active = True
+        Else
+            Me.HintTooltip.Active = False
+        End If
+    End Sub
+
+    Private Sub ResetLabelColors(sender As Object, e As EventArgs) Handles ResetColorsOption.CheckedChanged
+        LabelDescription.ForeColor = SystemColors.ControlText
+        LabelFooter.ForeColor = SystemColors.ControlText
+        ButtonEight.ForeColor = SystemColors.ControlText
+        ButtonSeven.ForeColor = SystemColors.ControlText
+        LabelNote.ForeColor = SystemColors.ControlText
+        ButtonEight.Enabled = True
+        ButtonSeven.Enabled = True
+
+        If AutoAdvanceCheckBox.Checked Then
+            RefreshPreview()
+        End If
+
+    End Sub
+
+    Private Sub UpdateLabelColors(sender As Object, e As EventArgs) Handles UpdateColorsOption.CheckedChanged
+        ' When GetSortOrder returns 2 or more, the colours and enabled state are left as they are.
+        Dim div As Integer = GetSortOrder()
+
+        If div < 2 Then
+            LabelDescription.ForeColor = SystemColors.InactiveCaption
+            LabelFooter.ForeColor = SystemColors.InactiveCaption
+            ButtonEight.ForeColor = SystemColors.InactiveCaption
+            ButtonSeven.ForeColor = SystemColors.InactiveCaption
+            LabelNote.ForeColor = SystemColors.InactiveCaption
+            ButtonEight.Enabled = False
+            ButtonSeven.Enabled = False
+
+        End If
+
+        If AutoAdvanceCheckBox.Checked Then
+            RefreshPreview()
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Each layout option redraws the preview only while auto-advance is checked.
+    ''' </summary>
+    Private Sub OnGridOptionChanged(sender As Object, e As EventArgs) Handles GridOption.CheckedChanged
+        If AutoAdvanceCheckBox.Checked Then
+            RefreshPreview()
+        End If
+
+    End Sub
+
+    Private Sub OnBorderOptionChanged(sender As Object, e As EventArgs) Handles BorderOption.CheckedChanged
+        If AutoAdvanceCheckBox.Checked Then
+            RefreshPreview()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Checking auto-advance redraws at once. Unchecking it does not redraw.
+    ''' </summary>
+    Private Sub OnSpacingOptionChanged(sender As Object, e As EventArgs) Handles AutoAdvanceCheckBox.CheckedChanged
+        If AutoAdvanceCheckBox.Checked Then
+            RefreshPreview()
+        End If
+    End Sub
+
+    Private Sub OnResetClicked(sender As Object, e As EventArgs) Handles ResetButton.Click
+        ' The snapshot is saved before the pattern file is generated.
+        SaveSnapshotCommand()
+        GeneratePatternFile(1, 2)
+    End Sub
+
+    Private Sub OnOffsetOptionChanged(sender As Object, e As EventArgs) Handles OffsetOption.CheckedChanged
+        If AutoAdvanceCheckBox.Checked Then
+            RefreshPreview()
+        End If
+    End Sub
+
+    Private Sub OnRadiusOptionChanged(sender As Object, e As EventArgs) Handles RadiusOption.CheckedChanged
+        If AutoAdvanceCheckBox.Checked Then
+            RefreshPreview()
+        End If
+    End Sub
+
+    Private Sub OnCountOptionChanged(sender As Object, e As EventArgs) Handles CountOption.CheckedChanged
+        If AutoAdvanceCheckBox.Checked Then
+            RefreshPreview()
+        End If
+    End Sub
+
+    Private Sub OnAngleOptionChanged(sender As Object, e As EventArgs) Handles AngleOption.CheckedChanged
+        If AutoAdvanceCheckBox.Checked Then
+            RefreshPreview()
+        End If
+    End Sub
+
+    Private Sub OnColorOptionChanged(sender As Object, e As EventArgs) Handles ColorOption.CheckedChanged
+        If AutoAdvanceCheckBox.Checked Then
+            RefreshPreview()
+        End If
+    End Sub
+
+    Private Sub OnSizeOptionChanged(sender As Object, e As EventArgs) Handles SizeOption.CheckedChanged
+        If AutoAdvanceCheckBox.Checked Then
+            RefreshPreview()
+        End If
+    End Sub
+
+    Private Sub OnShapeOptionChanged(sender As Object, e As EventArgs) Handles ShapeOption.CheckedChanged
+        If AutoAdvanceCheckBox.Checked Then
+            RefreshPreview()
+        End If
+    End Sub
+
+    Private Sub OnStyleOptionChanged(sender As Object, e As EventArgs) Handles StyleOption.CheckedChanged
+        If AutoAdvanceCheckBox.Checked Then
+            RefreshPreview()
+        End If
+    End Sub
+
+#End Region 'All Display Image Related Functions
+End Class

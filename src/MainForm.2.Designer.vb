@@ -1,0 +1,49 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ManualModeRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioOption2 As System.Windows.Forms.RadioButton
+    Friend WithEvents OptionsGroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents RadioOption3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioOption4 As System.Windows.Forms.RadioButton
+    Friend WithEvents ActionButton1 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton2 As System.Windows.Forms.Button
+    Friend WithEvents ImagePictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents InfoLabel1 As System.Windows.Forms.Label
+    Friend WithEvents AnswerTextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents AnswerTextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents AnswerTextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents AnswerTextBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents InfoLabel2 As System.Windows.Forms.Label
+    Friend WithEvents ActionButton3 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton4 As System.Windows.Forms.Button
+    Friend WithEvents InfoLabel3 As System.Windows.Forms.Label
+    Friend WithEvents ActionButton5 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton6 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton7 As System.Windows.Forms.Button
+    Friend WithEvents InfoLabel4 As System.Windows.Forms.Label
+    Friend WithEvents InfoLabel5 As System.Windows.Forms.Label
+    Friend WithEvents ActionButton8 As System.Windows.Forms.Button
+    Friend WithEvents InfoLabel6 As System.Windows.Forms.Label
+    Friend WithEvents ColumnCountLabel As System.Windows.Forms.Label
+    Friend WithEvents InfoLabel8 As System.Windows.Forms.Label
+    Friend WithEvents InfoLabel9 As System.Windows.Forms.Label
+    Friend WithEvents InfoLabel10 As System.Windows.Forms.Label
+    Friend WithEvents InfoLabel11 As System.Windows.Forms.Label
+    Friend WithEvents InfoLabel12 As System.Windows.Forms.Label
+    Friend WithEvents InfoLabel13 As System.Windows.Forms.Label
+    Friend WithEvents CountLabel2 As System.Windows.Forms.Label
+    Friend WithEvents ActionButton9 As System.Windows.Forms.Button
+    Friend WithEvents HeaderPictureBox As System.Windows.Forms.PictureBox
+    Friend WithEvents ActionButton10 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton11 As System.Windows.Forms.Button
+    Friend WithEvents ImagePictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents ActionButton12 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton13 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton14 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton15 As System.Windows.Forms.Button
+    Friend WithEvents ImagePictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents ImagePictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents ActionButton16 As System.Windows.Forms.Button
+    Friend WithEvents ActionButton17 As System.Windows.Forms.Button
+End Class

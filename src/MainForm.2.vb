@@ -1,0 +1,382 @@
+Partial Public NotInheritable Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CenterImageCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents OpenFolderMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveSettingsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImagePanel As System.Windows.Forms.Panel
+    Friend WithEvents FooterPictureBox As System.Windows.Forms.PictureBox
+    Friend WithEvents ExitMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusLabel As System.Windows.Forms.Label
+    Friend WithEvents FileCountLabel As System.Windows.Forms.Label
+    Friend WithEvents ShowHiddenCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents OptionsGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents RecursiveCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents SmallSizeRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents LargeSizeRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents ThumbnailPanel As System.Windows.Forms.Panel
+    Friend WithEvents AutoAdvanceCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents AutoPlayCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents CaptionCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ControlPanel As System.Windows.Forms.Panel
+    Friend WithEvents BottomUpRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents SortByDateRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents InfoLabel As System.Windows.Forms.Label
+    Friend WithEvents FileMenuSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SettingsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpMenuSeparator As System.Windows.Forms.ToolStripSeparator
+
+    ''' <summary>
+    ''' Returns the value read from the "Default" settings line; see ApplySetting.
+    ''' </summary>
+    Public Function GetSourceFolder() As String
+        Return LicenseKeyPart1
+
+    End Function
+
+
+    ''' <summary>
+    ''' Returns the value read from the "Load Another" settings line.
+    ''' </summary>
+    Public Function GetTargetFolder() As String
+        Return LicenseKeyPart2
+
+    End Function
+
+    ''' <summary>
+    ''' Returns the value read from the "Save" settings line.
+    ''' </summary>
+    Public Function GetOutputFolder() As String
+        Return LicenseKeyPart3
+
+    End Function
+
+    Public Function GetStoredPath() As String
+        Return ActivationStatus
+
+    End Function
+
+    Private Sub OnFormResize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
+        ' The tab area keeps a fixed margin inside the window, so an 800 x 600 window gives a 775
+        ' x 530 tab area.
+        MainTabControl.Width = Me.Width - 25
+        MainTabControl.Height = Me.Height - 70
+        If (AutoAdvanceCheckBox.Checked = True) Then
+            RefreshPreview()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Counts only the PNG files directly in the folder, not in subfolders. Returns 0 and writes a
+    ''' log entry when the folder cannot be read.
+    ''' </summary>
+    Private Function CountImageFiles(ByVal folderPath As String, ByVal description As String) As Integer
+        Dim files As IO.FileInfo()
+        Dim imageFile As IO.FileInfo
+        Dim fullName As String
+        Dim folderInfo As New IO.DirectoryInfo(folderPath)
+        Dim count As Integer
+
+        Try
+            files = folderInfo.GetFiles("*.png")
+            count = 0
+
+            For Each imageFile In files
+                fullName = imageFile.FullName
+                count = count + 1
+            Next
+
+        Catch ex As Exception
+            Call WriteLog(description & " path -" & folderPath & "- Load Error")
+        End Try
+        Return count
+    End Function
+
+    Private Sub LoadImageList()
+        Dim index As Integer = 0
+        Dim startIndex, folderCounter, folderIndex As Integer
+        Dim folder As String
+
+        ' The loop runs to MaxImageCount inclusive, so each array needs MaxImageCount + 1 slots.
+        For index = 0 To MaxImageCount
+            _imagePaths(index) = ""
+            _imageWidths(index) = 0
+            _imageHeights(index) = 0
+        Next
+
+        For index = 0 To 9
+            _beadCounts(index) = 0
+        Next
+
+        If DisplayedFolderCount > 0 Then
+            startIndex = 0
+            index = 0
+            folderCounter = 0
+
+            For folderIndex = 0 To DisplayedFolderCount - 1
+                folder = DisplayFolders(folderIndex)
+                ' _beadCounts(i) is the first list index of folder i. After the loop,
+                ' _beadCounts(n) is the total. For folders with 3 and 5 images this gives 0, 3, 8,
+                ' so folder i covers _beadCounts(i) to _beadCounts(i + 1) - 1.
+                _beadCounts(folderIndex) = startIndex
+
+                Dim folderInfo As IO.DirectoryInfo
+                Dim files As IO.FileInfo()
+                Dim imageFile As IO.FileInfo
+                Dim picture As Image
+                Dim fileCount As Integer
+
+                folderInfo = New IO.DirectoryInfo(folder)
+
+                Try
+
+                    files = folderInfo.GetFiles("*.png")
+                    fileCount = 0
+
+                    For Each imageFile In files
+                        ' Files beyond MaxImageCount are skipped without a log entry. fileCount
+                        ' counts only the files that were stored.
+                        If index < MaxImageCount Then
+                            _imagePaths(index) = imageFile.FullName
+                            ' The image is opened only to read its size. If a file fails to load,
+                            ' the rest of that folder is skipped.
+                            picture = Image.FromFile(_imagePaths(index))
+                            _imageWidths(index) = picture.Width
+                            _imageHeights(index) = picture.Height
+                            index = index + 1
+                            fileCount = fileCount + 1
+                        End If
+
+                    Next
+                Catch
+                    Call WriteLog("Error loading up file path " & folder & "- Load Error")
+                End Try
+
+
+                _patternCounts(folderIndex) = fileCount
+                startIndex = index
+                ' This is the last filled index, or -1 when no image was found.
+                _fileCount = index - 1
+                folderCounter = folderCounter + 1
+
+            Next
+
+
+            If SavedPreviousFolder = "" Then
+                PreviousFolder = DisplayFolders(0)
+                ' This is the start of the second folder, which equals the number of images in the
+                ' first folder.
+                _previewCounter = _beadCounts(1)
+            Else
+                Dim savedCount As Integer
+                savedCount = CountImageFiles(SavedPreviousFolder, "Join Folder path")
+                ' The saved folder is reused only if it still holds at least one PNG. Otherwise
+                ' the first folder is used.
+                If savedCount > 0 Then
+                    PreviousFolder = SavedPreviousFolder
+                Else
+                    PreviousFolder = DisplayFolders(0)
+                    _previewCounter = _beadCounts(1)
+                End If
+            End If
+
+            _beadCounts(folderCounter) = startIndex
+
+            Call SelectFolder(PreviousFolder)
+
+            Me.CountLabel.Text = PreviousFolder
+
+        End If
+
+    End Sub
+
+    Private Sub RefreshFileListBox(ByVal startIndex As Integer, ByVal endIndex As Integer)
+        ItemListBox.BeginUpdate()
+        ItemListBox.Items.Clear()
+        Dim fileName As String
+        Dim index As Integer
+
+        ' endIndex is exclusive, which matches the _beadCounts ranges.
+        For index = startIndex To endIndex - 1
+            fileName = System.IO.Path.GetFileName(_imagePaths(index))
+            ItemListBox.Items.Add(fileName)
+        Next
+
+        ItemListBox.EndUpdate()
+    End Sub
+
+
+    Private Sub RefreshSecondFileListBox(ByVal startIndex As Integer, ByVal endIndex As Integer)
+        Me.ColumnList.BeginUpdate()
+        Me.ColumnList.Items.Clear()
+        Dim fileName As String
+        Dim index As Integer
+
+        For index = startIndex To endIndex - 1
+            fileName = System.IO.Path.GetFileName(_imagePaths(index))
+            Me.ColumnList.Items.Add(fileName)
+        Next
+
+        Me.ColumnList.EndUpdate()
+    End Sub
+
+    Private Sub WriteLog(ByVal message As String)
+        Dim writer As System.IO.StreamWriter
+        Dim timeStamp As DateTime
+        Dim line As String
+
+        If Not System.IO.File.Exists(LogFilePath) Then
+
+            writer = System.IO.File.CreateText(LogFilePath)
+            writer.Close()
+        End If
+
+        ' The file is opened and closed on every call, so each entry is on disk as soon as this
+        ' returns.
+        writer = System.IO.File.AppendText(LogFilePath)
+        timeStamp = DateTime.Now
+        ' The format gives the day name, a two-digit day, the month name, a four-digit year and
+        ' 24-hour time.
+        line = Format(timeStamp, "dddd dd MMMM yyyy HH:mm:ss") & "  >>>  " & message
+        writer.WriteLine(line)
+        writer.Close()
+    End Sub
+
+    Private Function LoadSettings() As Integer
+        Dim lineCount, storedCount As Integer
+        Dim settingName As String
+        Dim markerPos As Integer
+        Dim result As Integer = -1
+        Dim line As String
+        Dim valueLength As Integer
+        Dim lines(30) As String
+        IsFirstRun = 0
+
+        If System.IO.File.Exists(SettingsFilePath) Then
+
+            Dim St As System.IO.StreamReader = New System.IO.StreamReader(SettingsFilePath)
+            lineCount = 0
+            storedCount = 0
+            line = St.ReadLine
+            Do While Not line Is Nothing
+
+                ' Only the first 30 lines are kept. lines has 31 slots, so lines(lineIndex + 1)
+                ' stays in range.
+                If lineCount < 30 Then
+                    lines(storedCount) = line
+                    storedCount = storedCount + 1
+                End If
+
+                line = St.ReadLine
+                lineCount = lineCount + 1
+            Loop
+
+            St.Close()
+            St.Dispose()
+            ' Returns -1 when there is no settings file, otherwise the number of lines kept.
+            result = storedCount
+
+            settingName = ""
+            lineCount = 0
+            For lineIndex As Integer = 1 To storedCount - 1 Step 2
+
+                line = lines(lineIndex)
+                markerPos = InStr(line, "^", CompareMethod.Binary)
+                If markerPos > 0 Then
+                    settingName = StripDelimiters(line)
+                    ' A name on the last kept line has no value line. Len gives 0 for it and
+                    ' ApplySetting ignores it.
+                    valueLength = Len(lines(lineIndex + 1))
+                    ' IsFirstRun ends up as the number of settings with a non-empty value, so 0
+                    ' means none were set.
+                    If valueLength > 0 Then IsFirstRun += 1
+                    ApplySetting(settingName, lines(lineIndex + 1))
+                End If
+
+            Next
+
+        End If
+
+        Return result
+    End Function
+
+    Private Sub ApplySetting(ByVal settingName As String, ByVal settingValue As String)
+        Dim primaryPath As String
+        Dim secondaryPath As String
+
+        ' Empty values leave the current setting unchanged. Names that don't match a case are
+        ' ignored.
+        If settingValue <> "" Then
+
+            Select Case settingName
+
+                Case "Default"
+
+                    LicenseKeyPart1 = settingValue
+
+                Case "Load Another"
+
+                    LicenseKeyPart2 = settingValue
+
+                Case "Save"
+
+                    LicenseKeyPart3 = settingValue
+
+                Case "My Photos"
+
+                    PicturesFolder = settingValue
+
+                Case "Append File"
+
+                    PreviousFolder = settingValue
+                    SelectFolder(PreviousFolder)
+
+                Case "Wip"
+
+                    _folderPath = settingValue
+
+                Case "Handmade"
+
+                    SecondaryImagesFolder = settingValue
+
+                Case "Text File"
+
+                    LogsFolder = settingValue
+
+                Case "Backup"
+
+                    BackupFolder = settingValue
+
+                Case "Copy Text"
+
+                    CacheFolder = settingValue
+
+                Case "Wip background photo"
+
+                    ' Only the file name is kept and is placed under _folderPath. The "Wip" line
+                    ' must therefore come earlier in the file.
+                    primaryPath = _folderPath & "\" & System.IO.Path.GetFileName(settingValue)
+
+                    If System.IO.File.Exists(primaryPath) Then
+                        PrimaryImagePath = primaryPath
+                    End If
+
+                Case "Wip photo"
+
+                    ' Placed under SecondaryImagesFolder, so the "Handmade" line must come first.
+                    ' The image is shown only if the file exists.
+                    secondaryPath = SecondaryImagesFolder & "\" & System.IO.Path.GetFileName(settingValue)
+
+                    If System.IO.File.Exists(secondaryPath) Then
+                        SecondaryImagePath = secondaryPath
+                        FooterImage.Image = Image.FromFile(SecondaryImagePath)
+                        HintTooltip.SetToolTip(FooterImage, System.IO.Path.GetFileName(SecondaryImagePath))
+                    End If
+
+            End Select
+
+        End If
+
+    End Sub
+
+End Class

@@ -1,0 +1,51 @@
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents OpenMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SettingsMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BrowseButton As System.Windows.Forms.Button
+    Friend WithEvents ApplyButton As System.Windows.Forms.Button
+    Friend WithEvents PreviewImage As System.Windows.Forms.PictureBox
+    Friend WithEvents AddButton As System.Windows.Forms.Button
+    Friend WithEvents RemoveButton As System.Windows.Forms.Button
+    Friend WithEvents MoveUpButton As System.Windows.Forms.Button
+    Friend WithEvents MoveDownButton As System.Windows.Forms.Button
+    Friend WithEvents LogoImage As System.Windows.Forms.PictureBox
+    Friend WithEvents StatusImage As System.Windows.Forms.PictureBox
+    Friend WithEvents ViewMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZoomMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveFileDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents OptionsGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents FormatGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents TemplateList As System.Windows.Forms.ListBox
+    Friend WithEvents RunButton As System.Windows.Forms.Button
+    Friend WithEvents CancelButton As System.Windows.Forms.Button
+    Friend WithEvents CloseButton As System.Windows.Forms.Button
+    Friend WithEvents PortraitRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents LandscapeRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents LowQualityRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents MediumQualityRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents HighQualityRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents PathLabel As System.Windows.Forms.Label
+    Friend WithEvents PathTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents HeaderImage As System.Windows.Forms.PictureBox
+    Friend WithEvents FooterImage As System.Windows.Forms.PictureBox
+    Friend WithEvents FieldList As System.Windows.Forms.ListBox
+    Friend WithEvents DetailsTab As System.Windows.Forms.TabPage
+    Friend WithEvents FolderList As System.Windows.Forms.ListBox
+    Friend WithEvents RefreshButton As System.Windows.Forms.Button
+    Friend WithEvents StatusLabel2 As System.Windows.Forms.Label
+    Friend WithEvents ResetButton As System.Windows.Forms.Button
+    Friend WithEvents ColumnList As System.Windows.Forms.ListBox
+    Friend WithEvents UpButton As System.Windows.Forms.Button
+    Friend WithEvents DownButton As System.Windows.Forms.Button
+    Friend WithEvents ThumbnailImage As System.Windows.Forms.PictureBox
+    Friend WithEvents CountLabel As System.Windows.Forms.Label
+End Class

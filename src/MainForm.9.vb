@@ -1,0 +1,519 @@
+Imports System.IO
+Imports System.Drawing.Imaging
+
+Partial Public NotInheritable Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Private Const DefaultBeadCount As Integer = 12
+    Private Const MaxMagnifyLevel As Integer = 10
+
+    Private Function LoadImageSettings(ByVal ImagePath As String, ByVal ImageWidth As Integer, ByVal ImageHeight As Integer) As Integer
+        Dim SettingsFile As String ' settings file that belongs to the image
+        Dim Result As Integer = 0
+        Dim PosTemp As Integer
+        Dim Parsed As Integer
+        Dim ReadFileName As String
+        Dim LineNumber As Integer
+        Dim HeightText As String
+        Dim LineLength As Integer
+        Dim RestText As String
+        Dim SpacingText As String
+        Dim ReadString(6) As String ' lines read from the settings file
+        Dim ReadLine As String = ""
+
+        ' The passed width is the default, so callers can always read _currentWidth after this
+        ' call, even when no settings file exists.
+        _currentWidth = ImageWidth
+        If File.Exists(ImagePath) Then
+            ' _extraSpacing is only reset when the image exists. For a missing image, the previous
+            ' bead's value is kept.
+            _extraSpacing = 0
+            Dim WidthText As String
+            Dim n As Integer
+            For n = 1 To 4
+                ReadString(n) = ""
+            Next n
+            ReadFileName = Path.GetFileName(ImagePath)
+            PosTemp = InStr(ReadFileName, StringPool.DecodeString(25747))
+            ' The settings file sits next to the image and is named from the image file name up to
+            ' the marker, plus a fixed suffix.
+            SettingsFile = Path.GetDirectoryName(ImagePath) + StringPool.DecodeString(22479) + Strings.Left(ReadFileName, PosTemp - 1) + StringPool.DecodeString(25904)
+            If File.Exists(SettingsFile) Then
+                Dim Reader As New StreamReader(SettingsFile)
+                LineNumber = 1
+                ReadLine = Reader.ReadLine()
+                While ReadLine IsNot Nothing
+                    ' Only the first four lines are kept, in ReadString(1) to ReadString(4).
+                    ' Longer files are still read to the end.
+                    If LineNumber < 5 Then
+                        ReadString(LineNumber) = ReadLine
+                    End If
+                    ReadLine = Reader.ReadLine()
+                    LineNumber = LineNumber + 1
+                End While
+                Reader.Close()
+                Reader.Dispose()
+                ' The fourth line holds the vertical offset
+                If ReadString(4) <> "" Then
+                    PosTemp = InStr(ReadString(4), StringPool.DecodeString(25913))
+                    HeightText = Strings.Left(ReadString(4), PosTemp - 1)
+                    If Integer.TryParse(HeightText, Parsed) Then
+                        Result = System.Convert.ToInt32(HeightText)
+                    End If
+                End If
+                ' The second line holds the width and the extra spacing
+                If ReadString(2) <> "" Then
+                    PosTemp = InStr(ReadString(2), StringPool.DecodeString(25913))
+                    WidthText = Strings.Left(ReadString(2), PosTemp - 1)
+                    If Integer.TryParse(WidthText, Parsed) Then
+                        _currentWidth = System.Convert.ToInt32(WidthText)
+                    End If
+                    LineLength = Len(ReadString(2))
+                    ' RestText is everything after the first separator, so the spacing is the text
+                    ' up to the next separator.
+                    RestText = Trim(Strings.Right(ReadString(2), LineLength - PosTemp))
+                    PosTemp = InStr(RestText, StringPool.DecodeString(25913))
+                    SpacingText = Strings.Left(RestText, PosTemp - 1)
+                    If Integer.TryParse(SpacingText, Parsed) Then
+                        _extraSpacing = System.Convert.ToInt32(SpacingText)
+                    End If
+                End If
+            End If
+        End If
+        Return Result
+    End Function
+
+    Private Sub OnPreviewLoad(ByVal sender As Object, ByVal e As EventArgs) Handles PreviewButton.Click
+        ' Each preview is composed from the size of its own box. Index 0 fills FirstPictureBox and
+        ' index 1 fills EleventhPictureBox.
+        ComposePreview(FirstPictureBox.Width, FirstPictureBox.Height, 0)
+        ComposePreview(EleventhPictureBox.Width, EleventhPictureBox.Height, 1)
+    End Sub
+
+    Public Sub ComposePreview(ByVal ImageWidth As Integer, ByVal ImageHeight As Integer, ByVal PictureCtrlIndex As Integer)
+        Dim i As Integer ' loop index
+        Dim j As Integer ' loop index
+        Dim k As Integer ' loop index
+        Dim m As Integer ' loop index
+        Dim FileName As String ' general purpose file name
+        Dim CurrCell As Integer ' index of the image that is being processed
+        Dim ReadFileName As String ' temporary file name
+        Dim pp As String ' temporary string to hold a file name
+        Dim PosTemp As Integer ' temporary integer
+        Dim BeadSize As Integer ' bead height
+        Dim BeadWidth As Integer ' bead width
+        Dim BeadSizeTemp As Integer
+        Dim Spacing As Integer ' vertical offset read from the settings of a bead file
+        Dim TempString As String ' file name of the top image
+        Dim BottomBead As String ' file name of the bottom image
+        Dim NumCells As Integer ' total width of the beads
+        Dim NumBeads As Integer ' number of beads to be used
+        Dim TotalRows As Integer ' total width of all images
+        Dim BeadMidHeight As Integer ' vertical position of an image
+        Dim LeftBound As Integer
+        Dim CurrHorizPos As Integer ' next horizontal drawing position
+        Dim PicY As Integer ' middle line of the image
+        Dim DrawnCount As Integer ' number of beads drawn
+        Dim ErrorFlag As Integer
+        Dim MagnifyPercent As Integer
+        Dim MagnifyFactor As Single
+        Dim ScalingFactor As Single
+        Dim TopRowHeight As Integer
+        Dim TopRowWidth As Integer
+        Dim BotRowHeight As Integer
+        Dim BotRowWidth As Integer
+        Dim BodyBeadHeight As Integer
+        Dim BodyBeadWidth As Integer
+        Dim BodyBeadCount As Integer
+        Dim TextbrushBitmap As Bitmap
+        Dim BeadBitmap As Bitmap
+        Dim TextBeadHeight As Integer
+        Dim TextbeadWidth As Integer
+
+        ' Make sure that a valid magnification is entered
+        If AnswerTextBox1.Text = "" Then
+            AnswerTextBox1.Text = StringPool.DecodeString(24291)
+        Else
+            MagnifyPercent = System.Convert.ToInt32(AnswerTextBox1.Text)
+            ' Any percentage below MaxMagnifyLevel is replaced by the default text before it is
+            ' used.
+            If MagnifyPercent < MaxMagnifyLevel Then
+                AnswerTextBox1.Text = StringPool.DecodeString(24291)
+            End If
+        End If
+        MagnifyPercent = System.Convert.ToInt32(AnswerTextBox1.Text)
+        ' 150 percent gives a factor of 1.5. Every drawn size is multiplied by this and by
+        ' ScalingFactor.
+        MagnifyFactor = CSng(MagnifyPercent / 100)
+
+        RecalculateCount()
+        ' Initialize the image order array to -1
+        For i = 0 To MaxImageCount
+            _imageOrder(i) = -1
+        Next i
+        ' The order is cleared and the count recalculated even when the box has no size.
+        If ImageWidth <= 0 Or ImageHeight <= 0 Then
+            Exit Sub
+        End If
+        ' Get the number of beads that were entered by the user
+        NumBeads = BuildLabelLayout()
+        If (NumBeads <= 0) Then
+            MessageBox.Show(StringPool.DecodeString(25664), StringPool.DecodeString(25633), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+            Exit Sub
+        End If
+        ' Step through each bead and add up the widths
+        NumCells = 0
+        For i = 0 To NumBeads - 1
+            CurrCell = _imageOrder(i) ' Current bead index
+            ' Empty slots are logged and add no width.
+            If CurrCell >= 0 Then
+                ' Get the file name associated with the bead index
+                FileName = _imagePaths(CurrCell)
+                If File.Exists(FileName) Then
+                    BeadWidth = _imageWidths(CurrCell)
+                    BeadSize = _imageHeights(CurrCell)
+                    Spacing = LoadImageSettings(FileName, BeadWidth, BeadSizeTemp)
+                    ' Use the width from the settings of the bead
+                    If BeadWidth <> _currentWidth Then
+                        BeadWidth = _currentWidth
+                    End If
+
+                    NumCells = NumCells + BeadWidth
+                Else
+                    WriteLog(StringPool.DecodeString(25916) + _
+                        FileName + StringPool.DecodeString(22032))
+                End If
+            Else
+                WriteLog(StringPool.DecodeString(25993) + _
+                    CStr(i))
+            End If
+        Next i
+
+        ' Both labels must hold integers, or the conversion throws.
+        TextbeadWidth = System.Convert.ToInt32(ColumnCountLabel.Text)
+        TextBeadHeight = System.Convert.ToInt32(InfoLabel12.Text)
+
+        ' Define the top and bottom image file names and determine their sizes
+        TempString = ""
+        BottomBead = ""
+        If File.Exists(PrimaryImagePath) = True Then
+            pp = PrimaryImagePath
+            ' Parse the file base from the path
+            ReadFileName = Path.GetFileName(pp)
+            ' The top and bottom image names are built from the primary image name up to the
+            ' marker, in _folderPath. When an image can't be read, its width and height stay 0.
+            PosTemp = InStr(ReadFileName, StringPool.DecodeString(25780))
+            TempString = _folderPath + _
+                StringPool.DecodeString(22479) + Strings.Left(ReadFileName, PosTemp - 1) + StringPool.DecodeString(26143)
+            BottomBead = _folderPath + _
+                StringPool.DecodeString(22479) + Strings.Left(ReadFileName, PosTemp - 1) + StringPool.DecodeString(26162)
+            Try
+                ' Determine the size of the top image
+                TextbrushBitmap = New Bitmap(TempString)
+                TopRowHeight = TextbrushBitmap.Height
+                TopRowWidth = TextbrushBitmap.Width
+                TextbrushBitmap.Dispose()
+            Catch
+                WriteLog(StringPool.DecodeString(26183) + TempString + _
+                    StringPool.DecodeString(22032))
+            End Try
+            Try
+                ' Determine the size of the bottom image
+                TextbrushBitmap = New Bitmap(BottomBead)
+                BotRowHeight = TextbrushBitmap.Height
+                BotRowWidth = TextbrushBitmap.Width
+                TextbrushBitmap.Dispose()
+            Catch
+                WriteLog(StringPool.DecodeString(26266) + _
+                    BottomBead + StringPool.DecodeString(22032))
+            End Try
+        End If
+        BodyBeadWidth = 0
+        BodyBeadHeight = 0
+        ' Check for the presence of the body image file
+        BodyBeadCount = GetSizeMode()
+        ' GetSizeMode gives the number of body beads drawn on each side of the strand.
+        If BodyBeadCount > 0 Then
+            If File.Exists(SecondaryImagePath) Then
+                ' Determine the size of the body bead
+                TextbrushBitmap = New Bitmap(SecondaryImagePath)
+                BodyBeadWidth = TextbrushBitmap.Width
+                BodyBeadHeight = TextbrushBitmap.Height
+                TextbrushBitmap.Dispose()
+            Else
+                ' Body bead file does not exist
+                WriteLog(StringPool.DecodeString(26351) + SecondaryImagePath + _
+                    StringPool.DecodeString(22032))
+            End If
+        End If
+
+        ' Determine the total width (in pixels) of the images
+        BodyBeadCount = GetSizeMode()
+        If CenterImageCheckBox.Checked = True Then
+            ' The body beads are counted twice because BodyBeadCount of them are drawn before the
+            ' strand and again after it. The end images and 5 extra units only count when they are
+            ' drawn.
+            TotalRows = NumCells + TopRowWidth + BodyBeadWidth * (BodyBeadCount * 2) + BotRowWidth + 5
+        Else
+            ' Without the end images, only the strand and the body beads on both sides take up
+            ' width.
+            TotalRows = NumCells + BodyBeadWidth * (BodyBeadCount * 2)
+        End If
+        If TotalRows > 0 Then
+            ' The 40 pixels are kept as margin. For example, a box 840 wide and a TotalRows of 400
+            ' give 2.0. With 150 percent magnification, a 30 pixel bead is then drawn 90 wide.
+            ScalingFactor = (ImageWidth - 40) / TotalRows
+            ' Scale the body bead by the scaling factor and the magnification
+            BodyBeadWidth = CInt(BodyBeadWidth * ScalingFactor * MagnifyFactor)
+            BodyBeadHeight = CInt(BodyBeadHeight * ScalingFactor * MagnifyFactor)
+
+            ' Create the Bitmap image, graphics and set the rectangle to the size of the image
+            TextbrushBitmap = New Bitmap(ImageWidth, ImageHeight, PixelFormat.Format32bppArgb)
+            Dim TextGraphics As Graphics = Graphics.FromImage(TextbrushBitmap)
+            Dim TextRectf As New Rectangle(0, 0, ImageWidth, ImageHeight)
+
+            ' The first checked radio button wins. If none is checked, the new 32-bit ARGB bitmap
+            ' stays transparent.
+            Select Case True
+                Case BackgroundWhiteRadio.Checked
+                    TextGraphics.FillRectangle(Brushes.White, TextRectf)
+                Case BackgroundBlackRadio.Checked
+                    TextGraphics.FillRectangle(Brushes.Black, TextRectf)
+                Case BackgroundLightBlueRadio.Checked
+                    ' LightBlue
+                    TextGraphics.FillRectangle(Brushes.LightBlue, TextRectf)
+                Case BackgroundLightGreenRadio.Checked
+                    TextGraphics.FillRectangle(Brushes.LightGreen, TextRectf)
+            End Select
+            ' Initialize the current horiz pos to 5
+            ' PicY is the vertical placement of the middle of the strand.
+            CurrHorizPos = 5
+            ' Every image is centred vertically on this line by subtracting half its scaled
+            ' height.
+            PicY = CInt(TextbrushBitmap.Height / 2)
+
+            ' Draw the top image if it is used
+            If CenterImageCheckBox.Checked = True Then
+                If File.Exists(TempString) Then
+                    ' The top image is only scaled when it is drawn. Its unscaled width was
+                    ' already counted in TotalRows.
+                    TopRowHeight = CInt(TopRowHeight * ScalingFactor * MagnifyFactor)
+                    TopRowWidth = CInt(TopRowWidth * ScalingFactor * MagnifyFactor)
+                    ' Set the top vertical offset that will locate the image in the center of the strand
+                    BeadMidHeight = CInt(PicY - TopRowHeight / 2)
+                    ' draw the image
+                    TextGraphics.DrawImage(Image.FromFile(TempString), CurrHorizPos, BeadMidHeight, TopRowWidth, TopRowHeight)
+                    CurrHorizPos += TopRowWidth
+                Else
+                    WriteLog(StringPool.DecodeString(26430) + PrimaryImagePath + StringPool.DecodeString(25150))
+                    WriteLog(StringPool.DecodeString(26495) + TempString + _
+                        StringPool.DecodeString(22032))
+                End If
+            End If
+            ' The CurrHorizPos points to the next position to draw the next bead
+            ' from the left edge of the image
+            DrawnCount = 0
+            ' Draw the body beads before the strand
+            If BodyBeadCount > 0 Then
+                If File.Exists(SecondaryImagePath) Then
+                    BeadMidHeight = CInt(PicY - BodyBeadHeight / 2)
+                    For j = 1 To BodyBeadCount
+                        TextGraphics.DrawImage(Image.FromFile(SecondaryImagePath), CurrHorizPos, BeadMidHeight, BodyBeadWidth, BodyBeadHeight)
+                        CurrHorizPos = CurrHorizPos + BodyBeadWidth
+                    Next j
+                Else
+                    WriteLog(StringPool.DecodeString(26564) + SecondaryImagePath + StringPool.DecodeString(22032))
+                End If
+            End If
+            ' Draw each bead of the strand
+            ErrorFlag = 0
+            For k = 0 To NumBeads - 1
+                CurrCell = _imageOrder(k)
+                FileName = _imagePaths(CurrCell)
+                If File.Exists(FileName) AndAlso DrawnCount < NumBeads Then
+                    Try
+                        BeadBitmap = New Bitmap(FileName)
+                        BeadWidth = BeadBitmap.Width
+                        BeadSize = BeadBitmap.Height
+                        BeadMidHeight = CInt(PicY - BeadSize / 2 * ScalingFactor * MagnifyFactor)
+                        BeadWidth = CInt(BeadBitmap.Width * ScalingFactor * MagnifyFactor)
+                        BeadSizeTemp = BeadSize
+                        ' BeadWidth is passed in already scaled, so that scaled value becomes the
+                        ' default _currentWidth when the settings give no width. The returned
+                        ' vertical offset is still in source pixels.
+                        Spacing = LoadImageSettings(FileName, BeadWidth, BeadSizeTemp)
+                        BeadSize = CInt(BeadBitmap.Height * ScalingFactor * MagnifyFactor)
+                        BeadBitmap.Dispose()
+                        ' LoadImageSettings resets _extraSpacing for each bead, so scaling it in
+                        ' place here does not compound from one bead to the next.
+                        _extraSpacing = CInt(_extraSpacing * ScalingFactor * MagnifyFactor)
+                        ' BeadWidth was already scaled before LoadImageSettings ran, so
+                        ' _currentWidth only differs from it when the settings file supplied a
+                        ' width. That width is in source pixels and has to be scaled here.
+                        If _currentWidth <> BeadWidth Then
+                            _currentWidth = CInt(_currentWidth * ScalingFactor * MagnifyFactor)
+                        End If
+                        ' The offset from the settings moves the bead down from the centre line,
+                        ' or up when the offset is negative.
+                        BeadMidHeight = CInt(BeadMidHeight + Spacing * ScalingFactor * MagnifyFactor)
+                        CurrHorizPos = CurrHorizPos + _extraSpacing
+                        LeftBound = _extraSpacing * -1
+                        TextGraphics.DrawImage(Image.FromFile(FileName), CurrHorizPos, BeadMidHeight, BeadWidth, BeadSize)
+                        ' The advance here is _currentWidth minus the spacing already added above,
+                        ' so each bead moves the position by exactly _currentWidth and the spacing
+                        ' only shifts the image inside its slot. For example, width 20 and spacing
+                        ' 4 draw the bead at x+4, and the next bead starts at x+20.
+                        CurrHorizPos = CurrHorizPos + (_currentWidth + LeftBound)
+                        DrawnCount = DrawnCount + 1
+                    Catch
+                        WriteLog(StringPool.DecodeString(26663) + FileName + StringPool.DecodeString(26748))
+                        ErrorFlag = 1
+                        ' The first bead that fails stops the loop. The trailing body beads, the
+                        ' bottom image, the count and the picture box update are then skipped, so
+                        ' the box keeps its previous image.
+                        Exit For
+                    End Try
+                End If
+            Next k
+            If ErrorFlag = 0 Then
+                ' The count shows the beads actually drawn, not the beads requested.
+                CountLabel2.Text = CStr(DrawnCount)
+                ' Draw the body beads after the strand
+                If BodyBeadCount > 0 Then
+                    If File.Exists(SecondaryImagePath) Then
+                        BeadMidHeight = CInt(PicY - BodyBeadHeight / 2)
+                        For m = 1 To BodyBeadCount
+                            TextGraphics.DrawImage(Image.FromFile(SecondaryImagePath), CurrHorizPos, BeadMidHeight, BodyBeadWidth, BodyBeadHeight)
+                            CurrHorizPos = CurrHorizPos + BodyBeadWidth
+                        Next m
+                    Else
+                        WriteLog(StringPool.DecodeString(26771) + SecondaryImagePath + StringPool.DecodeString(22032))
+                    End If
+                End If
+                ' Draw the bottom image if it is used
+                If CenterImageCheckBox.Checked = True Then
+                    If File.Exists(BottomBead) Then
+                        BotRowHeight = CInt(BotRowHeight * ScalingFactor * MagnifyFactor)
+                        BotRowWidth = CInt(BotRowWidth * ScalingFactor * MagnifyFactor)
+                        BeadMidHeight = CInt(PicY - BotRowHeight / 2)
+                        TextGraphics.DrawImage(Image.FromFile(BottomBead), CurrHorizPos, BeadMidHeight, BotRowWidth, BotRowHeight)
+                    Else
+                        WriteLog(StringPool.DecodeString(26430) + PrimaryImagePath + StringPool.DecodeString(25150))
+                        WriteLog(StringPool.DecodeString(26870) + BottomBead + _
+                            StringPool.DecodeString(22032))
+                    End If
+                End If
+                TextGraphics.ResetTransform()
+
+                Select Case PictureCtrlIndex
+                    Case 0
+                        FirstPictureBox.Image = TextbrushBitmap
+                    Case 1
+                        EleventhPictureBox.Image = TextbrushBitmap
+                End Select
+            End If
+            TextGraphics.Dispose()
+        Else
+            WriteLog(StringPool.DecodeString(26941) + CStr(TotalRows))
+        End If
+    End Sub
+
+    Private Sub ClearSelection2()
+        ' Indexes 0 to 13 are cleared, so both arrays need at least 14 elements.
+        _groupNames(0) = ""
+        _groupNames(1) = ""
+        _groupNames(2) = ""
+        _groupNames(3) = ""
+        _groupNames(4) = ""
+        _groupNames(5) = ""
+        _groupNames(6) = ""
+        _groupNames(7) = ""
+        _groupNames(8) = ""
+        _groupNames(9) = ""
+        _groupNames(10) = ""
+        _groupNames(11) = ""
+        _groupNames(12) = ""
+        _groupNames(13) = ""
+        _groupCodes(0) = 0
+        _groupCodes(1) = 0
+        _groupCodes(2) = 0
+        _groupCodes(3) = 0
+        _groupCodes(4) = 0
+        _groupCodes(5) = 0
+        _groupCodes(6) = 0
+        _groupCodes(7) = 0
+        _groupCodes(8) = 0
+        _groupCodes(9) = 0
+        _groupCodes(10) = 0
+        _groupCodes(11) = 0
+        _groupCodes(12) = 0
+        _groupCodes(13) = 0
+    End Sub
+
+    Private Sub LoadFileList()
+        Dim Files() As FileInfo
+        Dim FileItem As FileInfo
+        Dim Folder As New DirectoryInfo(LogsFolder)
+        ' The label shows the folder even when listing it fails.
+        FolderLabel.Text = LogsFolder
+        Try
+            Files = Folder.GetFiles(StringPool.DecodeString(27030))
+            FileListBox.BeginUpdate()
+            FileListBox.Items.Clear()
+            For Each FileItem In Files
+                ' Only file names are listed, without the folder.
+                FileListBox.Items.Add(FileItem.Name)
+            Next
+            FileListBox.EndUpdate()
+        Catch
+            WriteLog(StringPool.DecodeString(27041) + LogsFolder + StringPool.DecodeString(22032))
+        End Try
+    End Sub
+
+    Private Sub SaveReport(ByVal sender As Object, ByVal e As EventArgs) Handles SaveButton.Click
+        Dim ReportPath As String
+        Dim ReportName As String
+        Dim NamePrefix As String = ""
+        Dim NameCount As Integer
+        Dim LastIndex As Integer
+        Dim InfoText As String
+        Dim CurrentTime As DateTime = DateTime.Now
+        Dim NamePart As String
+        Dim Message As String
+        Dim TimeStamp As String = CurrentTime.ToString(StringPool.DecodeString(27201))
+        Dim idx As Integer
+
+        ' Build the report name from the first three group names
+        NameCount = 0
+        ' The prefix takes the first 5 characters of up to three non-empty names among indexes 0
+        ' to 8, so it is at most 15 characters.
+        For idx = 0 To 8
+            If _groupNames(idx) <> "" AndAlso NameCount < 3 Then
+                NamePart = Path.GetFileName(_groupNames(idx))
+                NamePrefix += Strings.Left(NamePart, 5)
+                NameCount = NameCount + 1
+            End If
+        Next idx
+        LastIndex = BuildSaveData()
+        InfoText = InfoLabel4.Text
+        Dim Writer As StreamWriter
+        Dim LineIndex As Integer
+        ReportName = NamePrefix + StringPool.DecodeString(25780) + InfoText + StringPool.DecodeString(25780) + TimeStamp + StringPool.DecodeString(25904)
+        ReportPath = LogsFolder + StringPool.DecodeString(22479) + ReportName
+        If Directory.Exists(LogsFolder) Then
+            ' An existing report with the same name is overwritten.
+            Writer = New StreamWriter(ReportPath)
+            For LineIndex = 0 To LastIndex
+                Writer.WriteLine(_bead1Names(LineIndex))
+            Next LineIndex
+            Writer.Close()
+            Writer.Dispose()
+        Else
+            ' When the folder is missing, nothing is written and the message is both logged and
+            ' shown.
+            Message = StringPool.DecodeString(27224) + LogsFolder + StringPool.DecodeString(22032)
+            WriteLog(Message)
+            MessageBox.Show(Message, StringPool.DecodeString(27335))
+        End If
+    End Sub
+End Class
