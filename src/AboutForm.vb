@@ -16,17 +16,17 @@ Public NotInheritable Class AboutForm
         ' Set the title of the form.
         Dim applicationTitle As String
         ' An empty title falls back to the assembly file name without its extension.
-        If AppHost.AppHost.Info.Title <> "" Then
-            applicationTitle = AppHost.AppHost.Info.Title
+        If My.Application.Info.Title <> "" Then
+            applicationTitle = My.Application.Info.Title
         Else
-            applicationTitle = IO.Path.GetFileNameWithoutExtension(AppHost.AppHost.Info.AssemblyName)
+            applicationTitle = IO.Path.GetFileNameWithoutExtension(My.Application.Info.AssemblyName)
         End If
         Me.Text = String.Format("About {0}", applicationTitle)
         ' Initialize all of the text displayed on the About Box.
-        ProductNameLabel.Text = AppHost.AppHost.Info.ProductName
-        VersionLabel.Text = String.Format("Version {0}", AppHost.AppHost.Info.Version.ToString)
-        CopyrightLabel.Text = AppHost.AppHost.Info.Copyright
-        DescriptionTextBox.Text = AppHost.AppHost.Info.Description
+        ProductNameLabel.Text = My.Application.Info.ProductName
+        VersionLabel.Text = String.Format("Version {0}", My.Application.Info.Version.ToString)
+        CopyrightLabel.Text = My.Application.Info.Copyright
+        DescriptionTextBox.Text = My.Application.Info.Description
     End Sub
 
     Private Sub OkButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OkButton.Click

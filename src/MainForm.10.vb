@@ -76,11 +76,11 @@ Partial Public NotInheritable Class MainForm
 
     End Function
 
-    Private Sub OnOpenClick(ByVal sender As Object, ByVal e As EventArgs) Handles OpenMenuItem.Click
+    Private Sub OnOpenClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuEntrySecond.Click
         ChooseAndLoadFile()
     End Sub
 
-    Private Sub OnLoadButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles LoadButton.Click
+    Private Sub OnLoadButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles TwelfthButton.Click
         ChooseAndLoadFile()
     End Sub
 

@@ -187,10 +187,10 @@ Partial Public NotInheritable Class MainForm
             Next
         End If
     End Sub
-    Private Sub OnRenderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RenderButton.Click
+    Private Sub OnRenderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirteenthButton.Click
         RenderPreviews()
     End Sub
-    Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitButton.Click
+    Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuEntryFourth.Click
         ConfirmExit()
     End Sub
     Private Function FindImageIndex(ByVal fileName As String) As Integer
@@ -209,7 +209,7 @@ Partial Public NotInheritable Class MainForm
             Next
         End If
     End Function
-    Private Sub OnGenerateClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GenerateButton.Click
+    Private Sub OnGenerateClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SixteenthButton.Click
         SaveSnapshotCommand()
         Dim sourceIndex As Integer
         Dim nextIndex As Integer
@@ -400,13 +400,13 @@ Partial Public NotInheritable Class MainForm
         elapsedText = elapsedSpan.ToString("ddd\ hh\:mm")
         Return elapsedText
     End Function
-    Private Sub OnCloseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseButton.Click
+    Private Sub OnCloseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton.Click
         ConfirmExit()
     End Sub
     ''' <summary>
     ''' Runs only when PreviewTextBox.AcceptsTab changes.
     ''' </summary>
-    Private Sub OnViewResize(ByVal sender As Object, ByVal e As System.EventArgs) Handles PreviewTextBox.AcceptsTabChanged
+    Private Sub OnViewResize(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnswerTextBox1.AcceptsTabChanged
         ComposePreview(FirstPictureBox.Width, FirstPictureBox.Height, 0)
     End Sub
     Private Sub OnSelectClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NineteenthButton.Click
@@ -573,6 +573,14 @@ Partial Public NotInheritable Class MainForm
         'change colour of the selection button back to show selection is off
         NineteenthButton.BackColor = Color.LightSkyBlue
     End Sub
+
+    ''' <summary>
+    ''' Puts the select buttons and the slot tips in their start state.
+    ''' </summary>
+    Private Sub UpdateDisplay()
+        ClearSelection()
+        RefreshSlotLabels()
+    End Sub
     Private Sub SelectAllFilled()
         Dim rowIndex As Integer = CurrentRow
         SelectionMode = 1
@@ -594,7 +602,7 @@ Partial Public NotInheritable Class MainForm
             End If
         Next
     End Sub
-    Private Sub OnSelectAllClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectAllButton.Click
+    Private Sub OnSelectAllClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TwentySecondButton.Click
         SelectAllFilled()
     End Sub
 End Class

@@ -6,7 +6,7 @@ Partial Public Class MainForm
 
 #Region "Events to implement selection from listboxes, changes in combo box or listbox selction etc"
 
-    Private Sub OnBrowseClicked(ByVal sender As Object, ByVal e As EventArgs) Handles BrowseButton.Click
+    Private Sub OnBrowseClicked(ByVal sender As Object, ByVal e As EventArgs) Handles RefreshButton.Click
         Dim AllFileNames As New ArrayList
         FolderPicker.SelectedPath = BaseDirectory
         FolderPicker.Description = StringPool.DecodeString(28827)
@@ -48,7 +48,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnRefreshClicked(ByVal sender As Object, ByVal e As EventArgs) Handles RefreshButton.Click
+    Private Sub OnRefreshClicked(ByVal sender As Object, ByVal e As EventArgs) Handles SeventeenthButton.Click
         ConfirmExit()
     End Sub
 
@@ -134,7 +134,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnPathTextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles GoButton.Click
+    Private Sub OnPathTextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles UpButton.Click
         ' PreviousFolder takes the label text even when that path does not exist. Only the folder
         ' refresh is skipped.
         PreviousFolder = CountLabel.Text
@@ -170,7 +170,7 @@ Partial Public Class MainForm
 
 #Region "All Display Image Related Functions"
 
-    Private Sub OnReloadClicked(ByVal sender As Object, ByVal e As EventArgs) Handles ReloadButton.Click
+    Private Sub OnReloadClicked(ByVal sender As Object, ByVal e As EventArgs) Handles DownButton.Click
         PreviousFolder = CountLabel.Text
         ' The folder is recorded before reloading so that SaveSettings runs last and stores the
         ' folder that was just reloaded.
@@ -180,20 +180,20 @@ Partial Public Class MainForm
         SaveSettings()
     End Sub
 
-    Private Sub OnColorDialogClicked(ByVal sender As Object, ByVal e As EventArgs) Handles ColorButton.Click
-        My.Forms.ColorPickerForm.ColorLabel.ForeColor = Color.Black
-        Dim result As DialogResult = My.Forms.ColorPickerForm.ShowDialog()
+    Private Sub OnColorDialogClicked(ByVal sender As Object, ByVal e As EventArgs) Handles OpenFolderMenuItem.Click
+        My.Forms.RegistrationForm.RegStatusLabel.ForeColor = Color.Black
+        Dim result As DialogResult = My.Forms.RegistrationForm.ShowDialog()
     End Sub
 
-    Private Sub OnShowHelpClicked(ByVal sender As Object, ByVal e As EventArgs) Handles ShowHelpButton.Click
-        My.Forms.HelpForm.Show()
+    Private Sub OnShowHelpClicked(ByVal sender As Object, ByVal e As EventArgs) Handles SaveSettingsMenuItem.Click
+        My.Forms.AboutForm.Show()
     End Sub
 
-    Private Sub OnRefreshPanelClicked(ByVal sender As Object, ByVal e As EventArgs) Handles RefreshPanelButton.Click
+    Private Sub OnRefreshPanelClicked(ByVal sender As Object, ByVal e As EventArgs) Handles ExitMenuItem.Click
         SaveSettings()
     End Sub
 
-    Private Sub OnLayoutOneChecked(ByVal sender As Object, ByVal e As EventArgs) Handles LayoutOneButton.Click
+    Private Sub OnLayoutOneChecked(ByVal sender As Object, ByVal e As EventArgs) Handles RadioOption4.Click
         ' CurrentRow is set before LoadAllPictures and the slot labels are refreshed. The preview
         ' is redrawn only in auto-advance mode.
         CurrentRow = 1
@@ -205,7 +205,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnLayoutTwoChecked(ByVal sender As Object, ByVal e As EventArgs) Handles LayoutTwoButton.Click
+    Private Sub OnLayoutTwoChecked(ByVal sender As Object, ByVal e As EventArgs) Handles RadioOption3.Click
         CurrentRow = 2
         LoadAllPictures(2)
         RadioOption3.Checked = True
@@ -236,20 +236,20 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OnPreviewCleared(ByVal sender As Object, ByVal e As EventArgs) _
-        Handles PreviewPictureBox.MouseLeave
+        Handles NinthPictureBox.MouseLeave
         FileCountLabel.Text = ""
         StatusLabel.Text = ""
     End Sub
 
     Private Sub OnPreviewMouseMoved(ByVal sender As Object, ByVal e As MouseEventArgs) _
-        Handles PreviewPictureBox.MouseMove
+        Handles NinthPictureBox.MouseMove
         FileCountLabel.Text = CStr(e.X)
         StatusLabel.Text = CStr(e.Y)
     End Sub
 
 
     Private Sub OnPlaceTwoClicked(ByVal sender As Object, ByVal e As EventArgs) _
-        Handles PreviewPictureBox.Click
+        Handles NinthPictureBox.Click
         PlaceBeads(2, StringPool.DecodeString(7549))
     End Sub
 
@@ -337,7 +337,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub ResetLabelColors(sender As Object, e As EventArgs) Handles ResetColorsOption.CheckedChanged
+    Private Sub ResetLabelColors(sender As Object, e As EventArgs) Handles BottomUpRadio.CheckedChanged
         LabelDescription.ForeColor = SystemColors.ControlText
         LabelFooter.ForeColor = SystemColors.ControlText
         ButtonEight.ForeColor = SystemColors.ControlText
@@ -352,7 +352,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub UpdateLabelColors(sender As Object, e As EventArgs) Handles UpdateColorsOption.CheckedChanged
+    Private Sub UpdateLabelColors(sender As Object, e As EventArgs) Handles SortByDateRadioButton.CheckedChanged
         ' When GetSortOrder returns 2 or more, the colours and enabled state are left as they are.
         Dim div As Integer = GetSortOrder()
 
@@ -376,14 +376,14 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Each layout option redraws the preview only while auto-advance is checked.
     ''' </summary>
-    Private Sub OnGridOptionChanged(sender As Object, e As EventArgs) Handles GridOption.CheckedChanged
+    Private Sub OnGridOptionChanged(sender As Object, e As EventArgs) Handles AutoPlayCheckBox.CheckedChanged
         If AutoAdvanceCheckBox.Checked Then
             RefreshPreview()
         End If
 
     End Sub
 
-    Private Sub OnBorderOptionChanged(sender As Object, e As EventArgs) Handles BorderOption.CheckedChanged
+    Private Sub OnBorderOptionChanged(sender As Object, e As EventArgs) Handles CaptionCheckBox.CheckedChanged
         If AutoAdvanceCheckBox.Checked Then
             RefreshPreview()
         End If
@@ -398,55 +398,87 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnResetClicked(sender As Object, e As EventArgs) Handles ResetButton.Click
+    ''' <summary>
+    ''' The + and - buttons of the left half, the right half and pattern 2 add a bead to their
+    ''' counter or take one away. RefreshCounts then caps the counter at the filled slots.
+    ''' </summary>
+    Private Sub OnCounterClicked(sender As Object, e As EventArgs) Handles ButtonTen.Click, ButtonNine.Click, ButtonEight.Click, ButtonSeven.Click, ButtonFive.Click, ButtonSix.Click
+        Dim counter As Label = LabelCount
+        If sender Is ButtonEight Or sender Is ButtonSeven Then counter = LabelFooter
+        If sender Is ButtonFive Or sender Is ButtonSix Then counter = ColumnGapLabel
+        counter.Text = CStr(CInt(counter.Text) + If(sender Is ButtonTen Or sender Is ButtonEight Or sender Is ButtonFive, 1, -1))
+        RefreshCounts()
+        If AutoAdvanceCheckBox.Checked Then
+            RefreshPreview()
+        End If
+    End Sub
+
+    Private Sub OnResetClicked(sender As Object, e As EventArgs) Handles HelpMenuItem.Click
         ' The snapshot is saved before the pattern file is generated.
         SaveSnapshotCommand()
         GeneratePatternFile(1, 2)
     End Sub
 
-    Private Sub OnOffsetOptionChanged(sender As Object, e As EventArgs) Handles OffsetOption.CheckedChanged
+    ''' <summary>
+    ''' Copies slots 1 to DefaultBeadCount of one pattern row into another, then redraws.
+    ''' </summary>
+    Private Sub GeneratePatternFile(ByVal sourceRow As Integer, ByVal targetRow As Integer)
+        For slot As Integer = 1 To DefaultBeadCount
+            ImagePaths(targetRow, slot) = ImagePaths(sourceRow, slot)
+            ImageWidths(targetRow, slot) = ImageWidths(sourceRow, slot)
+            ImageHeights(targetRow, slot) = ImageHeights(sourceRow, slot)
+            _gridStates(targetRow, slot) = _gridStates(sourceRow, slot)
+        Next
+        If CurrentRow = targetRow Then
+            LoadAllPictures(targetRow)
+        End If
+        RefreshCounts()
+        RenderPreviews()
+    End Sub
+
+    Private Sub OnOffsetOptionChanged(sender As Object, e As EventArgs) Handles BackgroundWhiteRadio.CheckedChanged
         If AutoAdvanceCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnRadiusOptionChanged(sender As Object, e As EventArgs) Handles RadiusOption.CheckedChanged
+    Private Sub OnRadiusOptionChanged(sender As Object, e As EventArgs) Handles BackgroundBlackRadio.CheckedChanged
         If AutoAdvanceCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnCountOptionChanged(sender As Object, e As EventArgs) Handles CountOption.CheckedChanged
+    Private Sub OnCountOptionChanged(sender As Object, e As EventArgs) Handles BackgroundLightBlueRadio.CheckedChanged
         If AutoAdvanceCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnAngleOptionChanged(sender As Object, e As EventArgs) Handles AngleOption.CheckedChanged
+    Private Sub OnAngleOptionChanged(sender As Object, e As EventArgs) Handles BackgroundLightGreenRadio.CheckedChanged
         If AutoAdvanceCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnColorOptionChanged(sender As Object, e As EventArgs) Handles ColorOption.CheckedChanged
+    Private Sub OnColorOptionChanged(sender As Object, e As EventArgs) Handles ModeSmallRadio.CheckedChanged
         If AutoAdvanceCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnSizeOptionChanged(sender As Object, e As EventArgs) Handles SizeOption.CheckedChanged
+    Private Sub OnSizeOptionChanged(sender As Object, e As EventArgs) Handles ModeMediumRadio.CheckedChanged
         If AutoAdvanceCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnShapeOptionChanged(sender As Object, e As EventArgs) Handles ShapeOption.CheckedChanged
+    Private Sub OnShapeOptionChanged(sender As Object, e As EventArgs) Handles ModeLargeRadio.CheckedChanged
         If AutoAdvanceCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnStyleOptionChanged(sender As Object, e As EventArgs) Handles StyleOption.CheckedChanged
+    Private Sub OnStyleOptionChanged(sender As Object, e As EventArgs) Handles CenterImageCheckBox.CheckedChanged
         If AutoAdvanceCheckBox.Checked Then
             RefreshPreview()
         End If

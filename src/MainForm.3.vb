@@ -523,4 +523,10 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
+    Private Sub OnSlotPictureClick(ByVal sender As Object, ByVal e As EventArgs) Handles EighthPictureBox.Click, SeventhPictureBox.Click, SixthPictureBox.Click, FifthPictureBox.Click, FourthPictureBox.Click, ThirdPictureBox.Click, ImagePictureBox5.Click, ImagePictureBox4.Click, ImagePictureBox3.Click, PreviewImage.Click, StatusImage.Click, LogoImage.Click
+        ' The boxes are listed in slot order, so slot n is the box at index n - 1.
+        Dim slotBoxes() As PictureBox = {EighthPictureBox, SeventhPictureBox, SixthPictureBox, FifthPictureBox, FourthPictureBox, ThirdPictureBox, ImagePictureBox5, ImagePictureBox4, ImagePictureBox3, PreviewImage, StatusImage, LogoImage}
+        LoadSlotImage(Array.IndexOf(slotBoxes, sender) + 1, 0)
+    End Sub
+
 End Class

@@ -26,7 +26,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub SaveButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
+    Private Sub SaveButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuEntryThird.Click
         Dim saveResult As Integer = SaveListToFile()
     End Sub
 
@@ -66,7 +66,7 @@ Partial Public NotInheritable Class MainForm
         Return saved
     End Function
 
-    Private Sub OnOptionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnOptionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RecursiveCheckBox.CheckedChanged
         ReloadPreservingCheck()
     End Sub
 
@@ -83,7 +83,7 @@ Partial Public NotInheritable Class MainForm
         Return found
     End Function
 
-    Private Sub OnFilterToggled(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterButton.Click
+    Private Sub OnFilterToggled(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton7.Click
         ReloadPreservingCheck()
     End Sub
 
@@ -373,6 +373,13 @@ Partial Public NotInheritable Class MainForm
         _cursorY = 1
     End Sub
 
+    ''' <summary>
+    ''' Takes the snapshot of the pattern that is made before every slot change.
+    ''' </summary>
+    Private Sub SaveSnapshotCommand()
+        CopyListToBackup()
+    End Sub
+
     Private Sub RestoreFromBackup()
         Dim lastIndex As Integer = BuildSaveData()
         For index As Integer = 0 To lastIndex
@@ -473,11 +480,11 @@ Partial Public NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub OnSortChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SortTimer.Tick
+    Private Sub OnSortChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshTimer.Tick
         ReloadPreservingCheck()
     End Sub
 
-    Private Sub OnRandomizeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RandomizeButton.Click
+    Private Sub OnRandomizeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FifteenthButton.Click
         ConfirmExit()
     End Sub
 
@@ -485,7 +492,7 @@ Partial Public NotInheritable Class MainForm
     Private Sub OnImageSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ItemListBox.SelectedIndexChanged
         If ItemListBox.SelectedItems.Count > 0 Then
             Dim itemName As String = ItemListBox.SelectedItems(0)
-            Dim fullPath As String = PreviousFolder & "\" & itemName
+            Dim fullPath As String = PreviousFolder & IO.Path.DirectorySeparatorChar & itemName
             If IO.File.Exists(fullPath) = True Then
                 SecondPictureBox.Image = Nothing
                 SecondPictureBox.Image = System.Drawing.Image.FromFile(fullPath)
@@ -501,7 +508,7 @@ Partial Public NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub OnLevelOneClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LevelOneButton.Click
+    Private Sub OnLevelOneClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EleventhButton.Click
 
 
         Dim level As Integer = 1
@@ -515,7 +522,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnLevelTwoClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LevelTwoButton.Click
+    Private Sub OnLevelTwoClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TenthButton.Click
 
 
         Dim level As Integer = 2
@@ -527,7 +534,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnLevelThreeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LevelThreeButton.Click
+    Private Sub OnLevelThreeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NinthButton.Click
 
 
         Dim level As Integer = 3
@@ -539,7 +546,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnLevelFourClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LevelFourButton.Click
+    Private Sub OnLevelFourClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EighthButton.Click
 
 
         Dim level As Integer = 4
@@ -551,7 +558,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnLevelFiveClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LevelFiveButton.Click
+    Private Sub OnLevelFiveClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeventhButton.Click
 
 
         Dim level As Integer = 5
@@ -563,7 +570,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnLevelSixClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LevelSixButton.Click
+    Private Sub OnLevelSixClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SixthButton.Click
 
 
         Dim level As Integer = 6

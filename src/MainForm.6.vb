@@ -11,7 +11,7 @@ Partial Public NotInheritable Class MainForm
 
 #Region " Funções / Sub-rotinas (Versão 2) "
 
-    Private Sub OnSlot7Click(ByVal sender As Object, ByVal e As EventArgs) Handles Slot7Button.Click
+    Private Sub OnSlot7Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton15.Click
         ' The snapshot is taken before the slot changes, so it records the grid as it was before
         ' this click.
         SaveSnapshotCommand()
@@ -19,19 +19,19 @@ Partial Public NotInheritable Class MainForm
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnSlot8Click(ByVal sender As Object, ByVal e As EventArgs) Handles Slot8Button.Click
+    Private Sub OnSlot8Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton14.Click
         SaveSnapshotCommand()
         LoadSlot(8)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnSlot9Click(ByVal sender As Object, ByVal e As EventArgs) Handles Slot9Button.Click
+    Private Sub OnSlot9Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton11.Click
         SaveSnapshotCommand()
         LoadSlot(9)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnSlot10Click(ByVal sender As Object, ByVal e As EventArgs) Handles Slot10Button.Click
+    Private Sub OnSlot10Click(ByVal sender As Object, ByVal e As EventArgs) Handles ApplyButton.Click
         SaveSnapshotCommand()
         ' MaxMagnifyLevel is passed for its value 10. Changing that constant also moves this
         ' button to a different slot.
@@ -39,13 +39,13 @@ Partial Public NotInheritable Class MainForm
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnSlot11Click(ByVal sender As Object, ByVal e As EventArgs) Handles Slot11Button.Click
+    Private Sub OnSlot11Click(ByVal sender As Object, ByVal e As EventArgs) Handles MoveDownButton.Click
         SaveSnapshotCommand()
         LoadSlot(11)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnSlot12Click(ByVal sender As Object, ByVal e As EventArgs) Handles Slot12Button.Click
+    Private Sub OnSlot12Click(ByVal sender As Object, ByVal e As EventArgs) Handles RemoveButton.Click
         SaveSnapshotCommand()
         ' DefaultBeadCount is passed for its value 12, which is also the highest slot LoadSlot
         ' accepts.
@@ -92,86 +92,86 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnPage1Click(ByVal sender As Object, ByVal e As EventArgs) Handles Page1Button.Click
+    Private Sub OnPage1Click(ByVal sender As Object, ByVal e As EventArgs) Handles FourthButton.Click
         SaveSnapshotCommand()
         RemovePicture(1)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage2Click(ByVal sender As Object, ByVal e As EventArgs) Handles Page2Button.Click
+    Private Sub OnPage2Click(ByVal sender As Object, ByVal e As EventArgs) Handles ThirdButton.Click
         SaveSnapshotCommand()
         RemovePicture(2)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage3Click(ByVal sender As Object, ByVal e As EventArgs) Handles Page3Button.Click
+    Private Sub OnPage3Click(ByVal sender As Object, ByVal e As EventArgs) Handles SecondButton.Click
         SaveSnapshotCommand()
         RemovePicture(3)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage4Click(ByVal sender As Object, ByVal e As EventArgs) Handles Page4Button.Click
+    Private Sub OnPage4Click(ByVal sender As Object, ByVal e As EventArgs) Handles FirstButton.Click
         SaveSnapshotCommand()
         RemovePicture(4)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage5Click(ByVal sender As Object, ByVal e As EventArgs) Handles Page5Button.Click
+    Private Sub OnPage5Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton17.Click
         SaveSnapshotCommand()
         RemovePicture(5)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage6Click(ByVal sender As Object, ByVal e As EventArgs) Handles Page6Button.Click
+    Private Sub OnPage6Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton16.Click
         SaveSnapshotCommand()
         RemovePicture(6)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage7Click(ByVal sender As Object, ByVal e As EventArgs) Handles Page7Button.Click
+    Private Sub OnPage7Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton13.Click
         SaveSnapshotCommand()
         RemovePicture(7)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage8Click(ByVal sender As Object, ByVal e As EventArgs) Handles Page8Button.Click
+    Private Sub OnPage8Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton12.Click
         SaveSnapshotCommand()
         RemovePicture(8)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage9Click(ByVal sender As Object, ByVal e As EventArgs) Handles Page9Button.Click
+    Private Sub OnPage9Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton10.Click
         SaveSnapshotCommand()
         RemovePicture(9)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage10Click(ByVal sender As Object, ByVal e As EventArgs) Handles Page10Button.Click
+    Private Sub OnPage10Click(ByVal sender As Object, ByVal e As EventArgs) Handles BrowseButton.Click
         SaveSnapshotCommand()
         RemovePicture(MaxMagnifyLevel)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage11Click(ByVal sender As Object, ByVal e As EventArgs) Handles Page11Button.Click
+    Private Sub OnPage11Click(ByVal sender As Object, ByVal e As EventArgs) Handles MoveUpButton.Click
         SaveSnapshotCommand()
         RemovePicture(11)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage12Click(ByVal sender As Object, ByVal e As EventArgs) Handles Page12Button.Click
+    Private Sub OnPage12Click(ByVal sender As Object, ByVal e As EventArgs) Handles AddButton.Click
         SaveSnapshotCommand()
         RemovePicture(DefaultBeadCount)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnStartSlideshowClick(ByVal sender As Object, ByVal e As EventArgs) Handles StartSlideshowButton.Click
+    Private Sub OnStartSlideshowClick(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton6.Click
         ' Setting Enabled when it is already True has no further effect.
         RefreshTimer.Enabled = True
     End Sub
-    Private Sub OnStopSlideshowClick(ByVal sender As Object, ByVal e As EventArgs) Handles StopSlideshowButton.Click
+    Private Sub OnStopSlideshowClick(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton5.Click
         RefreshTimer.Enabled = False
     End Sub
-    Private Sub OnIncrementSizeClick(ByVal sender As Object, ByVal e As EventArgs) Handles IncrementSizeButton.Click
+    Private Sub OnIncrementSizeClick(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton4.Click
         ' An empty box, or a value below MaxMagnifyLevel, is reset to the pooled starting value
         ' before the step. For example, "20" becomes 25 and "3" restarts from the pooled value.
         ' Non-numeric text makes Convert.ToInt32 throw a FormatException.
@@ -192,7 +192,7 @@ Partial Public NotInheritable Class MainForm
         ComposePreview(EleventhPictureBox.Width, EleventhPictureBox.Height, 1)
 
     End Sub
-    Private Sub OnDecrementSizeClick(ByVal sender As Object, ByVal e As EventArgs) Handles DecrementSizeButton.Click
+    Private Sub OnDecrementSizeClick(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton3.Click
         ' Same reset rule as the increment button. The floor check happens before the step, so a
         ' value of 10 to 14 can drop below 10 here.
         If AnswerTextBox1.Text = "" Then
@@ -226,6 +226,15 @@ Partial Public NotInheritable Class MainForm
                     RefreshPreview()
                 End If
 
+            End If
+        End If
+    End Sub
+    Private Sub OnFieldListSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles FieldList.SelectedIndexChanged
+        If FieldList.SelectedItems.Count > 0 Then
+            SecondaryImagePath = SecondaryImagesFolder & StringPool.DecodeString(22479) & FieldList.SelectedItems(0)
+            If System.IO.File.Exists(SecondaryImagePath) Then
+                ShowPreviewImage(SecondaryImagePath)
+                If AutoAdvanceCheckBox.Checked Then RefreshPreview()
             End If
         End If
     End Sub
@@ -288,7 +297,7 @@ Partial Public NotInheritable Class MainForm
     ''' Runs on RenderButton clicks. The header collage is always drawn. The footer collage is drawn
     ''' only when InfoLabel4 differs from the pooled string.
     ''' </summary>
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles RenderButton.Click
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton9.Click
         RenderCollage(HeaderPictureBox.Width, HeaderPictureBox.Height, 0.0, 215, 0)
         If InfoLabel4.Text <> StringPool.DecodeString(12210) Then
             RenderCollage(FooterPictureBox.Width, FooterPictureBox.Height, 0.0, 215, 2)

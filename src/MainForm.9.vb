@@ -83,7 +83,7 @@ Partial Public NotInheritable Class MainForm
         Return Result
     End Function
 
-    Private Sub OnPreviewLoad(ByVal sender As Object, ByVal e As EventArgs) Handles PreviewButton.Click
+    Private Sub OnPreviewLoad(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton8.Click
         ' Each preview is composed from the size of its own box. Index 0 fills FirstPictureBox and
         ' index 1 fills EleventhPictureBox.
         ComposePreview(FirstPictureBox.Width, FirstPictureBox.Height, 0)
@@ -470,7 +470,7 @@ Partial Public NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub SaveReport(ByVal sender As Object, ByVal e As EventArgs) Handles SaveButton.Click
+    Private Sub SaveReport(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton2.Click
         Dim ReportPath As String
         Dim ReportName As String
         Dim NamePrefix As String = ""

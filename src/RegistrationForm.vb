@@ -8,7 +8,7 @@ Public NotInheritable Class RegistrationForm
         x = RegNameTextBox.Text
         y = EmailTextBox.Text
         z = RegNumTextBox.Text
-        regOk = LicenseService.ValidateRegistration(x, y, z)
+        regOk = MainForm.ValidateLicense(x, y, z)
         ' Only a result of exactly 1 counts as success; any other value is treated as a failed
         ' registration.
         If regOk = 1 Then
@@ -16,7 +16,7 @@ Public NotInheritable Class RegistrationForm
             RegStatusLabel.Text = StringPool.DecodeString(23696)
             ThankYouLabel.Text = StringPool.DecodeString(30083)
             ' The registration is saved only after a successful check.
-            LicenseService.SaveRegistration()
+            MainForm.SaveSettings()
         Else
             RegStatusLabel.Text = StringPool.DecodeString(30102)
             RegStatusLabel.ForeColor = System.Drawing.Color.Red
@@ -32,10 +32,10 @@ Public NotInheritable Class RegistrationForm
 
     Private Sub RegistrationForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'populate login form with existing cust data
-        RegNameTextBox.Text = LicenseService.GetRegName()
-        EmailTextBox.Text = LicenseService.GetEmail()
-        RegNumTextBox.Text = LicenseService.GetRegNum()
-        RegStatusLabel.Text = LicenseService.GetRegStatus()
+        RegNameTextBox.Text = MainForm.GetSourceFolder()
+        EmailTextBox.Text = MainForm.GetTargetFolder()
+        RegNumTextBox.Text = MainForm.GetOutputFolder()
+        RegStatusLabel.Text = MainForm.GetStoredPath()
     End Sub
 
     Private Sub WebSiteLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles WebSiteLink.LinkClicked
