@@ -96,6 +96,7 @@ Public Class DesignTests
     <Fact>
     Public Sub TheThisFolderOnlyBoxMakesANewDesignFromTheCurrentFolder()
         Using beads As New BeadWindow(New Size(30, 40), New Size(36, 30), New Size(24, 48))
+            beads.Window.AnswerTextBox2.Text = "3"
             beads.Window.RecursiveCheckBox.Checked = True
             Assert.Equal(4, beads.SlotColors().Count(Function(c) c <> Color.Empty))
         End Using

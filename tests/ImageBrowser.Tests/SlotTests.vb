@@ -117,10 +117,11 @@ Public Class SlotTests
             Dim w = beads.Window
             beads.Place(0, 1)
             beads.Place(1, 2)
-            w.HelpMenuItem.PerformClick()
-            Assert.Equal(Green, BeadWindow.ColorAt(w.NinthPictureBox.Image, 60, 32))
             w.RadioOption3.PerformClick()
+            w.HelpMenuItem.PerformClick()
             Assert.Equal({Red, Green}, beads.SlotColors().Take(2))
+            Assert.Equal(Green, BeadWindow.ColorAt(w.NinthPictureBox.Image, 60, 32))
+            Assert.Equal("2", w.InfoLabel4.Text)
         End Using
     End Sub
 
