@@ -68,6 +68,7 @@ Public Class SlotTests
             w.NineteenthButton.PerformClick()
             BeadWindow.Raise(w.EighthPictureBox, "OnClick", EventArgs.Empty)
             BeadWindow.Raise(w.SeventhPictureBox, "OnClick", EventArgs.Empty)
+            Assert.Equal("bead1.png", w.HintTooltip.GetToolTip(w.SecondPictureBox))
             Assert.Equal(SystemColors.Highlight, w.TenthButton.BackColor)
             w.TwentiethButton.PerformClick()
             Assert.Equal({Color.Empty, Red, Green, Blue}, beads.SlotColors().Take(4))
