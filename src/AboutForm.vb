@@ -38,6 +38,7 @@ Public NotInheritable Class AboutForm
         ' The label's own text is passed to the shell as the target, so changing the displayed
         ' text changes what opens.
         Dim proc As Process = Process.Start(WebsiteLinkLabel.Text)
+        If proc IsNot Nothing Then proc.Dispose()
     End Sub
 
 #End Region

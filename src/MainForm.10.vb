@@ -259,6 +259,7 @@ Partial Public NotInheritable Class MainForm
         If System.IO.File.Exists(filepath) Then
             SecondaryImagePath = filepath
             ' Image.FromFile keeps the file locked until the image is disposed.
+            If FooterImage.Image IsNot Nothing Then FooterImage.Image.Dispose()
             FooterImage.Image = Image.FromFile(SecondaryImagePath)
             HintTooltip.SetToolTip(FooterImage, System.IO.Path.GetFileName(SecondaryImagePath))
         End If
@@ -281,8 +282,8 @@ Partial Public NotInheritable Class MainForm
         ' 5 gives 5.
         Select Case Int32.TryParse(_bead1Names(k - 25), m)
             Case True
-                ' Convert throws if AnswerTextBox3 holds non-numeric text.
-                If Convert.ToInt32(_bead1Names(k - 25)) >= Convert.ToInt32(AnswerTextBox3.Text) Then
+                ' Non-numeric text in AnswerTextBox3 counts as 0.
+                If Convert.ToInt32(_bead1Names(k - 25)) >= Val(AnswerTextBox3.Text) Then
                     AnswerTextBox2.Text = _bead1Names(k - 25)
                 Else
                     'y can't be < x else y = x

@@ -154,7 +154,9 @@ Partial Public NotInheritable Class MainForm
                                     widthAdjust = _extraSpacing * -1
                                     'used so can get index by clicking on image on screen ...0 -1 = not there...
                                     _gridLimits(rowIndex, slot) = xPos
-                                    previewGraphics.DrawImage(Image.FromFile(imagePath), xPos, yPos, drawWidth, drawHeight)
+                                    Using partImage As Image = Image.FromFile(imagePath)
+                                        previewGraphics.DrawImage(partImage, xPos, yPos, drawWidth, drawHeight)
+                                    End Using
                                     xPos = xPos + (_currentWidth + widthAdjust)
                                     drawnCount = drawnCount + 1
                                 End If
@@ -169,6 +171,7 @@ Partial Public NotInheritable Class MainForm
                             NinthPictureBox.Image = previewBitmap
                         End If
                         previewGraphics.Dispose()
+                        thickPen.Dispose()
                     End If
                 Else
                     ' A row with no parts gets only the dotted frame, with no background fill.
@@ -186,6 +189,7 @@ Partial Public NotInheritable Class MainForm
                 End If
             Next
         End If
+        framePen.Dispose()
     End Sub
     Private Sub OnRenderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirteenthButton.Click
         RenderPreviews()
@@ -350,13 +354,17 @@ Partial Public NotInheritable Class MainForm
             If imageWidth > 71 Then
                 scale = 71 / imageWidth
             End If
-            thumbGraphics.DrawImage(Image.FromFile(imagePath), 0, 0, imageWidth * scale, imageHeight * scale)
+            Using sourceImage As Image = Image.FromFile(imagePath)
+                thumbGraphics.DrawImage(sourceImage, 0, 0, imageWidth * scale, imageHeight * scale)
+            End Using
             UpdateSizeFields()
             UpdateImageTooltip()
             If AutoAdvanceCheckBox.Checked = True Then
                 RenderCollage(HeaderPictureBox.Width, HeaderPictureBox.Height, 0.0F, 215, 0)
             End If
         End If
+        thumbGraphics.Dispose()
+        thumbBitmap.Dispose()
     End Sub
     Private Sub ConfirmExit()
         'cancel then do nothing

@@ -112,6 +112,7 @@ Partial Public Class MainForm
             ImageFileNameAndDirectory = CountLabel.Text & StringPool.DecodeString(22479) & selectedItem
 
             If (File.Exists(ImageFileNameAndDirectory)) Then
+                If ThumbnailImage.Image IsNot Nothing Then ThumbnailImage.Image.Dispose()
                 ThumbnailImage.Image = Nothing
                 ThumbnailImage.Image = Image.FromFile(ImageFileNameAndDirectory)
             End If
@@ -298,6 +299,7 @@ Partial Public Class MainForm
                         If valueofindex >= 0 And valueofindex <= MaxImageCount Then
                             Dim pathtofilename As String = _imagePaths(valueofindex)
                             If (File.Exists(pathtofilename)) Then
+                                If SecondPictureBox.Image IsNot Nothing Then SecondPictureBox.Image.Dispose()
                                 SecondPictureBox.Image = Nothing
                                 SecondPictureBox.Image = Image.FromFile(pathtofilename)
                                 HintTooltip.SetToolTip(SecondPictureBox, System.IO.Path.GetFileName(pathtofilename))

@@ -124,7 +124,7 @@ Partial Public NotInheritable Class MainForm
                 Dim files As IO.FileInfo()
                 Dim imageFile As IO.FileInfo
                 Dim picture As Image
-                Dim fileCount As Integer
+                Dim fileCount As Integer = 0
 
                 folderInfo = New IO.DirectoryInfo(folder)
 
@@ -143,6 +143,7 @@ Partial Public NotInheritable Class MainForm
                             picture = Image.FromFile(_imagePaths(index))
                             _imageWidths(index) = picture.Width
                             _imageHeights(index) = picture.Height
+                            picture.Dispose()
                             index = index + 1
                             fileCount = fileCount + 1
                         End If
@@ -161,6 +162,7 @@ Partial Public NotInheritable Class MainForm
 
             Next
 
+            _beadCounts(folderCounter) = startIndex
 
             If SavedPreviousFolder = "" Then
                 PreviousFolder = DisplayFolders(0)
@@ -179,8 +181,6 @@ Partial Public NotInheritable Class MainForm
                     _previewCounter = _beadCounts(1)
                 End If
             End If
-
-            _beadCounts(folderCounter) = startIndex
 
             Call SelectFolder(PreviousFolder)
 

@@ -483,7 +483,9 @@ Partial Public NotInheritable Class MainForm
         imagePath = GetImagePath(slot)
         If imagePath <> "" Then
             If System.IO.File.Exists(imagePath) = True Then
+                Dim previous As Image = SecondPictureBox.Image
                 SecondPictureBox.Image = Image.FromFile(imagePath)
+                If previous IsNot Nothing Then previous.Dispose()
                 ' Row 0, column 0 always holds the last displayed image and its size,
                 ' overwriting whatever that slot held.
                 ImagePaths(0, 0) = imagePath

@@ -134,7 +134,9 @@ Partial Class MainForm
 
                     ' Image.FromFile keeps the file open while the Image is alive, so the file
                     ' cannot be replaced while it is shown.
+                    Dim previous As Image = SecondPictureBox.Image
                     SecondPictureBox.Image = Image.FromFile(imagePath)
+                    If previous IsNot Nothing Then previous.Dispose()
                     
                     'store image path
                     ImagePaths(0, 0) = imagePath
@@ -183,6 +185,7 @@ Partial Class MainForm
             Select Case slotIndex
                 Case Is = 1
                         'BLOCK1
+                        If EighthPictureBox.Image IsNot Nothing Then EighthPictureBox.Image.Dispose()
                         EighthPictureBox.Image = Nothing
                         ' Clearing first means a file that fails to load leaves the box empty
                         ' rather than showing the previous picture.
@@ -190,56 +193,67 @@ Partial Class MainForm
                         
                 Case Is = 2
                         'BLOCK2
+                        If SeventhPictureBox.Image IsNot Nothing Then SeventhPictureBox.Image.Dispose()
                         SeventhPictureBox.Image = Nothing
                         SeventhPictureBox.Image = Image.FromFile(imagePath)
                         
                 Case Is = 3
                         'BLOCK3
+                        If SixthPictureBox.Image IsNot Nothing Then SixthPictureBox.Image.Dispose()
                         SixthPictureBox.Image = Nothing
                         SixthPictureBox.Image = Image.FromFile(imagePath)
                         
                 Case Is = 4
                         'BLOCK4
+                        If FifthPictureBox.Image IsNot Nothing Then FifthPictureBox.Image.Dispose()
                         FifthPictureBox.Image = Nothing
                         FifthPictureBox.Image = Image.FromFile(imagePath)
                         
                 Case Is = 5
                         'BLOCK5
+                        If FourthPictureBox.Image IsNot Nothing Then FourthPictureBox.Image.Dispose()
                         FourthPictureBox.Image = Nothing
                         FourthPictureBox.Image = Image.FromFile(imagePath)
                         
                 Case Is = 6
                         'BLOCK6
+                        If ThirdPictureBox.Image IsNot Nothing Then ThirdPictureBox.Image.Dispose()
                         ThirdPictureBox.Image = Nothing
                         ThirdPictureBox.Image = Image.FromFile(imagePath)
                         
                 Case Is = 7
                         'BLOCK7
+                        If ImagePictureBox5.Image IsNot Nothing Then ImagePictureBox5.Image.Dispose()
                         ImagePictureBox5.Image = Nothing
                         ImagePictureBox5.Image = Image.FromFile(imagePath)
                         
                 Case Is = 8
                         'BLOCK8
+                        If ImagePictureBox4.Image IsNot Nothing Then ImagePictureBox4.Image.Dispose()
                         ImagePictureBox4.Image = Nothing
                         ImagePictureBox4.Image = Image.FromFile(imagePath)
                         
                 Case Is = 9
                         'BLOCK9
+                        If ImagePictureBox3.Image IsNot Nothing Then ImagePictureBox3.Image.Dispose()
                         ImagePictureBox3.Image = Nothing
                         ImagePictureBox3.Image = Image.FromFile(imagePath)
                         
                 Case Is = 10
                         'BLOCK10
+                        If PreviewImage.Image IsNot Nothing Then PreviewImage.Image.Dispose()
                         PreviewImage.Image = Nothing
                         PreviewImage.Image = Image.FromFile(imagePath)
                         
                 Case Is = 11
                         'BLOCK11
+                        If StatusImage.Image IsNot Nothing Then StatusImage.Image.Dispose()
                         StatusImage.Image = Nothing
                         StatusImage.Image = Image.FromFile(imagePath)
                         
                 Case Is = 12
                         'BLOCK12
+                        If LogoImage.Image IsNot Nothing Then LogoImage.Image.Dispose()
                         LogoImage.Image = Nothing
                         LogoImage.Image = Image.FromFile(imagePath)
                 End Select

@@ -173,12 +173,13 @@ Partial Public NotInheritable Class MainForm
     End Sub
     Private Sub OnIncrementSizeClick(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton4.Click
         ' An empty box, or a value below MaxMagnifyLevel, is reset to the pooled starting value
-        ' before the step. For example, "20" becomes 25 and "3" restarts from the pooled value.
-        ' Non-numeric text makes Convert.ToInt32 throw a FormatException.
+        ' before the step. For example, "20" becomes 25, and "3" or non-numeric text restarts from
+        ' the pooled value.
         If AnswerTextBox1.Text = "" Then
             AnswerTextBox1.Text = StringPool.DecodeString(24291)
         Else
-            Dim size As Integer = Convert.ToInt32(AnswerTextBox1.Text)
+            Dim size As Integer
+            Integer.TryParse(AnswerTextBox1.Text, size)
             If size < MaxMagnifyLevel Then
                 AnswerTextBox1.Text = StringPool.DecodeString(24291)
             End If
@@ -198,7 +199,8 @@ Partial Public NotInheritable Class MainForm
         If AnswerTextBox1.Text = "" Then
             AnswerTextBox1.Text = StringPool.DecodeString(24291)
         Else
-            Dim size As Integer = Convert.ToInt32(AnswerTextBox1.Text)
+            Dim size As Integer
+            Integer.TryParse(AnswerTextBox1.Text, size)
             If size < MaxMagnifyLevel Then
                 AnswerTextBox1.Text = StringPool.DecodeString(24291)
             End If

@@ -180,7 +180,7 @@ Partial Public NotInheritable Class MainForm
                         If position < limit Then
                             If position > skipCount Then
                                 beadIndex = beadIndexes(index)
-                                firstHalf(outIndex) = beadIndexes(index)
+                                If outIndex < firstHalf.Length Then firstHalf(outIndex) = beadIndexes(index)
                                 firstCount = firstCount + 1
                                 outIndex = outIndex + 1
                             End If
@@ -190,8 +190,9 @@ Partial Public NotInheritable Class MainForm
                 Next
                 result = firstCount
 
-                ' The length is checked only after the run has been built. If it is too long,
-                ' the run is logged and discarded.
+                ' The length is checked only after the run has been built, and positions past
+                ' the work array are only counted. If it is too long, the run is logged and
+                ' discarded.
                 If result < _capacity Then
                     Select Case True
                         Case ManualModeRadio.Checked
@@ -206,10 +207,9 @@ Partial Public NotInheritable Class MainForm
                                 rowsPerBand = Convert.ToInt32(totalRows / bandCount)
                                 rowsPerScore = Convert.ToInt32(totalRows / pageScore)
                                 scoreValue = pageScore
-                                ' The value is rounded to a whole number. For example, a
-                                ' pageScore of 300 gives about 0.998, which becomes 1. Scores
-                                ' below about 150 give 0, and fitCount then stays 0.
-                                unitSize = Convert.ToInt32(scoreValue / 11.833333333333334 / 25.4)
+                                ' The width of pattern 2 in inches: a pageScore of 300 gives
+                                ' about 0.998.
+                                unitSize = CSng(scoreValue / 11.833333333333334 / 25.4)
                                 ' An empty text gets a default value and values above 36 are
                                 ' replaced. Any text that is not a number makes
                                 ' Convert.ToSingle throw.
@@ -434,6 +434,10 @@ Partial Public NotInheritable Class MainForm
                 result = 0
             End If
         Else
+            If ManualModeRadio.Checked Then
+                CurrentRow = savedRow
+                RefreshCounts()
+            End If
             InfoLabel4.Text = DecodeString(12210) 'if a personal color is not available - no need to message the user about every pattern.
         End If
 

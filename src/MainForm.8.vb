@@ -261,11 +261,12 @@ Partial Public NotInheritable Class MainForm
 
             ' Dotted lines every 20 pixels, starting at 20, so none is drawn on the top or left
             ' edge. Parts beyond the bitmap are clipped.
-            For gridPosition = GridSpacing To canvasWidth Step GridSpacing
+            For gridPosition = GridSpacing To Math.Max(canvasWidth, canvasHeight) Step GridSpacing
                 'draw grid lines to assist in the alignment and placement
                 canvasGraphics.DrawLine(gridPen, 0, gridPosition, canvasWidth, gridPosition)
-                canvasGraphics.DrawLine(gridPen, gridPosition, 0, gridPosition, canvasWidth)
+                canvasGraphics.DrawLine(gridPen, gridPosition, 0, gridPosition, canvasHeight)
             Next gridPosition
+            gridPen.Dispose()
         End If
 
         'Calculate the wheel image offset around the wheel
@@ -282,6 +283,7 @@ Partial Public NotInheritable Class MainForm
         'position the place holding image
         If holderCount > 0 Then
             If File.Exists(SecondaryImagePath) Then
+                holderImage = New Bitmap(SecondaryImagePath)
                 For holderIndex = 1 To holderCount
                     'for each place holder
                     halfImageAngle = CSng(holderWidth / 2.0 / beadCount * 360.0)
@@ -295,12 +297,13 @@ Partial Public NotInheritable Class MainForm
                     ' decreasing angle. Taking off half its own arc tilts it onto the chord
                     ' between its two ends.
                     canvasGraphics.RotateTransform(CSng(currentAngle - (90.0 + halfImageAngle)))
-                    canvasGraphics.DrawImage(Image.FromFile(SecondaryImagePath), 0.0F, 0.0F, Convert.ToSingle(holderWidth * drawScale), Convert.ToSingle(holderHeight * drawScale))
+                    canvasGraphics.DrawImage(holderImage, 0.0F, 0.0F, Convert.ToSingle(holderWidth * drawScale), Convert.ToSingle(holderHeight * drawScale))
                     canvasGraphics.ResetTransform()
                     ' Advances by one full holder arc so the next item starts where this one ends.
                     currentAngle = currentAngle - (halfHolderAngle * 2.0F)
 
                 Next holderIndex
+                holderImage.Dispose()
             Else
                 WriteLog("Place holder image file " & SecondaryImagePath & " not Found")
             End If
@@ -379,7 +382,9 @@ Partial Public NotInheritable Class MainForm
                     'rotating by anticlockwise increases image angle
                     canvasGraphics.RotateTransform(CSng(Convert.ToSingle(currentAngle) - (90.0 + Convert.ToSingle(halfImageAngle))))
                     'Draw the sector into the graphics at the correct rotation angle
-                    canvasGraphics.DrawImage(Image.FromFile(imagePath), 0.0F, 0.0F, Convert.ToSingle(imageWidth * drawScale), Convert.ToSingle(imageHeight * drawScale))
+                    ringImage = New Bitmap(imagePath)
+                    canvasGraphics.DrawImage(ringImage, 0.0F, 0.0F, Convert.ToSingle(imageWidth * drawScale), Convert.ToSingle(imageHeight * drawScale))
+                    ringImage.Dispose()
                     canvasGraphics.ResetTransform()
 
                     'Increment the counter accumulator for recording the total image count for bead ring
@@ -407,6 +412,7 @@ Partial Public NotInheritable Class MainForm
         'position place holding image
         If holderCount > 0 Then
             If File.Exists(SecondaryImagePath) Then
+                holderImage = New Bitmap(SecondaryImagePath)
                 ' The trailing holders continue from where the last ring ended, matching the
                 ' holderCount * 2 in beadCount.
                 For trailingHolderIndex = 1 To holderCount
@@ -417,11 +423,12 @@ Partial Public NotInheritable Class MainForm
 
                     canvasGraphics.TranslateTransform(posX * drawScale, posY * drawScale)
                     canvasGraphics.RotateTransform(CSng(Convert.ToSingle(currentAngle) - (90.0 + Convert.ToSingle(halfImageAngle))))
-                    canvasGraphics.DrawImage(Image.FromFile(SecondaryImagePath), 0.0F, 0.0F, Convert.ToSingle(holderWidth * drawScale), Convert.ToSingle(holderHeight * drawScale))
+                    canvasGraphics.DrawImage(holderImage, 0.0F, 0.0F, Convert.ToSingle(holderWidth * drawScale), Convert.ToSingle(holderHeight * drawScale))
                     canvasGraphics.ResetTransform()
                     currentAngle = CSng(currentAngle - holderWidth / beadCount * 360)
 
                 Next trailingHolderIndex
+                holderImage.Dispose()
             Else
                 WriteLog("Place holder image file " & SecondaryImagePath & " not Found")
             End If
@@ -435,7 +442,9 @@ Partial Public NotInheritable Class MainForm
                 ' nudged 2 pixels down, in the arc left free by the start angle.
                 posX = CSng((centreX - primaryWidth / 2.0) * drawScale)
                 posY = CSng((centreY - halfRadius - primaryHeight / 2.0) * drawScale + 2.0)
-                canvasGraphics.DrawImage(Image.FromFile(PrimaryImagePath), posX, posY, Convert.ToSingle(primaryWidth * drawScale), Convert.ToSingle(primaryHeight * drawScale))
+                primaryImage = New Bitmap(PrimaryImagePath)
+                canvasGraphics.DrawImage(primaryImage, posX, posY, Convert.ToSingle(primaryWidth * drawScale), Convert.ToSingle(primaryHeight * drawScale))
+                primaryImage.Dispose()
                 canvasGraphics.ResetTransform()
             Else
                 WriteLog("Minder image file " & PrimaryImagePath & Chr(13) & "not Found")
@@ -480,6 +489,7 @@ Partial Public NotInheritable Class MainForm
             textHeight = textSize.Height
             ' The height estimate is lines × line height × 1.2, e.g. 12 × 15 = 216 pixels.
             textBlockHeight = CSng(_activeBeadIndex * textHeight * 1.2)
+            captionFont.Dispose()
 
             If textWidth > captionWidth Or textBlockHeight > captionHeight Then
                 _fontSize = fontStep - 1
@@ -499,23 +509,28 @@ Partial Public NotInheritable Class MainForm
             Else
                 canvasGraphics.DrawString(_captionText, captionFont, Brushes.Black, captionRect)
             End If
+            captionFont.Dispose()
 
         End If
         ' Any other target leaves the bitmap unshown.
         Select Case targetPicture
             'print Universal pattern
             Case 0
+                If HeaderPictureBox.Image IsNot Nothing Then HeaderPictureBox.Image.Dispose()
                 HeaderPictureBox.Image = Nothing
                 HeaderPictureBox.Image = canvas
             Case 1
+                If ImagePreview.Image IsNot Nothing Then ImagePreview.Image.Dispose()
                 ImagePreview.Image = Nothing
                 ImagePreview.Image = canvas
             Case 2
+                If FooterPictureBox.Image IsNot Nothing Then FooterPictureBox.Image.Dispose()
                 FooterPictureBox.Image = Nothing
                 FooterPictureBox.Image = canvas
         End Select
-        ' Only the Graphics is disposed. The bitmap stays alive as the picture box's image.
+        ' The bitmap stays alive as the picture box's image.
         canvasGraphics.Dispose()
+        outlinePen.Dispose()
     End Sub
 
     'Universal pattern name allocation

@@ -134,9 +134,9 @@ Partial Public NotInheritable Class MainForm
         If AnswerTextBox1.Text = "" Then
             AnswerTextBox1.Text = StringPool.DecodeString(24291)
         Else
-            MagnifyPercent = System.Convert.ToInt32(AnswerTextBox1.Text)
-            ' Any percentage below MaxMagnifyLevel is replaced by the default text before it is
-            ' used.
+            Integer.TryParse(AnswerTextBox1.Text, MagnifyPercent)
+            ' Any percentage below MaxMagnifyLevel, or text that is not a number, is replaced by
+            ' the default text before it is used.
             If MagnifyPercent < MaxMagnifyLevel Then
                 AnswerTextBox1.Text = StringPool.DecodeString(24291)
             End If
@@ -302,7 +302,9 @@ Partial Public NotInheritable Class MainForm
                     ' Set the top vertical offset that will locate the image in the center of the strand
                     BeadMidHeight = CInt(PicY - TopRowHeight / 2)
                     ' draw the image
-                    TextGraphics.DrawImage(Image.FromFile(TempString), CurrHorizPos, BeadMidHeight, TopRowWidth, TopRowHeight)
+                    Using TopImage As Image = Image.FromFile(TempString)
+                        TextGraphics.DrawImage(TopImage, CurrHorizPos, BeadMidHeight, TopRowWidth, TopRowHeight)
+                    End Using
                     CurrHorizPos += TopRowWidth
                 Else
                     WriteLog(StringPool.DecodeString(26430) + PrimaryImagePath + StringPool.DecodeString(25150))
@@ -317,10 +319,12 @@ Partial Public NotInheritable Class MainForm
             If BodyBeadCount > 0 Then
                 If File.Exists(SecondaryImagePath) Then
                     BeadMidHeight = CInt(PicY - BodyBeadHeight / 2)
-                    For j = 1 To BodyBeadCount
-                        TextGraphics.DrawImage(Image.FromFile(SecondaryImagePath), CurrHorizPos, BeadMidHeight, BodyBeadWidth, BodyBeadHeight)
-                        CurrHorizPos = CurrHorizPos + BodyBeadWidth
-                    Next j
+                    Using BodyImage As Image = Image.FromFile(SecondaryImagePath)
+                        For j = 1 To BodyBeadCount
+                            TextGraphics.DrawImage(BodyImage, CurrHorizPos, BeadMidHeight, BodyBeadWidth, BodyBeadHeight)
+                            CurrHorizPos = CurrHorizPos + BodyBeadWidth
+                        Next j
+                    End Using
                 Else
                     WriteLog(StringPool.DecodeString(26564) + SecondaryImagePath + StringPool.DecodeString(22032))
                 End If
@@ -329,7 +333,8 @@ Partial Public NotInheritable Class MainForm
             ErrorFlag = 0
             For k = 0 To NumBeads - 1
                 CurrCell = _imageOrder(k)
-                FileName = _imagePaths(CurrCell)
+                FileName = ""
+                If CurrCell >= 0 Then FileName = _imagePaths(CurrCell)
                 If File.Exists(FileName) AndAlso DrawnCount < NumBeads Then
                     Try
                         BeadBitmap = New Bitmap(FileName)
@@ -358,7 +363,9 @@ Partial Public NotInheritable Class MainForm
                         BeadMidHeight = CInt(BeadMidHeight + Spacing * ScalingFactor * MagnifyFactor)
                         CurrHorizPos = CurrHorizPos + _extraSpacing
                         LeftBound = _extraSpacing * -1
-                        TextGraphics.DrawImage(Image.FromFile(FileName), CurrHorizPos, BeadMidHeight, BeadWidth, BeadSize)
+                        Using BeadImage As Image = Image.FromFile(FileName)
+                            TextGraphics.DrawImage(BeadImage, CurrHorizPos, BeadMidHeight, BeadWidth, BeadSize)
+                        End Using
                         ' The advance here is _currentWidth minus the spacing already added above,
                         ' so each bead moves the position by exactly _currentWidth and the spacing
                         ' only shifts the image inside its slot. For example, width 20 and spacing
@@ -382,10 +389,12 @@ Partial Public NotInheritable Class MainForm
                 If BodyBeadCount > 0 Then
                     If File.Exists(SecondaryImagePath) Then
                         BeadMidHeight = CInt(PicY - BodyBeadHeight / 2)
-                        For m = 1 To BodyBeadCount
-                            TextGraphics.DrawImage(Image.FromFile(SecondaryImagePath), CurrHorizPos, BeadMidHeight, BodyBeadWidth, BodyBeadHeight)
-                            CurrHorizPos = CurrHorizPos + BodyBeadWidth
-                        Next m
+                        Using BodyImage As Image = Image.FromFile(SecondaryImagePath)
+                            For m = 1 To BodyBeadCount
+                                TextGraphics.DrawImage(BodyImage, CurrHorizPos, BeadMidHeight, BodyBeadWidth, BodyBeadHeight)
+                                CurrHorizPos = CurrHorizPos + BodyBeadWidth
+                            Next m
+                        End Using
                     Else
                         WriteLog(StringPool.DecodeString(26771) + SecondaryImagePath + StringPool.DecodeString(22032))
                     End If
@@ -396,7 +405,9 @@ Partial Public NotInheritable Class MainForm
                         BotRowHeight = CInt(BotRowHeight * ScalingFactor * MagnifyFactor)
                         BotRowWidth = CInt(BotRowWidth * ScalingFactor * MagnifyFactor)
                         BeadMidHeight = CInt(PicY - BotRowHeight / 2)
-                        TextGraphics.DrawImage(Image.FromFile(BottomBead), CurrHorizPos, BeadMidHeight, BotRowWidth, BotRowHeight)
+                        Using BottomImage As Image = Image.FromFile(BottomBead)
+                            TextGraphics.DrawImage(BottomImage, CurrHorizPos, BeadMidHeight, BotRowWidth, BotRowHeight)
+                        End Using
                     Else
                         WriteLog(StringPool.DecodeString(26430) + PrimaryImagePath + StringPool.DecodeString(25150))
                         WriteLog(StringPool.DecodeString(26870) + BottomBead + _
@@ -407,10 +418,14 @@ Partial Public NotInheritable Class MainForm
 
                 Select Case PictureCtrlIndex
                     Case 0
+                        If FirstPictureBox.Image IsNot Nothing Then FirstPictureBox.Image.Dispose()
                         FirstPictureBox.Image = TextbrushBitmap
                     Case 1
+                        If EleventhPictureBox.Image IsNot Nothing Then EleventhPictureBox.Image.Dispose()
                         EleventhPictureBox.Image = TextbrushBitmap
                 End Select
+            Else
+                TextbrushBitmap.Dispose()
             End If
             TextGraphics.Dispose()
         Else

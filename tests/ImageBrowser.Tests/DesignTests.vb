@@ -156,4 +156,59 @@ Public Class DesignTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ManualModeDrawsPattern1ThenAsManyPattern2AsTheLengthHoldsThenPattern1Again()
+        Using beads As New BeadWindow(New Size(30, 40), New Size(36, 30))
+            Dim w = beads.Window
+            beads.Place(0, 1)
+            w.RadioOption3.PerformClick()
+            beads.Place(1, 1)
+            w.ManualModeRadio.Checked = True
+            w.ActionButton8.PerformClick()
+            ' 47 of pattern 1, then 39 of pattern 2 (18 inches hold 150 of its 36 pixels), then 47.
+            Assert.Equal("133", w.CountLabel2.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ManualModeWithAnEmptyPattern1KeepsPattern2Shown()
+        Using beads As New BeadWindow(New Size(30, 40), New Size(36, 30))
+            Dim w = beads.Window
+            w.ManualModeRadio.Checked = True
+            w.RadioOption3.PerformClick()
+            beads.Place(0, 1)
+            w.AutoAdvanceCheckBox.Checked = True
+            w.AutoAdvanceCheckBox.Checked = False
+            beads.Place(1, 2)
+            Assert.Equal(BeadWindow.Colors(1), BeadWindow.ColorAt(w.NinthPictureBox.Image, 60, 32))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ALayoutLongerThanTheWorkArraysIsLeftUndrawn()
+        Using beads As New BeadWindow(New Size(10, 40))
+            Dim w = beads.Window
+            w.AnswerTextBox4.Text = "36"
+            beads.Place(0, 1)
+            w.AutoAdvanceCheckBox.Checked = True
+            Assert.Equal("1082", w.ColumnCountLabel.Text)
+            Assert.Null(w.HeaderPictureBox.Image)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ABeadWhoseFileIsGoneIsLeftOutOfTheLinearDesign()
+        Using beads As New BeadWindow(New Size(30, 40), New Size(36, 30))
+            Dim w = beads.Window
+            beads.Place(0, 1)
+            beads.Place(1, 2)
+            IO.File.Delete(beads.Files(0))
+            w.MainTabControl.SelectedTab = w.DetailsTab
+            w.DownButton.PerformClick()
+            w.MainTabControl.SelectedTab = w.TabOutput
+            w.ActionButton8.PerformClick()
+            Assert.Equal("82", w.CountLabel2.Text)
+        End Using
+    End Sub
+
 End Class
