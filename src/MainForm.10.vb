@@ -9,9 +9,9 @@ Partial Public NotInheritable Class MainForm
 
         ' ReadSaveFile rejects any file whose first line is not this signature.
         _bead1Names(0) = StringPool.DecodeString(27679) 'first item will always be this signature
-        _bead1Names(1) = FirstLabel.Text
+        _bead1Names(1) = DirectoryLabel.Text
         ' Indices 1 and 2 are not read back by ApplyLoadedData.
-        _bead1Names(2) = ItemListBox.SelectedIndex
+        _bead1Names(2) = BeadsListBox.SelectedIndex
 
         ' Each slot always takes exactly three entries (path, width, height), blank or not.
         ' ApplyLoadedData steps x by 3 and relies on this fixed stride.
@@ -37,34 +37,34 @@ Partial Public NotInheritable Class MainForm
         'save other values not in selected row
         _bead1Names(i) = PrimaryImagePath
         _bead1Names(i + 1) = SecondaryImagePath
-        _bead1Names(i + 2) = AnswerTextBox4.Text
-        _bead1Names(i + 3) = AnswerTextBox1.Text
-        _bead1Names(i + 4) = AnswerTextBox3.Text
-        _bead1Names(i + 5) = AnswerTextBox2.Text
-        _bead1Names(i + 6) = RadioOption4.Checked
-        _bead1Names(i + 7) = RadioOption3.Checked
-        _bead1Names(i + 8) = RadioOption2.Checked
+        _bead1Names(i + 2) = NeckLengthTextBox.Text
+        _bead1Names(i + 3) = MagnifyTextBox.Text
+        _bead1Names(i + 4) = MinBeadsTextBox.Text
+        _bead1Names(i + 5) = MaxBeadsTextBox.Text
+        _bead1Names(i + 6) = CurrentPattern1Radio.Checked
+        _bead1Names(i + 7) = CurrentPattern2Radio.Checked
+        _bead1Names(i + 8) = OnePatternRadio.Checked
         _bead1Names(i + 9) = ManualModeRadio.Checked
         _bead1Names(i + MaxMagnifyLevel) = ""
         _bead1Names(i + 11) = ""
         _bead1Names(i + DefaultBeadCount) = ""
         _bead1Names(i + 13) = ""
-        _bead1Names(i + 14) = SortByDateRadioButton.Checked
-        _bead1Names(i + 15) = BottomUpRadio.Checked
-        _bead1Names(i + 16) = CaptionCheckBox.Checked
-        _bead1Names(i + 17) = LabelCount.Text
-        _bead1Names(i + 18) = LabelFooter.Text
-        _bead1Names(i + 19) = ColumnGapLabel.Text
-        _bead1Names(i + GridSpacing) = ModeSmallRadio.Checked
-        _bead1Names(i + 21) = ModeMediumRadio.Checked
-        _bead1Names(i + 22) = ModeLargeRadio.Checked
+        _bead1Names(i + 14) = LinearRadio.Checked
+        _bead1Names(i + 15) = MirrorRadio.Checked
+        _bead1Names(i + 16) = MaterialsListCheckBox.Checked
+        _bead1Names(i + 17) = AddSubLeftBeadsLabel.Text
+        _bead1Names(i + 18) = AddSubRightBeadsLabel.Text
+        _bead1Names(i + 19) = AddSubPattern2Label.Text
+        _bead1Names(i + GridSpacing) = Crimp0Radio.Checked
+        _bead1Names(i + 21) = Crimp1Radio.Checked
+        _bead1Names(i + 22) = Crimp2Radio.Checked
         _bead1Names(i + 23) = BackgroundWhiteRadio.Checked
         _bead1Names(i + 24) = BackgroundBlackRadio.Checked
         _bead1Names(i + 25) = BackgroundLightGreenRadio.Checked
         _bead1Names(i + 26) = BackgroundLightBlueRadio.Checked
-        _bead1Names(i + 27) = LargeSizeRadioButton.Checked
-        _bead1Names(i + 28) = SmallSizeRadioButton.Checked
-        _bead1Names(i + 29) = CenterImageCheckBox.Checked
+        _bead1Names(i + 27) = AutoSymmetricRadio.Checked
+        _bead1Names(i + 28) = AutoRandomRadio.Checked
+        _bead1Names(i + 29) = ClaspCheckBox.Checked
         ' The end marker closes the data, and ApplyLoadedData searches for it only at indices 0 to
         ' 110. The settings offsets here must stay in step with the k - n reads there.
         _bead1Names(i + 30) = StringPool.DecodeString(27738)
@@ -76,11 +76,11 @@ Partial Public NotInheritable Class MainForm
 
     End Function
 
-    Private Sub OnOpenClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuEntrySecond.Click
+    Private Sub OnOpenClick(ByVal sender As Object, ByVal e As EventArgs) Handles OpenBeadFileMenuItem.Click
         ChooseAndLoadFile()
     End Sub
 
-    Private Sub OnLoadButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles TwelfthButton.Click
+    Private Sub OnLoadButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles OpenBeadFileButton.Click
         ChooseAndLoadFile()
     End Sub
 
@@ -105,13 +105,13 @@ Partial Public NotInheritable Class MainForm
 
             'the checkbox is turned off while loading and set back at the end of this routine
             UsingRecentFile = 0
-            If AutoAdvanceCheckBox.Checked = True Then UsingRecentFile = 1
+            If AutoRefreshCheckBox.Checked = True Then UsingRecentFile = 1
             ' If ReadSaveFile throws, the checkbox is left unchecked.
-            AutoAdvanceCheckBox.Checked = False
+            AutoRefreshCheckBox.Checked = False
             ReadSaveFile(FileOpenDialog.FileName)
             LoadAllPictures(1)
 
-            If UsingRecentFile = 1 Then AutoAdvanceCheckBox.Checked = True
+            If UsingRecentFile = 1 Then AutoRefreshCheckBox.Checked = True
         End If
     End Sub
 
@@ -141,10 +141,10 @@ Partial Public NotInheritable Class MainForm
             BuildLabelLayout()
             ' The previews are redrawn last, after the settings, sizes and pictures have been
             ' applied.
-            Call ComposePreview(FirstPictureBox.Width, FirstPictureBox.Height, 0)
-            Call ComposePreview(EleventhPictureBox.Width, EleventhPictureBox.Height, 1)
-            Call RenderCollage(HeaderPictureBox.Width, HeaderPictureBox.Height, 0.0F, 215, 0)
-            Call RenderCollage(FooterPictureBox.Width, FooterPictureBox.Height, 0.0F, 215, 1)
+            Call ComposePreview(LinearPictureBox.Width, LinearPictureBox.Height, 0)
+            Call ComposePreview(Linear1PictureBox.Width, Linear1PictureBox.Height, 1)
+            Call RenderCollage(NecklaceMainPictureBox.Width, NecklaceMainPictureBox.Height, 0.0F, 215, 0)
+            Call RenderCollage(NecklaceCirPictureBox.Width, NecklaceCirPictureBox.Height, 0.0F, 215, 1)
 
         Else 'not the match line
             DataFile.Close()
@@ -233,19 +233,19 @@ Partial Public NotInheritable Class MainForm
 
 
         ' Clear old images out of picture boxes before we load new ones in
-        EighthPictureBox.Image = Nothing
-        SeventhPictureBox.Image = Nothing
-        SixthPictureBox.Image = Nothing
-        FifthPictureBox.Image = Nothing
-        FourthPictureBox.Image = Nothing
-        ThirdPictureBox.Image = Nothing
-        ImagePictureBox5.Image = Nothing
-        ImagePictureBox4.Image = Nothing
-        ImagePictureBox3.Image = Nothing
-        PreviewImage.Image = Nothing
-        StatusImage.Image = Nothing
-        LogoImage.Image = Nothing
-        InfoLabel12.Text = StringPool.DecodeString(12210)
+        Bead01PictureBox.Image = Nothing
+        Bead02PictureBox.Image = Nothing
+        Bead03PictureBox.Image = Nothing
+        Bead04PictureBox.Image = Nothing
+        Bead05PictureBox.Image = Nothing
+        Bead06PictureBox.Image = Nothing
+        Bead07PictureBox.Image = Nothing
+        Bead08PictureBox.Image = Nothing
+        Bead09PictureBox.Image = Nothing
+        Bead10PictureBox.Image = Nothing
+        Bead11PictureBox.Image = Nothing
+        Bead12PictureBox.Image = Nothing
+        PatternPixelsLabel.Text = StringPool.DecodeString(12210)
 
         ' begin reading remaining values
         k = x + 30 ' after the last x index of the data we are starting for the settings
@@ -259,57 +259,57 @@ Partial Public NotInheritable Class MainForm
         If System.IO.File.Exists(filepath) Then
             SecondaryImagePath = filepath
             ' Image.FromFile keeps the file locked until the image is disposed.
-            If FooterImage.Image IsNot Nothing Then FooterImage.Image.Dispose()
-            FooterImage.Image = Image.FromFile(SecondaryImagePath)
-            HintTooltip.SetToolTip(FooterImage, System.IO.Path.GetFileName(SecondaryImagePath))
+            If CrimpPictureBox.Image IsNot Nothing Then CrimpPictureBox.Image.Dispose()
+            CrimpPictureBox.Image = Image.FromFile(SecondaryImagePath)
+            HintTooltip.SetToolTip(CrimpPictureBox, System.IO.Path.GetFileName(SecondaryImagePath))
         End If
 
         ' TryParse guards the Convert calls. A non-numeric or non-positive value leaves the box's
         ' current text unchanged.
         Select Case Int32.TryParse(_bead1Names(k - 28), m)
             Case True
-                If Convert.ToInt32(_bead1Names(k - 28)) > 0 Then AnswerTextBox4.Text = _bead1Names(k - 28)
+                If Convert.ToInt32(_bead1Names(k - 28)) > 0 Then NeckLengthTextBox.Text = _bead1Names(k - 28)
         End Select
         Select Case Int32.TryParse(_bead1Names(k - 27), m)
             Case True
-                If Convert.ToInt32(_bead1Names(k - 27)) > MaxMagnifyLevel Then AnswerTextBox1.Text = _bead1Names(k - 27)
+                If Convert.ToInt32(_bead1Names(k - 27)) > MaxMagnifyLevel Then MagnifyTextBox.Text = _bead1Names(k - 27)
         End Select
         Select Case Int32.TryParse(_bead1Names(k - 26), m)
             Case True
-                If Convert.ToInt32(_bead1Names(k - 26)) > 0 Then AnswerTextBox3.Text = _bead1Names(k - 26)
+                If Convert.ToInt32(_bead1Names(k - 26)) > 0 Then MinBeadsTextBox.Text = _bead1Names(k - 26)
         End Select
-        ' This must run after AnswerTextBox3 is set. For example, a saved 3 when AnswerTextBox3 is
+        ' This must run after MinBeadsTextBox is set. For example, a saved 3 when MinBeadsTextBox is
         ' 5 gives 5.
         Select Case Int32.TryParse(_bead1Names(k - 25), m)
             Case True
-                ' Non-numeric text in AnswerTextBox3 counts as 0.
-                If Convert.ToInt32(_bead1Names(k - 25)) >= Val(AnswerTextBox3.Text) Then
-                    AnswerTextBox2.Text = _bead1Names(k - 25)
+                ' Non-numeric text in MinBeadsTextBox counts as 0.
+                If Convert.ToInt32(_bead1Names(k - 25)) >= Val(MinBeadsTextBox.Text) Then
+                    MaxBeadsTextBox.Text = _bead1Names(k - 25)
                 Else
                     'y can't be < x else y = x
-                    AnswerTextBox2.Text = AnswerTextBox3.Text
+                    MaxBeadsTextBox.Text = MinBeadsTextBox.Text
                 End If
         End Select
 
         ' Every option is cleared first, so the result depends on the stored values passed below
         ' rather than on the prior checks.
-        RadioOption4.Checked = False
-        RadioOption3.Checked = False
-        RadioOption2.Checked = False
+        CurrentPattern1Radio.Checked = False
+        CurrentPattern2Radio.Checked = False
+        OnePatternRadio.Checked = False
         ManualModeRadio.Checked = False
-        SortByDateRadioButton.Checked = False
-        BottomUpRadio.Checked = False
-        CaptionCheckBox.Checked = False
-        ModeSmallRadio.Checked = False
-        ModeMediumRadio.Checked = False
-        ModeLargeRadio.Checked = False
+        LinearRadio.Checked = False
+        MirrorRadio.Checked = False
+        MaterialsListCheckBox.Checked = False
+        Crimp0Radio.Checked = False
+        Crimp1Radio.Checked = False
+        Crimp2Radio.Checked = False
         BackgroundWhiteRadio.Checked = False
         BackgroundBlackRadio.Checked = False
         BackgroundLightGreenRadio.Checked = False
         BackgroundLightBlueRadio.Checked = False
-        LargeSizeRadioButton.Checked = False
-        SmallSizeRadioButton.Checked = False
-        CenterImageCheckBox.Checked = False
+        AutoSymmetricRadio.Checked = False
+        AutoRandomRadio.Checked = False
+        ClaspCheckBox.Checked = False
 
         ' The blank entries saved at i + 11 and i + 13 are never read here.
         Call SelectLayoutOption(StringPool.DecodeString(13514), _bead1Names(k - 24))
@@ -330,9 +330,9 @@ Partial Public NotInheritable Class MainForm
         Call SelectLayoutOption(StringPool.DecodeString(8767), _bead1Names(k - 2))
         Call SelectLayoutOption(StringPool.DecodeString(20817), _bead1Names(k - 1))
 
-        LabelCount.Text = _bead1Names(k - 13)
-        LabelFooter.Text = _bead1Names(k - DefaultBeadCount)
-        ColumnGapLabel.Text = _bead1Names(k - 11)
+        AddSubLeftBeadsLabel.Text = _bead1Names(k - 13)
+        AddSubRightBeadsLabel.Text = _bead1Names(k - DefaultBeadCount)
+        AddSubPattern2Label.Text = _bead1Names(k - 11)
         ShowImage(PrimaryImagePath)
 
     End Sub

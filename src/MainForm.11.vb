@@ -13,25 +13,25 @@ Partial Public NotInheritable Class MainForm
         If settingName = "DesignBackgroundColourAdd" Then
             Select Case optionName
                 Case "Grey"
-                    RadioOption4.Checked = True
+                    CurrentPattern1Radio.Checked = True
                 Case "Khaki"
-                    RadioOption3.Checked = True
+                    CurrentPattern2Radio.Checked = True
                 Case "Brown"
-                    RadioOption2.Checked = True
+                    OnePatternRadio.Checked = True
                 Case "Cyan"
                     ManualModeRadio.Checked = True
                 Case "Purple"
-                    SortByDateRadioButton.Checked = True
+                    LinearRadio.Checked = True
                 Case "Pink"
-                    BottomUpRadio.Checked = True
+                    MirrorRadio.Checked = True
                 Case "Red"
-                    CaptionCheckBox.Checked = True
+                    MaterialsListCheckBox.Checked = True
                 Case "Orange"
-                    ModeSmallRadio.Checked = True
+                    Crimp0Radio.Checked = True
                 Case "Yellow"
-                    ModeMediumRadio.Checked = True
+                    Crimp1Radio.Checked = True
                 Case "Lime"
-                    ModeLargeRadio.Checked = True
+                    Crimp2Radio.Checked = True
                 Case "Green"
                     BackgroundWhiteRadio.Checked = True
                 Case "Turquoise"
@@ -41,11 +41,11 @@ Partial Public NotInheritable Class MainForm
                 Case "Blue"
                     BackgroundLightBlueRadio.Checked = True
                 Case "Violet"
-                    LargeSizeRadioButton.Checked = True
+                    AutoSymmetricRadio.Checked = True
                 Case "Them_Bright_Blue"
-                    SmallSizeRadioButton.Checked = True
+                    AutoRandomRadio.Checked = True
                 Case "Them_Purple"
-                    CenterImageCheckBox.Checked = True
+                    ClaspCheckBox.Checked = True
             End Select
         End If
     End Sub
@@ -58,14 +58,14 @@ Partial Public NotInheritable Class MainForm
         Dim framePen As New Pen(Color.Black, 2)
         framePen.DashStyle = System.Drawing.Drawing2D.DashStyle.Dot
 
-        areaWidth = TenthPictureBox.Width
-        areaHeight = TenthPictureBox.Height
+        areaWidth = Preview1PictureBox.Width
+        areaHeight = Preview1PictureBox.Height
         frameRect = New Rectangle(0, 0, areaWidth, areaHeight)
         ' Bitmap throws on a zero width or height, so a collapsed picture box leaves both previews
         ' untouched.
         If areaWidth > 0 And areaHeight > 0 Then
-            TenthPictureBox.Image = Nothing
-            NinthPictureBox.Image = Nothing
+            Preview1PictureBox.Image = Nothing
+            Preview2PictureBox.Image = Nothing
             For rowIndex = 1 To 2
                 filledCount = CountFilledPages(rowIndex)
                 rowTotal = _rowTotals(rowIndex)
@@ -166,9 +166,9 @@ Partial Public NotInheritable Class MainForm
                         ' The bitmap is handed to the picture box, so only its Graphics is
                         ' disposed here.
                         If rowIndex = 1 Then
-                            TenthPictureBox.Image = previewBitmap
+                            Preview1PictureBox.Image = previewBitmap
                         Else
-                            NinthPictureBox.Image = previewBitmap
+                            Preview2PictureBox.Image = previewBitmap
                         End If
                         previewGraphics.Dispose()
                         thickPen.Dispose()
@@ -181,9 +181,9 @@ Partial Public NotInheritable Class MainForm
                     emptyGraphics.DrawRectangle(framePen, frameRect)
                     Select Case rowIndex
                         Case 1
-                            TenthPictureBox.Image = emptyBitmap
+                            Preview1PictureBox.Image = emptyBitmap
                         Case 2
-                            NinthPictureBox.Image = emptyBitmap
+                            Preview2PictureBox.Image = emptyBitmap
                     End Select
                     emptyGraphics.Dispose()
                 End If
@@ -191,10 +191,10 @@ Partial Public NotInheritable Class MainForm
         End If
         framePen.Dispose()
     End Sub
-    Private Sub OnRenderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirteenthButton.Click
+    Private Sub OnRenderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DrawPreviewButton.Click
         RenderPreviews()
     End Sub
-    Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuEntryFourth.Click
+    Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles QuitMenuItem.Click
         ConfirmExit()
     End Sub
     Private Function FindImageIndex(ByVal fileName As String) As Integer
@@ -213,7 +213,7 @@ Partial Public NotInheritable Class MainForm
             Next
         End If
     End Function
-    Private Sub OnGenerateClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SixteenthButton.Click
+    Private Sub OnGenerateClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReorderButton.Click
         SaveSnapshotCommand()
         Dim sourceIndex As Integer
         Dim nextIndex As Integer
@@ -226,13 +226,13 @@ Partial Public NotInheritable Class MainForm
         ' stay within that bound.
         ReDim fileIndexes(13)
         ReDim filledSlots(13)
-        If RadioOption3.Checked = True Then
+        If CurrentPattern2Radio.Checked = True Then
             row = 2
         End If
         RefreshCounts()
         Dim targetCount As Integer
-        ' InfoLabel4 must hold a whole number, because Convert.ToInt32 throws on any other text.
-        targetCount = Convert.ToInt32(InfoLabel4.Text)
+        ' NumInPatternLabel must hold a whole number, because Convert.ToInt32 throws on any other text.
+        targetCount = Convert.ToInt32(NumInPatternLabel.Text)
         filledCount = 1
         For index = 1 To DefaultBeadCount
             fileIndexes(index) = -1
@@ -359,8 +359,8 @@ Partial Public NotInheritable Class MainForm
             End Using
             UpdateSizeFields()
             UpdateImageTooltip()
-            If AutoAdvanceCheckBox.Checked = True Then
-                RenderCollage(HeaderPictureBox.Width, HeaderPictureBox.Height, 0.0F, 215, 0)
+            If AutoRefreshCheckBox.Checked = True Then
+                RenderCollage(NecklaceMainPictureBox.Width, NecklaceMainPictureBox.Height, 0.0F, 215, 0)
             End If
         End If
         thumbGraphics.Dispose()
@@ -408,21 +408,21 @@ Partial Public NotInheritable Class MainForm
         elapsedText = elapsedSpan.ToString("ddd\ hh\:mm")
         Return elapsedText
     End Function
-    Private Sub OnCloseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton.Click
+    Private Sub OnCloseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptQuitButton.Click
         ConfirmExit()
     End Sub
     ''' <summary>
     ''' Runs only when PreviewTextBox.AcceptsTab changes.
     ''' </summary>
-    Private Sub OnViewResize(ByVal sender As Object, ByVal e As System.EventArgs) Handles AnswerTextBox1.AcceptsTabChanged
-        ComposePreview(FirstPictureBox.Width, FirstPictureBox.Height, 0)
+    Private Sub OnViewResize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MagnifyTextBox.AcceptsTabChanged
+        ComposePreview(LinearPictureBox.Width, LinearPictureBox.Height, 0)
     End Sub
-    Private Sub OnSelectClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NineteenthButton.Click
+    Private Sub OnSelectClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelDeselectButton.Click
         'turn on lockpattern (showing) so that parts (thumbs) can be moved around
         Select Case SelectionMode 'turned off
             Case 0
                 SelectionMode = 1
-                NineteenthButton.BackColor = SystemColors.Highlight
+                SelDeselectButton.BackColor = SystemColors.Highlight
             Case Else
                 ClearSelection()
         End Select
@@ -495,12 +495,12 @@ Partial Public NotInheritable Class MainForm
             SetPictureTooltip(slot, ImagePaths(CurrentRow, slot))
         Next
     End Sub
-    Private Sub OnMoveDownClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TwentiethButton.Click
+    Private Sub OnMoveDownClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShiftRightButton.Click
         'up takes values and puts in temp arrays moves up 1 in arrays puts temp back, recalls
         SaveSnapshotCommand()
-        TwentiethButton.Enabled = False
+        ShiftRightButton.Enabled = False
         MoveSelectedDown()
-        TwentiethButton.Enabled = True
+        ShiftRightButton.Enabled = True
     End Sub
     Private Sub MoveSelectedUp()
         Dim selectedFlag As Integer
@@ -562,12 +562,12 @@ Partial Public NotInheritable Class MainForm
             RefreshSlotLabels()
         End If
     End Sub
-    Private Sub OnMoveUpClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TwentyFirstButton.Click
+    Private Sub OnMoveUpClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShiftLeftButton.Click
         'down takes values and puts in temp arrays moves down 1 in arrays puts temp back, recalls
         SaveSnapshotCommand()
-        TwentyFirstButton.Enabled = False
+        ShiftLeftButton.Enabled = False
         MoveSelectedUp()
-        TwentyFirstButton.Enabled = True
+        ShiftLeftButton.Enabled = True
     End Sub
     Private Sub ClearSelection()
         SelectionMode = 0
@@ -579,7 +579,7 @@ Partial Public NotInheritable Class MainForm
             MarkSlotSkyBlue(slot)
         Next
         'change colour of the selection button back to show selection is off
-        NineteenthButton.BackColor = Color.LightSkyBlue
+        SelDeselectButton.BackColor = Color.LightSkyBlue
     End Sub
 
     ''' <summary>
@@ -592,7 +592,7 @@ Partial Public NotInheritable Class MainForm
     Private Sub SelectAllFilled()
         Dim rowIndex As Integer = CurrentRow
         SelectionMode = 1
-        NineteenthButton.BackColor = SystemColors.Highlight
+        SelDeselectButton.BackColor = SystemColors.Highlight
         Dim slotPath As String
         'reset all parts to be not selected (0)
         For slot = 1 To DefaultBeadCount
@@ -610,7 +610,7 @@ Partial Public NotInheritable Class MainForm
             End If
         Next
     End Sub
-    Private Sub OnSelectAllClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TwentySecondButton.Click
+    Private Sub OnSelectAllClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectAllButton.Click
         SelectAllFilled()
     End Sub
 End Class

@@ -6,14 +6,14 @@ Partial Public Class MainForm
 
 #Region "Events to implement selection from listboxes, changes in combo box or listbox selction etc"
 
-    Private Sub OnBrowseClicked(ByVal sender As Object, ByVal e As EventArgs) Handles RefreshButton.Click
+    Private Sub OnBrowseClicked(ByVal sender As Object, ByVal e As EventArgs) Handles SelBeadDirsButton.Click
         Dim AllFileNames As New ArrayList
         FolderPicker.SelectedPath = BaseDirectory
         FolderPicker.Description = StringPool.DecodeString(28827)
         If FolderPicker.ShowDialog() = DialogResult.OK Then
 
             PicturesFolder = FolderPicker.SelectedPath
-            StatusLabel2.Text = PicturesFolder
+            BeadDir2Label.Text = PicturesFolder
 
             CollectSubdirectories(PicturesFolder, AllFileNames)
             DisplayFolders = DirectCast(AllFileNames.ToArray(GetType(String)), String())
@@ -25,16 +25,16 @@ Partial Public Class MainForm
             Dim cnt As Integer = DisplayFolders.Length
             DisplayedFolderCount = DisplayFolders.Length
 
-            FolderList.Items.Clear()
+            BeadDirListBox.Items.Clear()
             ' The list is cleared before BeginUpdate, and repainting is held off until EndUpdate
             ' so the adds do not redraw one by one.
-            FolderList.BeginUpdate()
+            BeadDirListBox.BeginUpdate()
             For index As Integer = 0 To cnt - 1
-                Dim returnvalue As Integer = FolderList.Items.Add(DisplayFolders(index))
+                Dim returnvalue As Integer = BeadDirListBox.Items.Add(DisplayFolders(index))
             Next
-            FolderList.EndUpdate()
+            BeadDirListBox.EndUpdate()
 
-            CountLabel.Text = PreviousFolder
+            BeadDir3Label.Text = PreviousFolder
 
             If (Directory.Exists(PreviousFolder)) Then
                 SelectFolder(PreviousFolder)
@@ -48,20 +48,20 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnRefreshClicked(ByVal sender As Object, ByVal e As EventArgs) Handles SeventeenthButton.Click
+    Private Sub OnRefreshClicked(ByVal sender As Object, ByVal e As EventArgs) Handles LinQuitButton.Click
         ConfirmExit()
     End Sub
 
     Private Sub OnFolderSelected(
         ByVal sender As System.Object,
         ByVal e As System.EventArgs) _
-        Handles FolderList.SelectedIndexChanged
+        Handles BeadDirListBox.SelectedIndexChanged
 
 
-        If (FolderList.SelectedItems.Count > 0) Then
+        If (BeadDirListBox.SelectedItems.Count > 0) Then
 
             Dim ImageFileNameAndPath As String
-            ImageFileNameAndPath = CStr(FolderList.SelectedItems(0))
+            ImageFileNameAndPath = CStr(BeadDirListBox.SelectedItems(0))
             Dim SelectedImageFilePath As String
             SelectedImageFilePath = ImageFileNameAndPath
 
@@ -73,7 +73,7 @@ Partial Public Class MainForm
                     ' _beadCounts needs one more entry than there are folders.
                     RefreshSecondFileListBox(_beadCounts(indexFound), _
                                              _beadCounts(indexFound + 1))
-                    CountLabel.Text = SelectedImageFilePath
+                    BeadDir3Label.Text = SelectedImageFilePath
                 End If
             End If
 
@@ -100,21 +100,21 @@ Partial Public Class MainForm
     Private Sub OnFileSelected(
         ByVal sender As System.Object,
         ByVal e As System.EventArgs) _
-        Handles ColumnList.SelectedIndexChanged
+        Handles BeadsCurrentListBox.SelectedIndexChanged
 
 
-        If (ColumnList.SelectedItems.Count > 0) Then
+        If (BeadsCurrentListBox.SelectedItems.Count > 0) Then
 
             Dim ImageFileNameAndDirectory As String
-            Dim selectedItem As String = CStr(ColumnList.SelectedItems(0))
-            ' CountLabel.Text doubles as the current folder path. The selected file name is joined
+            Dim selectedItem As String = CStr(BeadsCurrentListBox.SelectedItems(0))
+            ' BeadDir3Label.Text doubles as the current folder path. The selected file name is joined
             ' to it with the pooled separator.
-            ImageFileNameAndDirectory = CountLabel.Text & StringPool.DecodeString(22479) & selectedItem
+            ImageFileNameAndDirectory = BeadDir3Label.Text & StringPool.DecodeString(22479) & selectedItem
 
             If (File.Exists(ImageFileNameAndDirectory)) Then
-                If ThumbnailImage.Image IsNot Nothing Then ThumbnailImage.Image.Dispose()
-                ThumbnailImage.Image = Nothing
-                ThumbnailImage.Image = Image.FromFile(ImageFileNameAndDirectory)
+                If BeadFoldersPictureBox.Image IsNot Nothing Then BeadFoldersPictureBox.Image.Dispose()
+                BeadFoldersPictureBox.Image = Nothing
+                BeadFoldersPictureBox.Image = Image.FromFile(ImageFileNameAndDirectory)
             End If
 
         End If
@@ -135,10 +135,10 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnPathTextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles UpButton.Click
+    Private Sub OnPathTextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles SelCurBeadDirButton.Click
         ' PreviousFolder takes the label text even when that path does not exist. Only the folder
         ' refresh is skipped.
-        PreviousFolder = CountLabel.Text
+        PreviousFolder = BeadDir3Label.Text
         If Directory.Exists(PreviousFolder) Then
             SelectFolder(PreviousFolder)
         End If
@@ -171,8 +171,8 @@ Partial Public Class MainForm
 
 #Region "All Display Image Related Functions"
 
-    Private Sub OnReloadClicked(ByVal sender As Object, ByVal e As EventArgs) Handles DownButton.Click
-        PreviousFolder = CountLabel.Text
+    Private Sub OnReloadClicked(ByVal sender As Object, ByVal e As EventArgs) Handles SaveBeadDirsButton.Click
+        PreviousFolder = BeadDir3Label.Text
         ' The folder is recorded before reloading so that SaveSettings runs last and stores the
         ' folder that was just reloaded.
         SavedPreviousFolder = PreviousFolder
@@ -181,81 +181,81 @@ Partial Public Class MainForm
         SaveSettings()
     End Sub
 
-    Private Sub OnColorDialogClicked(ByVal sender As Object, ByVal e As EventArgs) Handles OpenFolderMenuItem.Click
+    Private Sub OnColorDialogClicked(ByVal sender As Object, ByVal e As EventArgs) Handles RegistrationMenuItem.Click
         My.Forms.RegistrationForm.RegStatusLabel.ForeColor = Color.Black
         Dim result As DialogResult = My.Forms.RegistrationForm.ShowDialog()
     End Sub
 
-    Private Sub OnShowHelpClicked(ByVal sender As Object, ByVal e As EventArgs) Handles SaveSettingsMenuItem.Click
+    Private Sub OnShowHelpClicked(ByVal sender As Object, ByVal e As EventArgs) Handles AboutMenuItem.Click
         My.Forms.AboutForm.Show()
     End Sub
 
-    Private Sub OnRefreshPanelClicked(ByVal sender As Object, ByVal e As EventArgs) Handles ExitMenuItem.Click
+    Private Sub OnRefreshPanelClicked(ByVal sender As Object, ByVal e As EventArgs) Handles SaveIniMenuItem.Click
         SaveSettings()
     End Sub
 
-    Private Sub OnLayoutOneChecked(ByVal sender As Object, ByVal e As EventArgs) Handles RadioOption4.Click
+    Private Sub OnLayoutOneChecked(ByVal sender As Object, ByVal e As EventArgs) Handles CurrentPattern1Radio.Click
         ' CurrentRow is set before LoadAllPictures and the slot labels are refreshed. The preview
         ' is redrawn only in auto-advance mode.
         CurrentRow = 1
         LoadAllPictures(1)
-        RadioOption4.Checked = True
+        CurrentPattern1Radio.Checked = True
         RefreshSlotLabels()
-        If AutoAdvanceCheckBox.Checked Then
+        If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnLayoutTwoChecked(ByVal sender As Object, ByVal e As EventArgs) Handles RadioOption3.Click
+    Private Sub OnLayoutTwoChecked(ByVal sender As Object, ByVal e As EventArgs) Handles CurrentPattern2Radio.Click
         CurrentRow = 2
         LoadAllPictures(2)
-        RadioOption3.Checked = True
+        CurrentPattern2Radio.Checked = True
         RefreshSlotLabels()
-        If AutoAdvanceCheckBox.Checked Then
+        If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
     Private Sub OnCoordinatesCleared(ByVal sender As Object, ByVal e As EventArgs) _
-        Handles TenthPictureBox.MouseLeave
-        FileCountLabel.Text = ""
-        StatusLabel.Text = ""
+        Handles Preview1PictureBox.MouseLeave
+        MainXLabel.Text = ""
+        MainYLabel.Text = ""
     End Sub
 
     Private Sub OnMouseCoordinatesChanged(ByVal sender As Object, ByVal e As MouseEventArgs) _
-        Handles TenthPictureBox.MouseMove
-        ' X goes into FileCountLabel and Y into StatusLabel. PlaceBeads reads X back from
-        ' FileCountLabel, so a click relies on a MouseMove having filled it first.
-        FileCountLabel.Text = CStr(e.X)
-        StatusLabel.Text = CStr(e.Y)
+        Handles Preview1PictureBox.MouseMove
+        ' X goes into MainXLabel and Y into MainYLabel. PlaceBeads reads X back from
+        ' MainXLabel, so a click relies on a MouseMove having filled it first.
+        MainXLabel.Text = CStr(e.X)
+        MainYLabel.Text = CStr(e.Y)
     End Sub
 
 
     Private Sub OnPlaceOneClicked(ByVal sender As Object, ByVal e As EventArgs) _
-        Handles TenthPictureBox.Click
+        Handles Preview1PictureBox.Click
         PlaceBeads(1, StringPool.DecodeString(7549))
     End Sub
 
     Private Sub OnPreviewCleared(ByVal sender As Object, ByVal e As EventArgs) _
-        Handles NinthPictureBox.MouseLeave
-        FileCountLabel.Text = ""
-        StatusLabel.Text = ""
+        Handles Preview2PictureBox.MouseLeave
+        MainXLabel.Text = ""
+        MainYLabel.Text = ""
     End Sub
 
     Private Sub OnPreviewMouseMoved(ByVal sender As Object, ByVal e As MouseEventArgs) _
-        Handles NinthPictureBox.MouseMove
-        FileCountLabel.Text = CStr(e.X)
-        StatusLabel.Text = CStr(e.Y)
+        Handles Preview2PictureBox.MouseMove
+        MainXLabel.Text = CStr(e.X)
+        MainYLabel.Text = CStr(e.Y)
     End Sub
 
 
     Private Sub OnPlaceTwoClicked(ByVal sender As Object, ByVal e As EventArgs) _
-        Handles NinthPictureBox.Click
+        Handles Preview2PictureBox.Click
         PlaceBeads(2, StringPool.DecodeString(7549))
     End Sub
 
     ''' <summary>
-    ''' Width selects the row of _gridLimits and _gridStates. Clicks on TenthPictureBox pass 1 and
+    ''' Width selects the row of _gridLimits and _gridStates. Clicks on Preview1PictureBox pass 1 and
     ''' clicks on PreviewPictureBox pass 2.
     ''' </summary>
     Private Sub PlaceBeads(Width As Integer, direction As String)
@@ -263,7 +263,7 @@ Partial Public Class MainForm
         Dim RightVisibleEnd, LeftVisibleEnd As Integer
 
 
-        Dim XLocationClicked As Integer = CInt(Me.FileCountLabel.Text)
+        Dim XLocationClicked As Integer = CInt(Me.MainXLabel.Text)
 
         ' Nothing is placed unless CountFilledPages reports at least one filled page for this row.
         shiftedvalue = CountFilledPages(Width)
@@ -279,9 +279,9 @@ Partial Public Class MainForm
                 RightVisibleEnd = _gridLimits(Width, index + 1)
 
                 ' A right limit of zero or less means the slot runs to the width of the
-                ' TenthPictureBox image, whichever row is used.
+                ' Preview1PictureBox image, whichever row is used.
                 If RightVisibleEnd <= 0 Then
-                    RightVisibleEnd = TenthPictureBox.Image.Width
+                    RightVisibleEnd = Preview1PictureBox.Image.Width
                 End If
 
                 ' Slots with a negative left limit are skipped.
@@ -299,10 +299,10 @@ Partial Public Class MainForm
                         If valueofindex >= 0 And valueofindex <= MaxImageCount Then
                             Dim pathtofilename As String = _imagePaths(valueofindex)
                             If (File.Exists(pathtofilename)) Then
-                                If SecondPictureBox.Image IsNot Nothing Then SecondPictureBox.Image.Dispose()
-                                SecondPictureBox.Image = Nothing
-                                SecondPictureBox.Image = Image.FromFile(pathtofilename)
-                                HintTooltip.SetToolTip(SecondPictureBox, System.IO.Path.GetFileName(pathtofilename))
+                                If Bead00PictureBox.Image IsNot Nothing Then Bead00PictureBox.Image.Dispose()
+                                Bead00PictureBox.Image = Nothing
+                                Bead00PictureBox.Image = Image.FromFile(pathtofilename)
+                                HintTooltip.SetToolTip(Bead00PictureBox, System.IO.Path.GetFileName(pathtofilename))
 
                                 ' Row 0, column 0 of the grids holds the picture picked by the
                                 ' last click.
@@ -331,45 +331,45 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnToolTipToggled(sender As Object, e As EventArgs) Handles ShowHiddenCheckBox.CheckedChanged
-        If ShowHiddenCheckBox.Checked Then
+    Private Sub OnToolTipToggled(sender As Object, e As EventArgs) Handles ToolTipsCheckBox.CheckedChanged
+        If ToolTipsCheckBox.Checked Then
             Me.HintTooltip.Active = True
         Else
             Me.HintTooltip.Active = False
         End If
     End Sub
 
-    Private Sub ResetLabelColors(sender As Object, e As EventArgs) Handles BottomUpRadio.CheckedChanged
-        LabelDescription.ForeColor = SystemColors.ControlText
-        LabelFooter.ForeColor = SystemColors.ControlText
-        ButtonEight.ForeColor = SystemColors.ControlText
-        ButtonSeven.ForeColor = SystemColors.ControlText
-        LabelNote.ForeColor = SystemColors.ControlText
-        ButtonEight.Enabled = True
-        ButtonSeven.Enabled = True
+    Private Sub ResetLabelColors(sender As Object, e As EventArgs) Handles MirrorRadio.CheckedChanged
+        RightHalfLabel.ForeColor = SystemColors.ControlText
+        AddSubRightBeadsLabel.ForeColor = SystemColors.ControlText
+        AddRightBeadsButton.ForeColor = SystemColors.ControlText
+        SubRightBeadsButton.ForeColor = SystemColors.ControlText
+        AddRightBeadsLabel.ForeColor = SystemColors.ControlText
+        AddRightBeadsButton.Enabled = True
+        SubRightBeadsButton.Enabled = True
 
-        If AutoAdvanceCheckBox.Checked Then
+        If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
 
     End Sub
 
-    Private Sub UpdateLabelColors(sender As Object, e As EventArgs) Handles SortByDateRadioButton.CheckedChanged
+    Private Sub UpdateLabelColors(sender As Object, e As EventArgs) Handles LinearRadio.CheckedChanged
         ' When GetSortOrder returns 2 or more, the colours and enabled state are left as they are.
         Dim div As Integer = GetSortOrder()
 
         If div < 2 Then
-            LabelDescription.ForeColor = SystemColors.InactiveCaption
-            LabelFooter.ForeColor = SystemColors.InactiveCaption
-            ButtonEight.ForeColor = SystemColors.InactiveCaption
-            ButtonSeven.ForeColor = SystemColors.InactiveCaption
-            LabelNote.ForeColor = SystemColors.InactiveCaption
-            ButtonEight.Enabled = False
-            ButtonSeven.Enabled = False
+            RightHalfLabel.ForeColor = SystemColors.InactiveCaption
+            AddSubRightBeadsLabel.ForeColor = SystemColors.InactiveCaption
+            AddRightBeadsButton.ForeColor = SystemColors.InactiveCaption
+            SubRightBeadsButton.ForeColor = SystemColors.InactiveCaption
+            AddRightBeadsLabel.ForeColor = SystemColors.InactiveCaption
+            AddRightBeadsButton.Enabled = False
+            SubRightBeadsButton.Enabled = False
 
         End If
 
-        If AutoAdvanceCheckBox.Checked Then
+        If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
 
@@ -378,15 +378,15 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Each layout option redraws the preview only while auto-advance is checked.
     ''' </summary>
-    Private Sub OnGridOptionChanged(sender As Object, e As EventArgs) Handles AutoPlayCheckBox.CheckedChanged
-        If AutoAdvanceCheckBox.Checked Then
+    Private Sub OnGridOptionChanged(sender As Object, e As EventArgs) Handles GridCheckBox.CheckedChanged
+        If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
 
     End Sub
 
-    Private Sub OnBorderOptionChanged(sender As Object, e As EventArgs) Handles CaptionCheckBox.CheckedChanged
-        If AutoAdvanceCheckBox.Checked Then
+    Private Sub OnBorderOptionChanged(sender As Object, e As EventArgs) Handles MaterialsListCheckBox.CheckedChanged
+        If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
@@ -394,8 +394,8 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Checking auto-advance redraws at once. Unchecking it does not redraw.
     ''' </summary>
-    Private Sub OnSpacingOptionChanged(sender As Object, e As EventArgs) Handles AutoAdvanceCheckBox.CheckedChanged
-        If AutoAdvanceCheckBox.Checked Then
+    Private Sub OnSpacingOptionChanged(sender As Object, e As EventArgs) Handles AutoRefreshCheckBox.CheckedChanged
+        If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
@@ -404,18 +404,18 @@ Partial Public Class MainForm
     ''' The + and - buttons of the left half, the right half and pattern 2 add a bead to their
     ''' counter or take one away. RefreshCounts then caps the counter at the filled slots.
     ''' </summary>
-    Private Sub OnCounterClicked(sender As Object, e As EventArgs) Handles ButtonTen.Click, ButtonNine.Click, ButtonEight.Click, ButtonSeven.Click, ButtonFive.Click, ButtonSix.Click
-        Dim counter As Label = LabelCount
-        If sender Is ButtonEight Or sender Is ButtonSeven Then counter = LabelFooter
-        If sender Is ButtonFive Or sender Is ButtonSix Then counter = ColumnGapLabel
-        counter.Text = CStr(CInt(counter.Text) + If(sender Is ButtonTen Or sender Is ButtonEight Or sender Is ButtonFive, 1, -1))
+    Private Sub OnCounterClicked(sender As Object, e As EventArgs) Handles AddLeftBeadsButton.Click, SubLeftBeadsButton.Click, AddRightBeadsButton.Click, SubRightBeadsButton.Click, AddPattern2BeadsButton.Click, SubPattern2BeadsButton.Click
+        Dim counter As Label = AddSubLeftBeadsLabel
+        If sender Is AddRightBeadsButton Or sender Is SubRightBeadsButton Then counter = AddSubRightBeadsLabel
+        If sender Is AddPattern2BeadsButton Or sender Is SubPattern2BeadsButton Then counter = AddSubPattern2Label
+        counter.Text = CStr(CInt(counter.Text) + If(sender Is AddLeftBeadsButton Or sender Is AddRightBeadsButton Or sender Is AddPattern2BeadsButton, 1, -1))
         RefreshCounts()
-        If AutoAdvanceCheckBox.Checked Then
+        If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnResetClicked(sender As Object, e As EventArgs) Handles HelpMenuItem.Click
+    Private Sub OnResetClicked(sender As Object, e As EventArgs) Handles DuplicatePatternMenuItem.Click
         ' The snapshot is saved before the pattern file is generated.
         SaveSnapshotCommand()
         GeneratePatternFile(1, 2)
@@ -439,49 +439,49 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OnOffsetOptionChanged(sender As Object, e As EventArgs) Handles BackgroundWhiteRadio.CheckedChanged
-        If AutoAdvanceCheckBox.Checked Then
+        If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
     Private Sub OnRadiusOptionChanged(sender As Object, e As EventArgs) Handles BackgroundBlackRadio.CheckedChanged
-        If AutoAdvanceCheckBox.Checked Then
+        If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
     Private Sub OnCountOptionChanged(sender As Object, e As EventArgs) Handles BackgroundLightBlueRadio.CheckedChanged
-        If AutoAdvanceCheckBox.Checked Then
+        If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
     Private Sub OnAngleOptionChanged(sender As Object, e As EventArgs) Handles BackgroundLightGreenRadio.CheckedChanged
-        If AutoAdvanceCheckBox.Checked Then
+        If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnColorOptionChanged(sender As Object, e As EventArgs) Handles ModeSmallRadio.CheckedChanged
-        If AutoAdvanceCheckBox.Checked Then
+    Private Sub OnColorOptionChanged(sender As Object, e As EventArgs) Handles Crimp0Radio.CheckedChanged
+        If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnSizeOptionChanged(sender As Object, e As EventArgs) Handles ModeMediumRadio.CheckedChanged
-        If AutoAdvanceCheckBox.Checked Then
+    Private Sub OnSizeOptionChanged(sender As Object, e As EventArgs) Handles Crimp1Radio.CheckedChanged
+        If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnShapeOptionChanged(sender As Object, e As EventArgs) Handles ModeLargeRadio.CheckedChanged
-        If AutoAdvanceCheckBox.Checked Then
+    Private Sub OnShapeOptionChanged(sender As Object, e As EventArgs) Handles Crimp2Radio.CheckedChanged
+        If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnStyleOptionChanged(sender As Object, e As EventArgs) Handles CenterImageCheckBox.CheckedChanged
-        If AutoAdvanceCheckBox.Checked Then
+    Private Sub OnStyleOptionChanged(sender As Object, e As EventArgs) Handles ClaspCheckBox.CheckedChanged
+        If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub

@@ -1,29 +1,29 @@
 Partial Public NotInheritable Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents CenterImageCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents OpenFolderMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SaveSettingsMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ImagePanel As System.Windows.Forms.Panel
-    Friend WithEvents FooterPictureBox As System.Windows.Forms.PictureBox
-    Friend WithEvents ExitMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents StatusLabel As System.Windows.Forms.Label
-    Friend WithEvents FileCountLabel As System.Windows.Forms.Label
-    Friend WithEvents ShowHiddenCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents OptionsGroupBox As System.Windows.Forms.GroupBox
-    Friend WithEvents RecursiveCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents SmallSizeRadioButton As System.Windows.Forms.RadioButton
-    Friend WithEvents LargeSizeRadioButton As System.Windows.Forms.RadioButton
-    Friend WithEvents ThumbnailPanel As System.Windows.Forms.Panel
-    Friend WithEvents AutoAdvanceCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents AutoPlayCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents CaptionCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents ControlPanel As System.Windows.Forms.Panel
-    Friend WithEvents BottomUpRadio As System.Windows.Forms.RadioButton
-    Friend WithEvents SortByDateRadioButton As System.Windows.Forms.RadioButton
-    Friend WithEvents InfoLabel As System.Windows.Forms.Label
+    Friend WithEvents ClaspCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents RegistrationMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CircularPanel As System.Windows.Forms.Panel
+    Friend WithEvents NecklaceCirPictureBox As System.Windows.Forms.PictureBox
+    Friend WithEvents SaveIniMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MainYLabel As System.Windows.Forms.Label
+    Friend WithEvents MainXLabel As System.Windows.Forms.Label
+    Friend WithEvents ToolTipsCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents AutoDesignGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents AutoPatternCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents AutoRandomRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents AutoSymmetricRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents ChecksPanel As System.Windows.Forms.Panel
+    Friend WithEvents AutoRefreshCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents GridCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents MaterialsListCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents BeadOrientationPanel As System.Windows.Forms.Panel
+    Friend WithEvents MirrorRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents LinearRadio As System.Windows.Forms.RadioButton
+    Friend WithEvents OrientationLabel As System.Windows.Forms.Label
     Friend WithEvents FileMenuSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents SettingsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Swap12MenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpMenuSeparator As System.Windows.Forms.ToolStripSeparator
 
     ''' <summary>
@@ -61,7 +61,7 @@ Partial Public NotInheritable Class MainForm
         ' x 530 tab area.
         MainTabControl.Width = Me.Width - 25
         MainTabControl.Height = Me.Height - 70
-        If (AutoAdvanceCheckBox.Checked = True) Then
+        If (AutoRefreshCheckBox.Checked = True) Then
             RefreshPreview()
         End If
     End Sub
@@ -184,40 +184,40 @@ Partial Public NotInheritable Class MainForm
 
             Call SelectFolder(PreviousFolder)
 
-            Me.CountLabel.Text = PreviousFolder
+            Me.BeadDir3Label.Text = PreviousFolder
 
         End If
 
     End Sub
 
     Private Sub RefreshFileListBox(ByVal startIndex As Integer, ByVal endIndex As Integer)
-        ItemListBox.BeginUpdate()
-        ItemListBox.Items.Clear()
+        BeadsListBox.BeginUpdate()
+        BeadsListBox.Items.Clear()
         Dim fileName As String
         Dim index As Integer
 
         ' endIndex is exclusive, which matches the _beadCounts ranges.
         For index = startIndex To endIndex - 1
             fileName = System.IO.Path.GetFileName(_imagePaths(index))
-            ItemListBox.Items.Add(fileName)
+            BeadsListBox.Items.Add(fileName)
         Next
 
-        ItemListBox.EndUpdate()
+        BeadsListBox.EndUpdate()
     End Sub
 
 
     Private Sub RefreshSecondFileListBox(ByVal startIndex As Integer, ByVal endIndex As Integer)
-        Me.ColumnList.BeginUpdate()
-        Me.ColumnList.Items.Clear()
+        Me.BeadsCurrentListBox.BeginUpdate()
+        Me.BeadsCurrentListBox.Items.Clear()
         Dim fileName As String
         Dim index As Integer
 
         For index = startIndex To endIndex - 1
             fileName = System.IO.Path.GetFileName(_imagePaths(index))
-            Me.ColumnList.Items.Add(fileName)
+            Me.BeadsCurrentListBox.Items.Add(fileName)
         Next
 
-        Me.ColumnList.EndUpdate()
+        Me.BeadsCurrentListBox.EndUpdate()
     End Sub
 
     Private Sub WriteLog(ByVal message As String)
@@ -369,8 +369,8 @@ Partial Public NotInheritable Class MainForm
 
                     If System.IO.File.Exists(secondaryPath) Then
                         SecondaryImagePath = secondaryPath
-                        FooterImage.Image = Image.FromFile(SecondaryImagePath)
-                        HintTooltip.SetToolTip(FooterImage, System.IO.Path.GetFileName(SecondaryImagePath))
+                        CrimpPictureBox.Image = Image.FromFile(SecondaryImagePath)
+                        HintTooltip.SetToolTip(CrimpPictureBox, System.IO.Path.GetFileName(SecondaryImagePath))
                     End If
 
             End Select

@@ -75,7 +75,7 @@ Partial Public NotInheritable Class MainForm
         LastLoadTime = System.DateTime.Now
 
         WriteLog(StringPool.DecodeString(22643))
-        StatusLabel2.Text = PicturesFolder 'display seat folder Name
+        BeadDir2Label.Text = PicturesFolder 'display seat folder Name
         'add files to listboxes dont recurse 
         EnsureDirectories() ' test for existence of imagesource directories
 
@@ -102,7 +102,7 @@ Partial Public NotInheritable Class MainForm
             SecondaryImagesFolderFound = 1 ' Does InderectorDir Exist 
 
         End If
-        FirstLabel.Text = BaseDirectory
+        DirectoryLabel.Text = BaseDirectory
         ' Lists and previews load only when all three image folders exist; otherwise each
         ' missing folder is logged and a message is shown.
         If foundCount = 3 Then
@@ -121,7 +121,7 @@ Partial Public NotInheritable Class MainForm
                 ' counter keeps counting past 25 but only the first 25 names are stored, so
                 ' PrimaryFileNames needs at least 25 slots.
                 If counter < 25 Then 'store max files = 25
-                    Dim itemIndex = FileListBox2.Items.Add(primaryFile.Name)
+                    Dim itemIndex = ClaspsListBox.Items.Add(primaryFile.Name)
                     PrimaryFileNames(counter) = primaryFile.Name
                 End If
 
@@ -137,10 +137,10 @@ Partial Public NotInheritable Class MainForm
             If System.IO.File.Exists(PrimaryImagePath) Then
                 ' Image.FromFile keeps the file open until the image is disposed, so a shown
                 ' picture cannot be replaced or deleted meanwhile.
-                ImageLogo.Image = Image.FromFile(PrimaryImagePath) 'display on main screen main menu
-                ImagePictureBox1.Image = Image.FromFile(PrimaryImagePath) 'display on main screen main menu
-                HintTooltip.SetToolTip(ImagePictureBox1, System.IO.Path.GetFileName(PrimaryImagePath))
-                HintTooltip.SetToolTip(ImageLogo, System.IO.Path.GetFileName(PrimaryImagePath))
+                ClaspsPictureBox.Image = Image.FromFile(PrimaryImagePath) 'display on main screen main menu
+                ClaspPictureBox.Image = Image.FromFile(PrimaryImagePath) 'display on main screen main menu
+                HintTooltip.SetToolTip(ClaspPictureBox, System.IO.Path.GetFileName(PrimaryImagePath))
+                HintTooltip.SetToolTip(ClaspsPictureBox, System.IO.Path.GetFileName(PrimaryImagePath))
             End If
             Dim secondaryDir As IO.DirectoryInfo
             Dim secondaryFiles As IO.FileInfo()
@@ -153,7 +153,7 @@ Partial Public NotInheritable Class MainForm
             For Each secondaryFile In secondaryFiles
                 If counter < 25 Then 'store max files = 25
 
-                    Dim itemIndex = FieldList.Items.Add(secondaryFile.Name)
+                    Dim itemIndex = CrimpsListBox.Items.Add(secondaryFile.Name)
                     SecondaryFileNames(counter) = secondaryFile.Name
                 End If
 
@@ -164,8 +164,8 @@ Partial Public NotInheritable Class MainForm
 
             End If
             If System.IO.File.Exists(SecondaryImagePath) Then
-                FooterImage.Image = Image.FromFile(SecondaryImagePath) 'display on main screen main menu
-                HintTooltip.SetToolTip(FooterImage, System.IO.Path.GetFileName(SecondaryImagePath))
+                CrimpPictureBox.Image = Image.FromFile(SecondaryImagePath) 'display on main screen main menu
+                HintTooltip.SetToolTip(CrimpPictureBox, System.IO.Path.GetFileName(SecondaryImagePath))
 
             End If
 
@@ -266,12 +266,12 @@ Partial Public NotInheritable Class MainForm
             End If
 
             ' BeginUpdate holds off repainting until EndUpdate while the list is refilled.
-            FolderList.BeginUpdate()
-            FolderList.Items.Clear()
+            BeadDirListBox.BeginUpdate()
+            BeadDirListBox.Items.Clear()
             For listIndex As Integer = 0 To DisplayedFolderCount - 1
-                Dim itemIndex = FolderList.Items.Add(DisplayFolders(listIndex))
+                Dim itemIndex = BeadDirListBox.Items.Add(DisplayFolders(listIndex))
             Next
-            FolderList.EndUpdate()
+            BeadDirListBox.EndUpdate()
 
         Else
             WriteLog(StringPool.DecodeString(23065) & PicturesFolder & StringPool.DecodeString(22738))
@@ -483,8 +483,8 @@ Partial Public NotInheritable Class MainForm
         imagePath = GetImagePath(slot)
         If imagePath <> "" Then
             If System.IO.File.Exists(imagePath) = True Then
-                Dim previous As Image = SecondPictureBox.Image
-                SecondPictureBox.Image = Image.FromFile(imagePath)
+                Dim previous As Image = Bead00PictureBox.Image
+                Bead00PictureBox.Image = Image.FromFile(imagePath)
                 If previous IsNot Nothing Then previous.Dispose()
                 ' Row 0, column 0 always holds the last displayed image and its size,
                 ' overwriting whatever that slot held.
@@ -497,7 +497,7 @@ Partial Public NotInheritable Class MainForm
                 picture.Dispose()
                 SetPictureTooltip(slot, imagePath)
 
-                HintTooltip.SetToolTip(SecondPictureBox, System.IO.Path.GetFileName(imagePath))
+                HintTooltip.SetToolTip(Bead00PictureBox, System.IO.Path.GetFileName(imagePath))
 
             End If
             ' The selection toggle runs for any non-empty path, even when the file was not
@@ -525,9 +525,9 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnSlotPictureClick(ByVal sender As Object, ByVal e As EventArgs) Handles EighthPictureBox.Click, SeventhPictureBox.Click, SixthPictureBox.Click, FifthPictureBox.Click, FourthPictureBox.Click, ThirdPictureBox.Click, ImagePictureBox5.Click, ImagePictureBox4.Click, ImagePictureBox3.Click, PreviewImage.Click, StatusImage.Click, LogoImage.Click
+    Private Sub OnSlotPictureClick(ByVal sender As Object, ByVal e As EventArgs) Handles Bead01PictureBox.Click, Bead02PictureBox.Click, Bead03PictureBox.Click, Bead04PictureBox.Click, Bead05PictureBox.Click, Bead06PictureBox.Click, Bead07PictureBox.Click, Bead08PictureBox.Click, Bead09PictureBox.Click, Bead10PictureBox.Click, Bead11PictureBox.Click, Bead12PictureBox.Click
         ' The boxes are listed in slot order, so slot n is the box at index n - 1.
-        Dim slotBoxes() As PictureBox = {EighthPictureBox, SeventhPictureBox, SixthPictureBox, FifthPictureBox, FourthPictureBox, ThirdPictureBox, ImagePictureBox5, ImagePictureBox4, ImagePictureBox3, PreviewImage, StatusImage, LogoImage}
+        Dim slotBoxes() As PictureBox = {Bead01PictureBox, Bead02PictureBox, Bead03PictureBox, Bead04PictureBox, Bead05PictureBox, Bead06PictureBox, Bead07PictureBox, Bead08PictureBox, Bead09PictureBox, Bead10PictureBox, Bead11PictureBox, Bead12PictureBox}
         LoadSlotImage(Array.IndexOf(slotBoxes, sender) + 1, 0)
     End Sub
 

@@ -11,24 +11,24 @@ Partial Class MainForm
         'One Paint Over All
         If rowIndex = CurrentRow Then
             'remove the image from Paint Box 1-12
-            EighthPictureBox.Image = Nothing
-            SeventhPictureBox.Image = Nothing
-            SixthPictureBox.Image = Nothing
-            FifthPictureBox.Image = Nothing
-            FourthPictureBox.Image = Nothing
-            ThirdPictureBox.Image = Nothing
-            ImagePictureBox5.Image = Nothing
-            ImagePictureBox4.Image = Nothing
-            ImagePictureBox3.Image = Nothing
-            PreviewImage.Image = Nothing
-            StatusImage.Image = Nothing
-            LogoImage.Image = Nothing
+            Bead01PictureBox.Image = Nothing
+            Bead02PictureBox.Image = Nothing
+            Bead03PictureBox.Image = Nothing
+            Bead04PictureBox.Image = Nothing
+            Bead05PictureBox.Image = Nothing
+            Bead06PictureBox.Image = Nothing
+            Bead07PictureBox.Image = Nothing
+            Bead08PictureBox.Image = Nothing
+            Bead09PictureBox.Image = Nothing
+            Bead10PictureBox.Image = Nothing
+            Bead11PictureBox.Image = Nothing
+            Bead12PictureBox.Image = Nothing
 
-            HeaderPictureBox.Image = Nothing
-            ImagePreview.Image = Nothing
-            FooterPictureBox.Image = Nothing
-            FirstPictureBox.Image = Nothing
-            EleventhPictureBox.Image = Nothing
+            NecklaceMainPictureBox.Image = Nothing
+            BookMarkPictureBox.Image = Nothing
+            NecklaceCirPictureBox.Image = Nothing
+            LinearPictureBox.Image = Nothing
+            Linear1PictureBox.Image = Nothing
 
         End If
         'same image location - Off all image 
@@ -48,12 +48,12 @@ Partial Class MainForm
         'Remove Image from Preview Box 
         Dim isMatch As Boolean = True
         ' Select Case True runs the first Case whose condition is True. Row 1 clears
-        ' TenthPictureBox, row 2 clears NinthPictureBox, and any other row clears neither.
+        ' Preview1PictureBox, row 2 clears Preview2PictureBox, and any other row clears neither.
         Select Case isMatch
             Case rowIndex = 1
-                TenthPictureBox.Image = Nothing
+                Preview1PictureBox.Image = Nothing
             Case rowIndex = 2
-                NinthPictureBox.Image = Nothing
+                Preview2PictureBox.Image = Nothing
         End Select
 
         'Off Total Photo
@@ -71,18 +71,18 @@ Partial Class MainForm
     ''' </summary>
     Public Sub LoadAllPictures(ByVal rowIndex As Integer)
         'remove image - Block 1-12
-        EighthPictureBox.Image = Nothing
-        SeventhPictureBox.Image = Nothing
-        SixthPictureBox.Image = Nothing
-        FifthPictureBox.Image = Nothing
-        FourthPictureBox.Image = Nothing
-        ThirdPictureBox.Image = Nothing
-        ImagePictureBox5.Image = Nothing
-        ImagePictureBox4.Image = Nothing
-        ImagePictureBox3.Image = Nothing
-        PreviewImage.Image = Nothing
-        StatusImage.Image = Nothing
-        LogoImage.Image = Nothing
+        Bead01PictureBox.Image = Nothing
+        Bead02PictureBox.Image = Nothing
+        Bead03PictureBox.Image = Nothing
+        Bead04PictureBox.Image = Nothing
+        Bead05PictureBox.Image = Nothing
+        Bead06PictureBox.Image = Nothing
+        Bead07PictureBox.Image = Nothing
+        Bead08PictureBox.Image = Nothing
+        Bead09PictureBox.Image = Nothing
+        Bead10PictureBox.Image = Nothing
+        Bead11PictureBox.Image = Nothing
+        Bead12PictureBox.Image = Nothing
         
         ' Nothing is loaded unless SumPageScores returns more than zero.
         Dim totalScore As Integer = SumPageScores(rowIndex)
@@ -108,7 +108,7 @@ Partial Class MainForm
 #End Region
 #Region " Get Image for each same pattern ID "
     ''' <summary>
-    ''' Loads one slot of CurrentRow into its own box and into SecondPictureBox. Slots above
+    ''' Loads one slot of CurrentRow into its own box and into Bead00PictureBox. Slots above
     ''' DefaultBeadCount do nothing at all, not even RenderPreviews.
     ''' </summary>
     Private Sub LoadPictureIntoSlot(ByVal slotIndex As Integer, ByVal rowIndex As Integer)
@@ -126,7 +126,7 @@ Partial Class MainForm
                 Dim nheight As Integer = ImageHeights(currentRowIndex, slotIndex)
 
                 ' SetSlotImage catches its own errors, so a failure there still lets
-                ' SecondPictureBox and the stored values update.
+                ' Bead00PictureBox and the stored values update.
                 SetSlotImage(slotIndex, imagePath)
 
                 'show image in paint box 
@@ -134,8 +134,8 @@ Partial Class MainForm
 
                     ' Image.FromFile keeps the file open while the Image is alive, so the file
                     ' cannot be replaced while it is shown.
-                    Dim previous As Image = SecondPictureBox.Image
-                    SecondPictureBox.Image = Image.FromFile(imagePath)
+                    Dim previous As Image = Bead00PictureBox.Image
+                    Bead00PictureBox.Image = Image.FromFile(imagePath)
                     If previous IsNot Nothing Then previous.Dispose()
                     
                     'store image path
@@ -153,9 +153,9 @@ Partial Class MainForm
                     UpdateSizeFields()
 
                     'tool tips
-                    HintTooltip.SetToolTip(SecondPictureBox, System.IO.Path.GetFileName(imagePath))
+                    HintTooltip.SetToolTip(Bead00PictureBox, System.IO.Path.GetFileName(imagePath))
 
-                    Dim autoAdvance As Boolean = AutoAdvanceCheckBox.Checked
+                    Dim autoAdvance As Boolean = AutoRefreshCheckBox.Checked
                     If autoAdvance Then
                         Call RefreshPreview()
                     End If
@@ -174,8 +174,8 @@ Partial Class MainForm
 #End Region
 #Region " Paint Image to Paint Box "
     ''' <summary>
-    ''' Slot-to-box map: 1 to 6 are EighthPictureBox down to ThirdPictureBox, 7 to 9 are
-    ''' ImagePictureBox5 down to ImagePictureBox3, then PreviewImage, StatusImage and LogoImage.
+    ''' Slot-to-box map: 1 to 6 are Bead01PictureBox down to Bead06PictureBox, 7 to 9 are
+    ''' Bead07PictureBox down to Bead09PictureBox, then Bead10PictureBox, Bead11PictureBox and Bead12PictureBox.
     ''' Slots outside 1 to 12 change nothing.
     ''' </summary>
     Private Sub SetSlotImage(ByVal slotIndex As Integer, ByVal imagePath As String)
@@ -185,77 +185,77 @@ Partial Class MainForm
             Select Case slotIndex
                 Case Is = 1
                         'BLOCK1
-                        If EighthPictureBox.Image IsNot Nothing Then EighthPictureBox.Image.Dispose()
-                        EighthPictureBox.Image = Nothing
+                        If Bead01PictureBox.Image IsNot Nothing Then Bead01PictureBox.Image.Dispose()
+                        Bead01PictureBox.Image = Nothing
                         ' Clearing first means a file that fails to load leaves the box empty
                         ' rather than showing the previous picture.
-                        EighthPictureBox.Image = Image.FromFile(imagePath)
+                        Bead01PictureBox.Image = Image.FromFile(imagePath)
                         
                 Case Is = 2
                         'BLOCK2
-                        If SeventhPictureBox.Image IsNot Nothing Then SeventhPictureBox.Image.Dispose()
-                        SeventhPictureBox.Image = Nothing
-                        SeventhPictureBox.Image = Image.FromFile(imagePath)
+                        If Bead02PictureBox.Image IsNot Nothing Then Bead02PictureBox.Image.Dispose()
+                        Bead02PictureBox.Image = Nothing
+                        Bead02PictureBox.Image = Image.FromFile(imagePath)
                         
                 Case Is = 3
                         'BLOCK3
-                        If SixthPictureBox.Image IsNot Nothing Then SixthPictureBox.Image.Dispose()
-                        SixthPictureBox.Image = Nothing
-                        SixthPictureBox.Image = Image.FromFile(imagePath)
+                        If Bead03PictureBox.Image IsNot Nothing Then Bead03PictureBox.Image.Dispose()
+                        Bead03PictureBox.Image = Nothing
+                        Bead03PictureBox.Image = Image.FromFile(imagePath)
                         
                 Case Is = 4
                         'BLOCK4
-                        If FifthPictureBox.Image IsNot Nothing Then FifthPictureBox.Image.Dispose()
-                        FifthPictureBox.Image = Nothing
-                        FifthPictureBox.Image = Image.FromFile(imagePath)
+                        If Bead04PictureBox.Image IsNot Nothing Then Bead04PictureBox.Image.Dispose()
+                        Bead04PictureBox.Image = Nothing
+                        Bead04PictureBox.Image = Image.FromFile(imagePath)
                         
                 Case Is = 5
                         'BLOCK5
-                        If FourthPictureBox.Image IsNot Nothing Then FourthPictureBox.Image.Dispose()
-                        FourthPictureBox.Image = Nothing
-                        FourthPictureBox.Image = Image.FromFile(imagePath)
+                        If Bead05PictureBox.Image IsNot Nothing Then Bead05PictureBox.Image.Dispose()
+                        Bead05PictureBox.Image = Nothing
+                        Bead05PictureBox.Image = Image.FromFile(imagePath)
                         
                 Case Is = 6
                         'BLOCK6
-                        If ThirdPictureBox.Image IsNot Nothing Then ThirdPictureBox.Image.Dispose()
-                        ThirdPictureBox.Image = Nothing
-                        ThirdPictureBox.Image = Image.FromFile(imagePath)
+                        If Bead06PictureBox.Image IsNot Nothing Then Bead06PictureBox.Image.Dispose()
+                        Bead06PictureBox.Image = Nothing
+                        Bead06PictureBox.Image = Image.FromFile(imagePath)
                         
                 Case Is = 7
                         'BLOCK7
-                        If ImagePictureBox5.Image IsNot Nothing Then ImagePictureBox5.Image.Dispose()
-                        ImagePictureBox5.Image = Nothing
-                        ImagePictureBox5.Image = Image.FromFile(imagePath)
+                        If Bead07PictureBox.Image IsNot Nothing Then Bead07PictureBox.Image.Dispose()
+                        Bead07PictureBox.Image = Nothing
+                        Bead07PictureBox.Image = Image.FromFile(imagePath)
                         
                 Case Is = 8
                         'BLOCK8
-                        If ImagePictureBox4.Image IsNot Nothing Then ImagePictureBox4.Image.Dispose()
-                        ImagePictureBox4.Image = Nothing
-                        ImagePictureBox4.Image = Image.FromFile(imagePath)
+                        If Bead08PictureBox.Image IsNot Nothing Then Bead08PictureBox.Image.Dispose()
+                        Bead08PictureBox.Image = Nothing
+                        Bead08PictureBox.Image = Image.FromFile(imagePath)
                         
                 Case Is = 9
                         'BLOCK9
-                        If ImagePictureBox3.Image IsNot Nothing Then ImagePictureBox3.Image.Dispose()
-                        ImagePictureBox3.Image = Nothing
-                        ImagePictureBox3.Image = Image.FromFile(imagePath)
+                        If Bead09PictureBox.Image IsNot Nothing Then Bead09PictureBox.Image.Dispose()
+                        Bead09PictureBox.Image = Nothing
+                        Bead09PictureBox.Image = Image.FromFile(imagePath)
                         
                 Case Is = 10
                         'BLOCK10
-                        If PreviewImage.Image IsNot Nothing Then PreviewImage.Image.Dispose()
-                        PreviewImage.Image = Nothing
-                        PreviewImage.Image = Image.FromFile(imagePath)
+                        If Bead10PictureBox.Image IsNot Nothing Then Bead10PictureBox.Image.Dispose()
+                        Bead10PictureBox.Image = Nothing
+                        Bead10PictureBox.Image = Image.FromFile(imagePath)
                         
                 Case Is = 11
                         'BLOCK11
-                        If StatusImage.Image IsNot Nothing Then StatusImage.Image.Dispose()
-                        StatusImage.Image = Nothing
-                        StatusImage.Image = Image.FromFile(imagePath)
+                        If Bead11PictureBox.Image IsNot Nothing Then Bead11PictureBox.Image.Dispose()
+                        Bead11PictureBox.Image = Nothing
+                        Bead11PictureBox.Image = Image.FromFile(imagePath)
                         
                 Case Is = 12
                         'BLOCK12
-                        If LogoImage.Image IsNot Nothing Then LogoImage.Image.Dispose()
-                        LogoImage.Image = Nothing
-                        LogoImage.Image = Image.FromFile(imagePath)
+                        If Bead12PictureBox.Image IsNot Nothing Then Bead12PictureBox.Image.Dispose()
+                        Bead12PictureBox.Image = Nothing
+                        Bead12PictureBox.Image = Image.FromFile(imagePath)
                 End Select
             Catch ex As Exception
                 ' Image.FromFile throws for a missing file or one that is not a valid image. The
@@ -282,7 +282,7 @@ Partial Class MainForm
         UpdateSizeFields()
         RenderPreviews()
 
-        Dim autoAdvance As Boolean = AutoAdvanceCheckBox.Checked
+        Dim autoAdvance As Boolean = AutoRefreshCheckBox.Checked
         If autoAdvance Then
             Call RefreshPreview()
         End If
@@ -302,64 +302,64 @@ Partial Class MainForm
                 Select Case slotIndex
                     Case Is = 1
                         'BLOCK1
-                        EighthPictureBox.Image = Nothing
-                            HintTooltip.SetToolTip(EighthPictureBox, tipText)
+                        Bead01PictureBox.Image = Nothing
+                            HintTooltip.SetToolTip(Bead01PictureBox, tipText)
                         
                     Case Is = 2
                         'BLOCK2
-                        SeventhPictureBox.Image = Nothing
-                            HintTooltip.SetToolTip(SeventhPictureBox, tipText)
+                        Bead02PictureBox.Image = Nothing
+                            HintTooltip.SetToolTip(Bead02PictureBox, tipText)
                         
                         
                     Case Is = 3
                         'BLOCK3
-                        SixthPictureBox.Image = Nothing
-                            HintTooltip.SetToolTip(SixthPictureBox, tipText)
+                        Bead03PictureBox.Image = Nothing
+                            HintTooltip.SetToolTip(Bead03PictureBox, tipText)
                         
                     Case Is = 4
                         'BLOCK4
-                        FifthPictureBox.Image = Nothing
-                            HintTooltip.SetToolTip(FifthPictureBox, tipText)
+                        Bead04PictureBox.Image = Nothing
+                            HintTooltip.SetToolTip(Bead04PictureBox, tipText)
                         
                     Case Is = 5
                         'BLOCK5
-                        FourthPictureBox.Image = Nothing
-                            HintTooltip.SetToolTip(FourthPictureBox, tipText)
+                        Bead05PictureBox.Image = Nothing
+                            HintTooltip.SetToolTip(Bead05PictureBox, tipText)
                         
                     Case Is = 6
                         'BLOCK6
-                        ThirdPictureBox.Image = Nothing
-                            HintTooltip.SetToolTip(ThirdPictureBox, tipText)
+                        Bead06PictureBox.Image = Nothing
+                            HintTooltip.SetToolTip(Bead06PictureBox, tipText)
                         
                     Case Is = 7
                         'BLOCK7
-                        ImagePictureBox5.Image = Nothing
-                            HintTooltip.SetToolTip(ImagePictureBox5, tipText)
+                        Bead07PictureBox.Image = Nothing
+                            HintTooltip.SetToolTip(Bead07PictureBox, tipText)
                         
                     Case Is = 8
                         'BLOCK8
-                        ImagePictureBox4.Image = Nothing
-                            HintTooltip.SetToolTip(ImagePictureBox4, tipText)
+                        Bead08PictureBox.Image = Nothing
+                            HintTooltip.SetToolTip(Bead08PictureBox, tipText)
                         
                     Case Is = 9
                         'BLOCK9
-                        ImagePictureBox3.Image = Nothing
-                            HintTooltip.SetToolTip(ImagePictureBox3, tipText)
+                        Bead09PictureBox.Image = Nothing
+                            HintTooltip.SetToolTip(Bead09PictureBox, tipText)
                         
                     Case Is = 10
                         'BLOCK10
-                        PreviewImage.Image = Nothing
-                            HintTooltip.SetToolTip(PreviewImage, tipText)
+                        Bead10PictureBox.Image = Nothing
+                            HintTooltip.SetToolTip(Bead10PictureBox, tipText)
                         
                     Case Is = 11
                         'BLOCK11
-                        StatusImage.Image = Nothing
-                            HintTooltip.SetToolTip(StatusImage, tipText)
+                        Bead11PictureBox.Image = Nothing
+                            HintTooltip.SetToolTip(Bead11PictureBox, tipText)
                         
                     Case Is = 12
                         'BLOCK12
-                        LogoImage.Image = Nothing
-                            HintTooltip.SetToolTip(LogoImage, tipText)
+                        Bead12PictureBox.Image = Nothing
+                            HintTooltip.SetToolTip(Bead12PictureBox, tipText)
                         
                 End Select
 
@@ -386,88 +386,88 @@ Partial Class MainForm
         Select Case slotIndex
             Case Is = 1
                 'BLOCK1
-                HintTooltip.SetToolTip(EighthPictureBox, tipText)
+                HintTooltip.SetToolTip(Bead01PictureBox, tipText)
             Case Is = 2
                 'BLOCK2
-                HintTooltip.SetToolTip(SeventhPictureBox, tipText)
+                HintTooltip.SetToolTip(Bead02PictureBox, tipText)
             Case Is = 3
                 'BLOCK3
-                HintTooltip.SetToolTip(SixthPictureBox, tipText)
+                HintTooltip.SetToolTip(Bead03PictureBox, tipText)
             Case Is = 4
                 'BLOCK4
-                HintTooltip.SetToolTip(FifthPictureBox, tipText)
+                HintTooltip.SetToolTip(Bead04PictureBox, tipText)
             Case Is = 5
                 'BLOCK5
-                HintTooltip.SetToolTip(FourthPictureBox, tipText)
+                HintTooltip.SetToolTip(Bead05PictureBox, tipText)
             Case Is = 6
                 'BLOCK6
-                HintTooltip.SetToolTip(ThirdPictureBox, tipText)
+                HintTooltip.SetToolTip(Bead06PictureBox, tipText)
             Case Is = 7
                 'BLOCK7
-                HintTooltip.SetToolTip(ImagePictureBox5, tipText)
+                HintTooltip.SetToolTip(Bead07PictureBox, tipText)
             Case Is = 8
                 'BLOCK8
-                HintTooltip.SetToolTip(ImagePictureBox4, tipText)
+                HintTooltip.SetToolTip(Bead08PictureBox, tipText)
             Case Is = 9
                 'BLOCK9
-                HintTooltip.SetToolTip(ImagePictureBox3, tipText)
+                HintTooltip.SetToolTip(Bead09PictureBox, tipText)
             Case Is = 10
                 'BLOCK10
-                HintTooltip.SetToolTip(PreviewImage, tipText)
+                HintTooltip.SetToolTip(Bead10PictureBox, tipText)
             Case Is = 11
                 'BLOCK11
-                HintTooltip.SetToolTip(StatusImage, tipText)
+                HintTooltip.SetToolTip(Bead11PictureBox, tipText)
             Case Is = 12
                 'BLOCK12
-                HintTooltip.SetToolTip(LogoImage, tipText)
+                HintTooltip.SetToolTip(Bead12PictureBox, tipText)
         End Select
     End Sub
 #End Region
 
 #Region " Repeat Color for each Pattern ID = Current Pattern ID "
     ''' <summary>
-    ''' Slot-to-button map: 1 to 6 are EleventhButton down to SixthButton, 7 to 9 are
-    ''' ActionButton15, ActionButton14 and ActionButton11, then ApplyButton, MoveDownButton and
-    ''' RemoveButton. Only that button changes; the others keep their colour.
+    ''' Slot-to-button map: 1 to 6 are Select01Button down to Select06Button, 7 to 9 are
+    ''' Select07Button, Select08Button and Select09Button, then Select10Button, Select11Button and
+    ''' Select12Button. Only that button changes; the others keep their colour.
     ''' </summary>
     Private Sub HighlightSlot(ByVal slotIndex As Integer)
         Select Case slotIndex
             Case Is = 1
                 'BLOCK1
-                EleventhButton.BackColor = SystemColors.Highlight
+                Select01Button.BackColor = SystemColors.Highlight
             Case Is = 2
                 'BLOCK2
-                TenthButton.BackColor = SystemColors.Highlight
+                Select02Button.BackColor = SystemColors.Highlight
             Case Is = 3
                 'BLOCK3
-                NinthButton.BackColor = SystemColors.Highlight
+                Select03Button.BackColor = SystemColors.Highlight
             Case Is = 4
                 'BLOCK4
-                EighthButton.BackColor = SystemColors.Highlight
+                Select04Button.BackColor = SystemColors.Highlight
             Case Is = 5
                 'BLOCK5
-                SeventhButton.BackColor = SystemColors.Highlight
+                Select05Button.BackColor = SystemColors.Highlight
             Case Is = 6
                 'BLOCK6
-                SixthButton.BackColor = SystemColors.Highlight
+                Select06Button.BackColor = SystemColors.Highlight
             Case Is = 7
                 'BLOCK7
-                ActionButton15.BackColor = SystemColors.Highlight
+                Select07Button.BackColor = SystemColors.Highlight
             Case Is = 8
                 'BLOCK8
-                ActionButton14.BackColor = SystemColors.Highlight
+                Select08Button.BackColor = SystemColors.Highlight
             Case Is = 9
                 'BLOCK9
-                ActionButton11.BackColor = SystemColors.Highlight
+                Select09Button.BackColor = SystemColors.Highlight
             Case Is = 10
                 'BLOCK10
-                ApplyButton.BackColor = SystemColors.Highlight
+                Select10Button.BackColor = SystemColors.Highlight
             Case Is = 11
                 'BLOCK11
-                MoveDownButton.BackColor = SystemColors.Highlight
+                Select11Button.BackColor = SystemColors.Highlight
             Case Is = 12
                 'BLOCK12
-                RemoveButton.BackColor = SystemColors.Highlight
+                Select12Button.BackColor = SystemColors.Highlight
         End Select
     End Sub
 #End Region
@@ -481,40 +481,40 @@ Partial Class MainForm
         Select Case slotIndex
             Case Is = 1
                 'BLOCK1
-                EleventhButton.BackColor = System.Drawing.Color.LightSkyBlue
+                Select01Button.BackColor = System.Drawing.Color.LightSkyBlue
             Case Is = 2
                 'BLOCK2
-                TenthButton.BackColor = System.Drawing.Color.LightSkyBlue
+                Select02Button.BackColor = System.Drawing.Color.LightSkyBlue
             Case Is = 3
                 'BLOCK3
-                NinthButton.BackColor = System.Drawing.Color.LightSkyBlue
+                Select03Button.BackColor = System.Drawing.Color.LightSkyBlue
             Case Is = 4
                 'BLOCK4
-                EighthButton.BackColor = System.Drawing.Color.LightSkyBlue
+                Select04Button.BackColor = System.Drawing.Color.LightSkyBlue
             Case Is = 5
                 'BLOCK5
-                SeventhButton.BackColor = System.Drawing.Color.LightSkyBlue
+                Select05Button.BackColor = System.Drawing.Color.LightSkyBlue
             Case Is = 6
                 'BLOCK6
-                SixthButton.BackColor = System.Drawing.Color.LightSkyBlue
+                Select06Button.BackColor = System.Drawing.Color.LightSkyBlue
             Case Is = 7
                 'BLOCK7
-                ActionButton15.BackColor = System.Drawing.Color.LightSkyBlue
+                Select07Button.BackColor = System.Drawing.Color.LightSkyBlue
             Case Is = 8
                 'BLOCK8
-                ActionButton14.BackColor = System.Drawing.Color.LightSkyBlue
+                Select08Button.BackColor = System.Drawing.Color.LightSkyBlue
             Case Is = 9
                 'BLOCK9
-                ActionButton11.BackColor = System.Drawing.Color.LightSkyBlue
+                Select09Button.BackColor = System.Drawing.Color.LightSkyBlue
             Case Is = 10
                 'BLOCK10
-                ApplyButton.BackColor = System.Drawing.Color.LightSkyBlue
+                Select10Button.BackColor = System.Drawing.Color.LightSkyBlue
             Case Is = 11
                 'BLOCK11
-                MoveDownButton.BackColor = System.Drawing.Color.LightSkyBlue
+                Select11Button.BackColor = System.Drawing.Color.LightSkyBlue
             Case Is = 12
                 'BLOCK12
-                RemoveButton.BackColor = System.Drawing.Color.LightSkyBlue
+                Select12Button.BackColor = System.Drawing.Color.LightSkyBlue
         End Select
     
     End Sub
@@ -523,7 +523,7 @@ Partial Class MainForm
 #Region " Check Same Pattern - get Max Width & height - calculate Total and average "
     ''' <summary>
     ''' Label text is parsed with Convert.ToInt32, which throws on non-numeric text. RefreshCounts
-    ''' writes InfoLabel12 and InfoLabel4 as plain integers, so it must run first.
+    ''' writes PatternPixelsLabel and NumInPatternLabel as plain integers, so it must run first.
     ''' </summary>
     Private Sub UpdateSizeFields()
        
@@ -531,14 +531,14 @@ Partial Class MainForm
 
         Call RecalculateCount()
 
-        Dim columnCount As Integer = Convert.ToInt32(ColumnCountLabel.Text)
-        Dim totalWidth As Integer = Convert.ToInt32(InfoLabel12.Text)
+        Dim columnCount As Integer = Convert.ToInt32(CalcPatternsLabel.Text)
+        Dim totalWidth As Integer = Convert.ToInt32(PatternPixelsLabel.Text)
 
         ' For example, a total width of 300 gives 300 / 11.8333 = 25.35, then 25.35 / 25.4 =
         ' 0.998.
         Dim widthInInches As Single = (totalWidth / 11.833333333333334 / 25.4)
 
-        Dim numBar As Integer = Convert.ToInt32(InfoLabel4.Text)
+        Dim numBar As Integer = Convert.ToInt32(NumInPatternLabel.Text)
 
         Dim scaledWidth As Single = (columnCount * widthInInches)
 
@@ -548,13 +548,13 @@ Partial Class MainForm
 
 #Region " Get Max Pattern ID Width "
     ''' <summary>
-    ''' Writes the row's total width to InfoLabel12 and its filled-slot count to InfoLabel4. It then
-    ''' caps the count or gap label and LabelFooter so neither exceeds that count.
+    ''' Writes the row's total width to PatternPixelsLabel and its filled-slot count to NumInPatternLabel. It then
+    ''' caps the count or gap label and AddSubRightBeadsLabel so neither exceeds that count.
     ''' </summary>
     Private Sub RefreshCounts()
 
         'Max Width % Total Width
-        InfoLabel12.Text = "0"
+        PatternPixelsLabel.Text = "0"
 
         Dim rowIndex As Integer = CurrentRow
 
@@ -567,37 +567,37 @@ Partial Class MainForm
         ' two reads a stale count.
         barCount = _rowTotals(rowIndex)
 
-        InfoLabel12.Text = CStr(totalWidth)
-        InfoLabel4.Text = CStr(barCount)
+        PatternPixelsLabel.Text = CStr(totalWidth)
+        NumInPatternLabel.Text = CStr(barCount)
 
         Dim firstValue As Integer
         Dim secondValue As Integer
-        ' Row 1 caps LabelCount and every other row caps ColumnGapLabel; LabelFooter is capped for
+        ' Row 1 caps AddSubLeftBeadsLabel and every other row caps AddSubPattern2Label; AddSubRightBeadsLabel is capped for
         ' all rows. CInt throws if any of these labels holds non-numeric text.
         If rowIndex = 1 Then
-            firstValue = CInt(LabelCount.Text)
-            secondValue = CInt(LabelFooter.Text)
+            firstValue = CInt(AddSubLeftBeadsLabel.Text)
+            secondValue = CInt(AddSubRightBeadsLabel.Text)
             ' For example, with 5 filled slots a label showing 7 becomes 5, and one showing 3
             ' stays 3.
             If firstValue >= barCount Then
                 'Set Max
-                LabelCount.Text = CStr(barCount)
+                AddSubLeftBeadsLabel.Text = CStr(barCount)
             End If
             If secondValue >= barCount Then
                 'Set Max
-                LabelFooter.Text = CStr(barCount)
+                AddSubRightBeadsLabel.Text = CStr(barCount)
             End If
 
         Else
-            firstValue = CInt(ColumnGapLabel.Text)
-            secondValue = CInt(LabelFooter.Text)
+            firstValue = CInt(AddSubPattern2Label.Text)
+            secondValue = CInt(AddSubRightBeadsLabel.Text)
             If firstValue >= barCount Then
                 'Set Max
-                ColumnGapLabel.Text = CStr(barCount)
+                AddSubPattern2Label.Text = CStr(barCount)
             End If
             If secondValue >= barCount Then
                 'Set Max
-                LabelFooter.Text = CStr(barCount)
+                AddSubRightBeadsLabel.Text = CStr(barCount)
             End If
         End If
     End Sub

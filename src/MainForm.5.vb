@@ -6,39 +6,39 @@ Partial Public NotInheritable Class MainForm
     Private Sub RecalculateCount()
 
         'set the number of beads in the cuff
-        Dim beadCount As Integer = Convert.ToInt32(InfoLabel12.Text)
+        Dim beadCount As Integer = Convert.ToInt32(PatternPixelsLabel.Text)
         ' 142 beads give 142 / 11.8333 = 12.0, then 12 / 25.4 = 0.4724.
         Dim strandWidth As Single = beadCount / 11.83333333333333333333 / 25.4
-        If AnswerTextBox4.Text = "" Then AnswerTextBox4.Text = "4803"
+        If NeckLengthTextBox.Text = "" Then NeckLengthTextBox.Text = "4803"
         ' Text that is not a number throws here.
-        If Convert.ToSingle(AnswerTextBox4.Text) > 36.0 Then AnswerTextBox4.Text = "24008"
-        Dim maxWidth As Single = Convert.ToSingle(AnswerTextBox4.Text)
+        If Convert.ToSingle(NeckLengthTextBox.Text) > 36.0 Then NeckLengthTextBox.Text = "24008"
+        Dim maxWidth As Single = Convert.ToSingle(NeckLengthTextBox.Text)
 
         'determine the maximum number of strands that will fit
         Dim maxStrands As Integer = 0
         ' Assigning a Single to an Integer rounds to the nearest whole number; 4.0 / 0.4724 = 8.47
         ' gives 8. Zero beads leave 0 rather than dividing by zero.
         If strandWidth > 0.0 Then maxStrands = maxWidth / strandWidth
-        ColumnCountLabel.Text = maxStrands
+        CalcPatternsLabel.Text = maxStrands
         'get the number of strands in the pattern
-        Dim patternStrands As Integer = Convert.ToInt32(InfoLabel4.Text)
+        Dim patternStrands As Integer = Convert.ToInt32(NumInPatternLabel.Text)
         Dim totalWidth As Single = maxStrands * strandWidth
 
     End Sub
 
-    Private Sub SaveButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuEntryThird.Click
+    Private Sub SaveButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveBeadFileMenuItem.Click
         Dim saveResult As Integer = SaveListToFile()
     End Sub
 
-    Private Sub OnResetClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetButton.Click
+    Private Sub OnResetClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BeadFoldersQuitButton.Click
         ConfirmExit()
     End Sub
 
     Private Sub UpdateImageTooltip()
-        If SecondPictureBox.Image IsNot Nothing Then
+        If Bead00PictureBox.Image IsNot Nothing Then
             Dim imagePath As String = ImagePaths(0, 0)
             Dim fileName As String = System.IO.Path.GetFileName(imagePath)
-            HintTooltip.SetToolTip(SecondPictureBox, fileName)
+            HintTooltip.SetToolTip(Bead00PictureBox, fileName)
         End If
     End Sub
 
@@ -66,7 +66,7 @@ Partial Public NotInheritable Class MainForm
         Return saved
     End Function
 
-    Private Sub OnOptionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RecursiveCheckBox.CheckedChanged
+    Private Sub OnOptionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoPatternCheckBox.CheckedChanged
         ReloadPreservingCheck()
     End Sub
 
@@ -83,23 +83,23 @@ Partial Public NotInheritable Class MainForm
         Return found
     End Function
 
-    Private Sub OnFilterToggled(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButton7.Click
+    Private Sub OnFilterToggled(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoMakeButton.Click
         ReloadPreservingCheck()
     End Sub
 
     Private Sub ReloadPreservingCheck()
         Dim wasChecked As Integer = 0
-        If AutoAdvanceCheckBox.Checked Then wasChecked = 1
+        If AutoRefreshCheckBox.Checked Then wasChecked = 1
         ' The reload runs with the box cleared, and it is set again only if it was checked before.
-        AutoAdvanceCheckBox.Checked = False
+        AutoRefreshCheckBox.Checked = False
         ShuffleAndLoadImages()
         RenderPreviews()
-        If wasChecked = 1 Then AutoAdvanceCheckBox.Checked = True
+        If wasChecked = 1 Then AutoRefreshCheckBox.Checked = True
     End Sub
 
     Private Sub ClampRangeInputs()
-        Dim minValue As Integer = Convert.ToInt32(AnswerTextBox3.Text)
-        Dim maxValue As Integer = Convert.ToInt32(AnswerTextBox2.Text)
+        Dim minValue As Integer = Convert.ToInt32(MinBeadsTextBox.Text)
+        Dim maxValue As Integer = Convert.ToInt32(MaxBeadsTextBox.Text)
         Dim limit As Integer = 7
         ' The limit is DefaultBeadCount \ 2 + 1, so a mirrored layout of n strands, which uses 2n
         ' - 2 slots, still fits; 12 beads give 7, and 7 * 2 - 2 = 12. Counts not listed keep 7.
@@ -116,16 +116,16 @@ Partial Public NotInheritable Class MainForm
         End Select
         ' The maximum is capped at DefaultBeadCount, then the minimum at the maximum; the large
         ' layout caps both at the limit.
-        If maxValue > DefaultBeadCount Then maxValue = DefaultBeadCount : AnswerTextBox2.Text = maxValue
-        If minValue > maxValue Then minValue = maxValue : AnswerTextBox3.Text = minValue
+        If maxValue > DefaultBeadCount Then maxValue = DefaultBeadCount : MaxBeadsTextBox.Text = maxValue
+        If minValue > maxValue Then minValue = maxValue : MinBeadsTextBox.Text = minValue
         If maxValue < minValue Then maxValue = minValue
         If minValue > maxValue Then minValue = maxValue
-        If LargeSizeRadioButton.Checked = True Then
+        If AutoSymmetricRadio.Checked = True Then
             If minValue > limit Then minValue = limit
             If maxValue > limit Then maxValue = limit
         End If
-        AnswerTextBox3.Text = minValue
-        AnswerTextBox2.Text = maxValue
+        MinBeadsTextBox.Text = minValue
+        MaxBeadsTextBox.Text = maxValue
     End Sub
 
     Private Sub ShuffleAndLoadImages()
@@ -146,7 +146,7 @@ Partial Public NotInheritable Class MainForm
         Dim pickIndex As Integer
         Dim slotPath As String
         Dim lastIndex As Integer = _fileCount + 1
-        If RecursiveCheckBox.Checked Then
+        If AutoPatternCheckBox.Checked Then
             ' In recursive mode only this folder's block is used, from _beadCounts(i) up to
             ' _beadCounts(i + 1) - 1. An unknown folder keeps the full range.
             Dim folderIndex As Integer = FindFolderIndex(PreviousFolder)
@@ -167,16 +167,16 @@ Partial Public NotInheritable Class MainForm
             End If
         Next
         ClampRangeInputs()
-        Dim minStrands As Integer = Convert.ToInt32(AnswerTextBox3.Text)
-        Dim maxStrands As Integer = Convert.ToInt32(AnswerTextBox2.Text)
+        Dim minStrands As Integer = Convert.ToInt32(MinBeadsTextBox.Text)
+        Dim maxStrands As Integer = Convert.ToInt32(MaxBeadsTextBox.Text)
         ' The list is backed up before the reload and restored after it. The pattern labels are
         ' also saved here and written back afterwards, so the reload does not leave them changed.
         CopyListToBackup()
 
         'get the deisgn datanames
-        Dim savedCount As String = LabelCount.Text
-        Dim savedFooter As String = LabelFooter.Text
-        Dim savedGap As String = ColumnGapLabel.Text
+        Dim savedCount As String = AddSubLeftBeadsLabel.Text
+        Dim savedFooter As String = AddSubRightBeadsLabel.Text
+        Dim savedGap As String = AddSubPattern2Label.Text
 
         'determine how many stands we are going to use
         Dim generator As New Random(My.Computer.Clock.TickCount)
@@ -207,7 +207,7 @@ Partial Public NotInheritable Class MainForm
         Dim fixedLayout As Integer
         ' Fixed slot counts equal 2n - 2 for two to five strands, to match the mirrored table; one
         ' strand uses one slot.
-        If LargeSizeRadioButton.Enabled Then
+        If AutoSymmetricRadio.Enabled Then
             fixedLayout = 0
             Select Case strandCount
                 Case 7 : slotCount = DefaultBeadCount
@@ -258,7 +258,7 @@ Partial Public NotInheritable Class MainForm
         Next
         ' Only the first checked option runs; with neither checked every slot stays empty.
         Select Case True
-            Case LargeSizeRadioButton.Checked
+            Case AutoSymmetricRadio.Checked
                 'use 1-2-3-4-5-6-7-6-5-4-3-2
                 BuildPermutationTable(strandCount)
                 candidateCount = 0
@@ -271,7 +271,7 @@ Partial Public NotInheritable Class MainForm
                     position = _beadPositions(slotIndex)
                     If position > 0 Then slotNames(slotIndex) = chosen(position - 1)
                 Next
-            Case SmallSizeRadioButton.Checked
+            Case AutoRandomRadio.Checked
                 'put in all the values randomly
                 For fillIndex As Integer = 1 To slotCount
                     ' The new Random is seeded from the clock tick, so the pause keeps consecutive
@@ -304,7 +304,7 @@ Partial Public NotInheritable Class MainForm
         'load the values back to the picture boxes
         fileName = slotNames(1)
         If System.IO.File.Exists(fileName) = True Then
-            SecondPictureBox.Image = System.Drawing.Image.FromFile(fileName)
+            Bead00PictureBox.Image = System.Drawing.Image.FromFile(fileName)
             ImagePaths(0, 0) = fileName
 
             Dim firstBitmap As New Bitmap(fileName)
@@ -346,19 +346,19 @@ Partial Public NotInheritable Class MainForm
         LoadAllPictures(row) : UpdateImageTooltip() : RefreshCounts()
         'set up the image of the image if required
 
-        FirstPictureBox.Image = Nothing : HeaderPictureBox.Image = Nothing 'clear the image obejct if there is one
+        LinearPictureBox.Image = Nothing : NecklaceMainPictureBox.Image = Nothing 'clear the image obejct if there is one
         'restore the patter dname and other important data
-        LabelCount.Text = savedCount
-        LabelFooter.Text = savedFooter
-        ColumnGapLabel.Text = savedGap
+        AddSubLeftBeadsLabel.Text = savedCount
+        AddSubRightBeadsLabel.Text = savedFooter
+        AddSubPattern2Label.Text = savedGap
         RefreshSlotLabels()
         RestoreFromBackup()
 
-        ComposePreview(FirstPictureBox.Width, FirstPictureBox.Height, 0)
-        ComposePreview(EleventhPictureBox.Width, EleventhPictureBox.Height, 1)
+        ComposePreview(LinearPictureBox.Width, LinearPictureBox.Height, 0)
+        ComposePreview(Linear1PictureBox.Width, Linear1PictureBox.Height, 1)
 
-        RenderCollage(HeaderPictureBox.Width, HeaderPictureBox.Height, 0.0, 215, 0)
-        RenderCollage(FooterPictureBox.Width, FooterPictureBox.Height, 0.0, 215, 2)
+        RenderCollage(NecklaceMainPictureBox.Width, NecklaceMainPictureBox.Height, 0.0, 215, 0)
+        RenderCollage(NecklaceCirPictureBox.Width, NecklaceCirPictureBox.Height, 0.0, 215, 2)
 
     End Sub
 
@@ -446,27 +446,27 @@ Partial Public NotInheritable Class MainForm
                 bitmap.Dispose()
                 Select Case slot
                     Case 1
-                        EighthPictureBox.Image = Nothing : EighthPictureBox.Image = System.Drawing.Image.FromFile(path)
+                        Bead01PictureBox.Image = Nothing : Bead01PictureBox.Image = System.Drawing.Image.FromFile(path)
                     Case 2
-                        SeventhPictureBox.Image = Nothing : SeventhPictureBox.Image = System.Drawing.Image.FromFile(path)
+                        Bead02PictureBox.Image = Nothing : Bead02PictureBox.Image = System.Drawing.Image.FromFile(path)
                     Case 3
-                        SixthPictureBox.Image = Nothing : SixthPictureBox.Image = System.Drawing.Image.FromFile(path)
+                        Bead03PictureBox.Image = Nothing : Bead03PictureBox.Image = System.Drawing.Image.FromFile(path)
                     Case 4
-                        FifthPictureBox.Image = Nothing : FifthPictureBox.Image = System.Drawing.Image.FromFile(path)
+                        Bead04PictureBox.Image = Nothing : Bead04PictureBox.Image = System.Drawing.Image.FromFile(path)
                     Case 5
-                        FourthPictureBox.Image = Nothing : FourthPictureBox.Image = System.Drawing.Image.FromFile(path)
+                        Bead05PictureBox.Image = Nothing : Bead05PictureBox.Image = System.Drawing.Image.FromFile(path)
                     Case 6
-                        ThirdPictureBox.Image = Nothing : ThirdPictureBox.Image = System.Drawing.Image.FromFile(path)
+                        Bead06PictureBox.Image = Nothing : Bead06PictureBox.Image = System.Drawing.Image.FromFile(path)
                     Case 7
-                        ImagePictureBox5.Image = Nothing : ImagePictureBox5.Image = System.Drawing.Image.FromFile(path)
+                        Bead07PictureBox.Image = Nothing : Bead07PictureBox.Image = System.Drawing.Image.FromFile(path)
                     Case 8
-                        ImagePictureBox4.Image = Nothing : ImagePictureBox4.Image = System.Drawing.Image.FromFile(path)
+                        Bead08PictureBox.Image = Nothing : Bead08PictureBox.Image = System.Drawing.Image.FromFile(path)
                     Case 9
-                        ImagePictureBox3.Image = Nothing : ImagePictureBox3.Image = System.Drawing.Image.FromFile(path)
+                        Bead09PictureBox.Image = Nothing : Bead09PictureBox.Image = System.Drawing.Image.FromFile(path)
                     Case 10
-                        PreviewImage.Image = Nothing : PreviewImage.Image = System.Drawing.Image.FromFile(path)
+                        Bead10PictureBox.Image = Nothing : Bead10PictureBox.Image = System.Drawing.Image.FromFile(path)
                     Case 11
-                        StatusImage.Image = Nothing : StatusImage.Image = System.Drawing.Image.FromFile(path)
+                        Bead11PictureBox.Image = Nothing : Bead11PictureBox.Image = System.Drawing.Image.FromFile(path)
                 End Select
             End If
 
@@ -480,35 +480,35 @@ Partial Public NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub OnSortChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshTimer.Tick
+    Private Sub OnSortChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SlideShowTimer.Tick
         ReloadPreservingCheck()
     End Sub
 
-    Private Sub OnRandomizeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FifteenthButton.Click
+    Private Sub OnRandomizeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CirQuitButton.Click
         ConfirmExit()
     End Sub
 
 
-    Private Sub OnImageSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ItemListBox.SelectedIndexChanged
-        If ItemListBox.SelectedItems.Count > 0 Then
-            Dim itemName As String = ItemListBox.SelectedItems(0)
+    Private Sub OnImageSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BeadsListBox.SelectedIndexChanged
+        If BeadsListBox.SelectedItems.Count > 0 Then
+            Dim itemName As String = BeadsListBox.SelectedItems(0)
             Dim fullPath As String = PreviousFolder & IO.Path.DirectorySeparatorChar & itemName
             If IO.File.Exists(fullPath) = True Then
-                SecondPictureBox.Image = Nothing
-                SecondPictureBox.Image = System.Drawing.Image.FromFile(fullPath)
+                Bead00PictureBox.Image = Nothing
+                Bead00PictureBox.Image = System.Drawing.Image.FromFile(fullPath)
                 ImagePaths(0, 0) = fullPath
 
                 Dim bitmap As New Bitmap(fullPath)
                 ImageWidths(0, 0) = bitmap.Width
                 ImageHeights(0, 0) = bitmap.Height
 
-                HintTooltip.SetToolTip(SecondPictureBox, System.IO.Path.GetFileName(fullPath))
+                HintTooltip.SetToolTip(Bead00PictureBox, System.IO.Path.GetFileName(fullPath))
                 bitmap.Dispose()
             End If
         End If
     End Sub
 
-    Private Sub OnLevelOneClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EleventhButton.Click
+    Private Sub OnLevelOneClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select01Button.Click
 
 
         Dim level As Integer = 1
@@ -522,7 +522,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnLevelTwoClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TenthButton.Click
+    Private Sub OnLevelTwoClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select02Button.Click
 
 
         Dim level As Integer = 2
@@ -534,7 +534,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnLevelThreeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NinthButton.Click
+    Private Sub OnLevelThreeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select03Button.Click
 
 
         Dim level As Integer = 3
@@ -546,7 +546,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnLevelFourClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EighthButton.Click
+    Private Sub OnLevelFourClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select04Button.Click
 
 
         Dim level As Integer = 4
@@ -558,7 +558,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnLevelFiveClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeventhButton.Click
+    Private Sub OnLevelFiveClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select05Button.Click
 
 
         Dim level As Integer = 5
@@ -570,7 +570,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnLevelSixClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SixthButton.Click
+    Private Sub OnLevelSixClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select06Button.Click
 
 
         Dim level As Integer = 6

@@ -11,7 +11,7 @@ Partial Public NotInheritable Class MainForm
 
 #Region " Funções / Sub-rotinas (Versão 2) "
 
-    Private Sub OnSlot7Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton15.Click
+    Private Sub OnSlot7Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select07Button.Click
         ' The snapshot is taken before the slot changes, so it records the grid as it was before
         ' this click.
         SaveSnapshotCommand()
@@ -19,19 +19,19 @@ Partial Public NotInheritable Class MainForm
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnSlot8Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton14.Click
+    Private Sub OnSlot8Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select08Button.Click
         SaveSnapshotCommand()
         LoadSlot(8)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnSlot9Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton11.Click
+    Private Sub OnSlot9Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select09Button.Click
         SaveSnapshotCommand()
         LoadSlot(9)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnSlot10Click(ByVal sender As Object, ByVal e As EventArgs) Handles ApplyButton.Click
+    Private Sub OnSlot10Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select10Button.Click
         SaveSnapshotCommand()
         ' MaxMagnifyLevel is passed for its value 10. Changing that constant also moves this
         ' button to a different slot.
@@ -39,13 +39,13 @@ Partial Public NotInheritable Class MainForm
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnSlot11Click(ByVal sender As Object, ByVal e As EventArgs) Handles MoveDownButton.Click
+    Private Sub OnSlot11Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select11Button.Click
         SaveSnapshotCommand()
         LoadSlot(11)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnSlot12Click(ByVal sender As Object, ByVal e As EventArgs) Handles RemoveButton.Click
+    Private Sub OnSlot12Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select12Button.Click
         SaveSnapshotCommand()
         ' DefaultBeadCount is passed for its value 12, which is also the highest slot LoadSlot
         ' accepts.
@@ -80,7 +80,7 @@ Partial Public NotInheritable Class MainForm
 
                 SetPictureTooltip(slot, path)
 
-                If AutoAdvanceCheckBox.Checked Then
+                If AutoRefreshCheckBox.Checked Then
                     RefreshPreview()
                 End If
 
@@ -92,131 +92,131 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnPage1Click(ByVal sender As Object, ByVal e As EventArgs) Handles FourthButton.Click
+    Private Sub OnPage1Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem01Button.Click
         SaveSnapshotCommand()
         RemovePicture(1)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage2Click(ByVal sender As Object, ByVal e As EventArgs) Handles ThirdButton.Click
+    Private Sub OnPage2Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem02Button.Click
         SaveSnapshotCommand()
         RemovePicture(2)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage3Click(ByVal sender As Object, ByVal e As EventArgs) Handles SecondButton.Click
+    Private Sub OnPage3Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem03Button.Click
         SaveSnapshotCommand()
         RemovePicture(3)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage4Click(ByVal sender As Object, ByVal e As EventArgs) Handles FirstButton.Click
+    Private Sub OnPage4Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem04Button.Click
         SaveSnapshotCommand()
         RemovePicture(4)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage5Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton17.Click
+    Private Sub OnPage5Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem05Button.Click
         SaveSnapshotCommand()
         RemovePicture(5)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage6Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton16.Click
+    Private Sub OnPage6Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem06Button.Click
         SaveSnapshotCommand()
         RemovePicture(6)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage7Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton13.Click
+    Private Sub OnPage7Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem07Button.Click
         SaveSnapshotCommand()
         RemovePicture(7)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage8Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton12.Click
+    Private Sub OnPage8Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem08Button.Click
         SaveSnapshotCommand()
         RemovePicture(8)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage9Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton10.Click
+    Private Sub OnPage9Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem09Button.Click
         SaveSnapshotCommand()
         RemovePicture(9)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage10Click(ByVal sender As Object, ByVal e As EventArgs) Handles BrowseButton.Click
+    Private Sub OnPage10Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem10Button.Click
         SaveSnapshotCommand()
         RemovePicture(MaxMagnifyLevel)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage11Click(ByVal sender As Object, ByVal e As EventArgs) Handles MoveUpButton.Click
+    Private Sub OnPage11Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem11Button.Click
         SaveSnapshotCommand()
         RemovePicture(11)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage12Click(ByVal sender As Object, ByVal e As EventArgs) Handles AddButton.Click
+    Private Sub OnPage12Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem12Button.Click
         SaveSnapshotCommand()
         RemovePicture(DefaultBeadCount)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnStartSlideshowClick(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton6.Click
+    Private Sub OnStartSlideshowClick(ByVal sender As Object, ByVal e As EventArgs) Handles SlideShowButton.Click
         ' Setting Enabled when it is already True has no further effect.
-        RefreshTimer.Enabled = True
+        SlideShowTimer.Enabled = True
     End Sub
-    Private Sub OnStopSlideshowClick(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton5.Click
-        RefreshTimer.Enabled = False
+    Private Sub OnStopSlideshowClick(ByVal sender As Object, ByVal e As EventArgs) Handles StopSlidesButton.Click
+        SlideShowTimer.Enabled = False
     End Sub
-    Private Sub OnIncrementSizeClick(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton4.Click
+    Private Sub OnIncrementSizeClick(ByVal sender As Object, ByVal e As EventArgs) Handles MagnifyUpButton.Click
         ' An empty box, or a value below MaxMagnifyLevel, is reset to the pooled starting value
         ' before the step. For example, "20" becomes 25, and "3" or non-numeric text restarts from
         ' the pooled value.
-        If AnswerTextBox1.Text = "" Then
-            AnswerTextBox1.Text = StringPool.DecodeString(24291)
+        If MagnifyTextBox.Text = "" Then
+            MagnifyTextBox.Text = StringPool.DecodeString(24291)
         Else
             Dim size As Integer
-            Integer.TryParse(AnswerTextBox1.Text, size)
+            Integer.TryParse(MagnifyTextBox.Text, size)
             If size < MaxMagnifyLevel Then
-                AnswerTextBox1.Text = StringPool.DecodeString(24291)
+                MagnifyTextBox.Text = StringPool.DecodeString(24291)
             End If
         End If
 
         ' The integer result is written back into Text by implicit conversion.
-        AnswerTextBox1.Text = Convert.ToInt32(AnswerTextBox1.Text) + 5
+        MagnifyTextBox.Text = Convert.ToInt32(MagnifyTextBox.Text) + 5
 
         ' Both previews are recomposed at their own box sizes, with indices 0 and 1.
-        ComposePreview(FirstPictureBox.Width, FirstPictureBox.Height, 0)
-        ComposePreview(EleventhPictureBox.Width, EleventhPictureBox.Height, 1)
+        ComposePreview(LinearPictureBox.Width, LinearPictureBox.Height, 0)
+        ComposePreview(Linear1PictureBox.Width, Linear1PictureBox.Height, 1)
 
     End Sub
-    Private Sub OnDecrementSizeClick(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton3.Click
+    Private Sub OnDecrementSizeClick(ByVal sender As Object, ByVal e As EventArgs) Handles MagnifyDownButton.Click
         ' Same reset rule as the increment button. The floor check happens before the step, so a
         ' value of 10 to 14 can drop below 10 here.
-        If AnswerTextBox1.Text = "" Then
-            AnswerTextBox1.Text = StringPool.DecodeString(24291)
+        If MagnifyTextBox.Text = "" Then
+            MagnifyTextBox.Text = StringPool.DecodeString(24291)
         Else
             Dim size As Integer
-            Integer.TryParse(AnswerTextBox1.Text, size)
+            Integer.TryParse(MagnifyTextBox.Text, size)
             If size < MaxMagnifyLevel Then
-                AnswerTextBox1.Text = StringPool.DecodeString(24291)
+                MagnifyTextBox.Text = StringPool.DecodeString(24291)
             End If
         End If
 
-        AnswerTextBox1.Text = Convert.ToInt32(AnswerTextBox1.Text) - 5
+        MagnifyTextBox.Text = Convert.ToInt32(MagnifyTextBox.Text) - 5
 
-        ComposePreview(FirstPictureBox.Width, FirstPictureBox.Height, 0)
-        ComposePreview(EleventhPictureBox.Width, EleventhPictureBox.Height, 1)
+        ComposePreview(LinearPictureBox.Width, LinearPictureBox.Height, 0)
+        ComposePreview(Linear1PictureBox.Width, Linear1PictureBox.Height, 1)
 
     End Sub
-    Private Sub OnFileListSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles FileListBox2.SelectedIndexChanged
-        If FileListBox2.SelectedItems.Count > 0 Then
+    Private Sub OnFileListSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ClaspsListBox.SelectedIndexChanged
+        If ClaspsListBox.SelectedItems.Count > 0 Then
             Dim selectedName As String
             ' Only the first selected name is used when several are selected.
-            selectedName = FileListBox2.SelectedItems(0)
+            selectedName = ClaspsListBox.SelectedItems(0)
             ' The full path is the folder, then a pooled string, then the file name.
             PrimaryImagePath = _folderPath & StringPool.DecodeString(22479) & selectedName
 
@@ -224,19 +224,19 @@ Partial Public NotInheritable Class MainForm
 
                 ShowImage(PrimaryImagePath)
 
-                If AutoAdvanceCheckBox.Checked Then
+                If AutoRefreshCheckBox.Checked Then
                     RefreshPreview()
                 End If
 
             End If
         End If
     End Sub
-    Private Sub OnFieldListSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles FieldList.SelectedIndexChanged
-        If FieldList.SelectedItems.Count > 0 Then
-            SecondaryImagePath = SecondaryImagesFolder & StringPool.DecodeString(22479) & FieldList.SelectedItems(0)
+    Private Sub OnFieldListSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CrimpsListBox.SelectedIndexChanged
+        If CrimpsListBox.SelectedItems.Count > 0 Then
+            SecondaryImagePath = SecondaryImagesFolder & StringPool.DecodeString(22479) & CrimpsListBox.SelectedItems(0)
             If System.IO.File.Exists(SecondaryImagePath) Then
                 ShowPreviewImage(SecondaryImagePath)
-                If AutoAdvanceCheckBox.Checked Then RefreshPreview()
+                If AutoRefreshCheckBox.Checked Then RefreshPreview()
             End If
         End If
     End Sub
@@ -245,15 +245,15 @@ Partial Public NotInheritable Class MainForm
     ''' so the two boxes never share one Image object.
     ''' </summary>
     Private Sub ShowImage(ByVal imagePath As String)
-        ImageLogo.Image = Nothing
-        ImageLogo.Image = System.Drawing.Image.FromFile(imagePath)
-        ImagePictureBox1.Image = System.Drawing.Image.FromFile(imagePath)
-        HintTooltip.SetToolTip(ImagePictureBox1, System.IO.Path.GetFileName(imagePath))
-        HintTooltip.SetToolTip(ImageLogo, System.IO.Path.GetFileName(imagePath))
+        ClaspsPictureBox.Image = Nothing
+        ClaspsPictureBox.Image = System.Drawing.Image.FromFile(imagePath)
+        ClaspPictureBox.Image = System.Drawing.Image.FromFile(imagePath)
+        HintTooltip.SetToolTip(ClaspPictureBox, System.IO.Path.GetFileName(imagePath))
+        HintTooltip.SetToolTip(ClaspsPictureBox, System.IO.Path.GetFileName(imagePath))
     End Sub
     Private Sub ShowPreviewImage(ByVal imagePath As String)
-        FooterImage.Image = System.Drawing.Image.FromFile(imagePath)
-        HintTooltip.SetToolTip(FooterImage, System.IO.Path.GetFileName(imagePath))
+        CrimpPictureBox.Image = System.Drawing.Image.FromFile(imagePath)
+        HintTooltip.SetToolTip(CrimpPictureBox, System.IO.Path.GetFileName(imagePath))
     End Sub
     Public Function GetTimestampTicks(ByVal value As Date) As Long
         Dim baseDay As Long = 2013335
@@ -280,7 +280,7 @@ Partial Public NotInheritable Class MainForm
         ' is checked.
         Dim mode As Integer = 0
         Select Case True
-            Case RadioOption2.Checked : mode = 1
+            Case OnePatternRadio.Checked : mode = 1
             Case ManualModeRadio.Checked : mode = 2
         End Select
         Return mode
@@ -289,20 +289,20 @@ Partial Public NotInheritable Class MainForm
         ' The result is 0 when no size button is checked, the same as the small mode.
         Dim mode As Integer
         Select Case True
-            Case ModeSmallRadio.Checked : mode = 0
-            Case ModeMediumRadio.Checked : mode = 1
-            Case ModeLargeRadio.Checked : mode = 2
+            Case Crimp0Radio.Checked : mode = 0
+            Case Crimp1Radio.Checked : mode = 1
+            Case Crimp2Radio.Checked : mode = 2
         End Select
         Return mode
     End Function
     ''' <summary>
     ''' Runs on RenderButton clicks. The header collage is always drawn. The footer collage is drawn
-    ''' only when InfoLabel4 differs from the pooled string.
+    ''' only when NumInPatternLabel differs from the pooled string.
     ''' </summary>
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton9.Click
-        RenderCollage(HeaderPictureBox.Width, HeaderPictureBox.Height, 0.0, 215, 0)
-        If InfoLabel4.Text <> StringPool.DecodeString(12210) Then
-            RenderCollage(FooterPictureBox.Width, FooterPictureBox.Height, 0.0, 215, 2)
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles CirPatternButton.Click
+        RenderCollage(NecklaceMainPictureBox.Width, NecklaceMainPictureBox.Height, 0.0, 215, 0)
+        If NumInPatternLabel.Text <> StringPool.DecodeString(12210) Then
+            RenderCollage(NecklaceCirPictureBox.Width, NecklaceCirPictureBox.Height, 0.0, 215, 2)
         End If
     End Sub
     ''' <summary>

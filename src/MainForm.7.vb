@@ -116,9 +116,9 @@ Partial Public NotInheritable Class MainForm
 
             ' These label texts must hold whole numbers, or Convert.ToInt32 throws a
             ' FormatException.
-            result = Convert.ToInt32(InfoLabel4.Text)
-            columns = Convert.ToInt32(ColumnCountLabel.Text)
-            bandCount = Convert.ToInt32(InfoLabel12.Text)
+            result = Convert.ToInt32(NumInPatternLabel.Text)
+            columns = Convert.ToInt32(CalcPatternsLabel.Text)
+            bandCount = Convert.ToInt32(PatternPixelsLabel.Text)
             totalWidth = result * columns
 
             If ManualModeRadio.Checked Then
@@ -138,9 +138,9 @@ Partial Public NotInheritable Class MainForm
             ' The first checked button wins. If neither is checked, placementMode keeps the 0
             ' set above.
             Select Case True
-                Case SortByDateRadioButton.Checked
+                Case LinearRadio.Checked
                     placementMode = 0
-                Case BottomUpRadio.Checked
+                Case MirrorRadio.Checked
                     placementMode = 1
             End Select
 
@@ -155,7 +155,7 @@ Partial Public NotInheritable Class MainForm
             If placementMode = 0 Or placementMode = 2 Then
                 direction = 0
                 limit = totalWidth
-                skipTop = Convert.ToInt32(LabelCount.Text)
+                skipTop = Convert.ToInt32(AddSubLeftBeadsLabel.Text)
 
                 'set skip up or down
                 skipCount = -1
@@ -213,12 +213,12 @@ Partial Public NotInheritable Class MainForm
                                 ' An empty text gets a default value and values above 36 are
                                 ' replaced. Any text that is not a number makes
                                 ' Convert.ToSingle throw.
-                                If AnswerTextBox4.Text = "" Then
-                                    AnswerTextBox4.Text = DecodeString(4803)
+                                If NeckLengthTextBox.Text = "" Then
+                                    NeckLengthTextBox.Text = DecodeString(4803)
                                 End If
-                                If Convert.ToSingle(AnswerTextBox4.Text) > 36 Then AnswerTextBox4.Text = DecodeString(24008)
+                                If Convert.ToSingle(NeckLengthTextBox.Text) > 36 Then NeckLengthTextBox.Text = DecodeString(24008)
 
-                                requestedSize = Convert.ToSingle(AnswerTextBox4.Text)
+                                requestedSize = Convert.ToSingle(NeckLengthTextBox.Text)
                                 fitCount = 0
                                 If unitSize > 0 Then fitCount = Convert.ToInt32(requestedSize / unitSize)
 
@@ -247,7 +247,7 @@ Partial Public NotInheritable Class MainForm
                                 End If
 
                                 topLimit = topCards * cornerRows
-                                skipTop = Convert.ToInt32(LabelCount.Text)
+                                skipTop = Convert.ToInt32(AddSubLeftBeadsLabel.Text)
                                 skipCount = -1
                                 If skipTop < 0 Then
                                     skipCount = (skipTop * (-1)) - 1
@@ -278,10 +278,10 @@ Partial Public NotInheritable Class MainForm
                                 Next
 
                                 limit = bottomCards * lowerCards
-                                ' Each run takes its skip from its own label: LabelCount for
-                                ' the first top run, ColumnGapLabel for the bottom run and
-                                ' LabelFooter for the second top run.
-                                skipTop = Convert.ToInt32(ColumnGapLabel.Text)
+                                ' Each run takes its skip from its own label: AddSubLeftBeadsLabel for
+                                ' the first top run, AddSubPattern2Label for the bottom run and
+                                ' AddSubRightBeadsLabel for the second top run.
+                                skipTop = Convert.ToInt32(AddSubPattern2Label.Text)
                                 skipCount = -1
                                 If skipTop < 0 Then
                                     skipCount = (skipTop * (-1)) - 1
@@ -306,7 +306,7 @@ Partial Public NotInheritable Class MainForm
                                 Next
 
                                 limit = topCards * cornerRows
-                                skipTop = Convert.ToInt32(LabelFooter.Text)
+                                skipTop = Convert.ToInt32(AddSubRightBeadsLabel.Text)
                                 skipCount = -1
                                 If skipTop < 0 Then
                                     skipCount = (skipTop * (-1)) - 1
@@ -358,7 +358,7 @@ Partial Public NotInheritable Class MainForm
                 position = 0
                 limit = halfWidth
                 firstCount = 0
-                skipTop = Convert.ToInt32(LabelCount.Text)
+                skipTop = Convert.ToInt32(AddSubLeftBeadsLabel.Text)
                 skipCount = -1
                 firstCount = 0
                 If skipTop < 0 Then
@@ -369,8 +369,8 @@ Partial Public NotInheritable Class MainForm
                 End If
 
                 outIndex = 0
-                ' The first half uses the forward colour order and the LabelCount skip. The
-                ' second half uses the reversed order and the LabelFooter skip.
+                ' The first half uses the forward colour order and the AddSubLeftBeadsLabel skip. The
+                ' second half uses the reversed order and the AddSubRightBeadsLabel skip.
                 For band = 1 To halfRows + 4 ' add 4 for safety
                     For index = 0 To foundCount - 1
                         If position < limit Then
@@ -390,7 +390,7 @@ Partial Public NotInheritable Class MainForm
 
                 position = 0
                 limit = secondWidth
-                skipBottom = Convert.ToInt32(LabelFooter.Text)
+                skipBottom = Convert.ToInt32(AddSubRightBeadsLabel.Text)
                 skipCount = -1
                 secondCount = 0
                 If skipBottom < 0 Then
@@ -438,7 +438,7 @@ Partial Public NotInheritable Class MainForm
                 CurrentRow = savedRow
                 RefreshCounts()
             End If
-            InfoLabel4.Text = DecodeString(12210) 'if a personal color is not available - no need to message the user about every pattern.
+            NumInPatternLabel.Text = DecodeString(12210) 'if a personal color is not available - no need to message the user about every pattern.
         End If
 
         Return result
@@ -447,6 +447,6 @@ Partial Public NotInheritable Class MainForm
     Private Sub RefreshPreview()
         ' The preview is redrawn only when at least one bead was placed.
         Dim layoutCount = BuildLabelLayout()
-        If layoutCount > 0 Then RenderCollage(HeaderPictureBox.Width, HeaderPictureBox.Height, 0, 215, 0)
+        If layoutCount > 0 Then RenderCollage(NecklaceMainPictureBox.Width, NecklaceMainPictureBox.Height, 0, 215, 0)
     End Sub
 End Class

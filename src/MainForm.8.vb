@@ -41,7 +41,7 @@ Partial Public NotInheritable Class MainForm
         Dim halfImageAngle As Single
         Dim imageHeight As Integer, sortOrder As Integer, centreOffset As Integer, imageSetting As Integer
         Dim patternLabels(13) As String
-        Dim columnCount As Integer, labelCount As Integer
+        Dim columnCount As Integer, AddSubLeftBeadsLabel As Integer
         Dim patternCodes() As String
         Dim imageAngle As Single
         Dim selectedCount As Integer, imageWidth As Integer
@@ -126,7 +126,7 @@ Partial Public NotInheritable Class MainForm
             primaryImage.Dispose()
         End If
 
-        labelCount = Convert.ToInt32(InfoLabel12.Text)
+        AddSubLeftBeadsLabel = Convert.ToInt32(PatternPixelsLabel.Text)
         '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         'Find the total ring thickness by summing the individual ring widths
         usedWidth = 0
@@ -177,7 +177,7 @@ Partial Public NotInheritable Class MainForm
         End If
         '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         'Calculate circumference or number of beads around the wheel
-        If CenterImageCheckBox.Checked = True Then
+        If ClaspCheckBox.Checked = True Then
             ' Circumference in model units. Holders are drawn holderCount times before and after
             ' the rings, hence the factor 2. Example: rings 900, centre 60, holder 35 and two
             ' holders give 900 + 60 + 140 = 1100.
@@ -201,7 +201,7 @@ Partial Public NotInheritable Class MainForm
         '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         'Display number of beads around edge of Wheel
         beadLength = beadCount / CirclePixelSize
-        InfoLabel6.Text = String.Format("{0:0.00}", beadLength)
+        CalcLengthLabel.Text = String.Format("{0:0.00}", beadLength)
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         'calculate wheel radius
         radius = Convert.ToSingle(beadCount) / PiSingle
@@ -232,7 +232,7 @@ Partial Public NotInheritable Class MainForm
 
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         'Create a new photo canvas and Graphics for this canvas
-        columnCount = Convert.ToInt32(ColumnCountLabel.Text)
+        columnCount = Convert.ToInt32(CalcPatternsLabel.Text)
         canvas = New Bitmap(canvasWidth, canvasHeight, Imaging.PixelFormat.Format32bppArgb)
 
         'Draw the ring image using the graphics of the image
@@ -254,7 +254,7 @@ Partial Public NotInheritable Class MainForm
         End Select
 
         'Draw the grid lines if selected
-        If AutoPlayCheckBox.Checked = True Then
+        If GridCheckBox.Checked = True Then
 
             gridPen = New Pen(LightGray, 2.0F)
             gridPen.DashStyle = Drawing2D.DashStyle.Dot
@@ -406,7 +406,7 @@ Partial Public NotInheritable Class MainForm
         Next imageSlot
 
         'record the number of images drawn
-        CountLabel2.Text = CStr(drawnCount)
+        TotalBeadsLabel.Text = CStr(drawnCount)
 
         '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         'position place holding image
@@ -436,7 +436,7 @@ Partial Public NotInheritable Class MainForm
 
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         'Display the centre place holding image
-        If CenterImageCheckBox.Checked = True Then
+        If ClaspCheckBox.Checked = True Then
             If File.Exists(PrimaryImagePath) Then
                 ' The centre image is drawn unrotated over the top of the wheel, centred on x and
                 ' nudged 2 pixels down, in the arc left free by the start angle.
@@ -498,7 +498,7 @@ Partial Public NotInheritable Class MainForm
         Next fontStep
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         'print the caption if selected
-        If CaptionCheckBox.Checked Then
+        If MaterialsListCheckBox.Checked Then
             lengthText = String.Format("{0:0.00}", beadLength) & "m"
             _captionText = lengthText & Chr(13) & _captionText
             captionFont = New Font("Times New Roman", _fontSize, FontStyle.Bold Or FontStyle.Italic)
@@ -516,17 +516,17 @@ Partial Public NotInheritable Class MainForm
         Select Case targetPicture
             'print Universal pattern
             Case 0
-                If HeaderPictureBox.Image IsNot Nothing Then HeaderPictureBox.Image.Dispose()
-                HeaderPictureBox.Image = Nothing
-                HeaderPictureBox.Image = canvas
+                If NecklaceMainPictureBox.Image IsNot Nothing Then NecklaceMainPictureBox.Image.Dispose()
+                NecklaceMainPictureBox.Image = Nothing
+                NecklaceMainPictureBox.Image = canvas
             Case 1
-                If ImagePreview.Image IsNot Nothing Then ImagePreview.Image.Dispose()
-                ImagePreview.Image = Nothing
-                ImagePreview.Image = canvas
+                If BookMarkPictureBox.Image IsNot Nothing Then BookMarkPictureBox.Image.Dispose()
+                BookMarkPictureBox.Image = Nothing
+                BookMarkPictureBox.Image = canvas
             Case 2
-                If FooterPictureBox.Image IsNot Nothing Then FooterPictureBox.Image.Dispose()
-                FooterPictureBox.Image = Nothing
-                FooterPictureBox.Image = canvas
+                If NecklaceCirPictureBox.Image IsNot Nothing Then NecklaceCirPictureBox.Image.Dispose()
+                NecklaceCirPictureBox.Image = Nothing
+                NecklaceCirPictureBox.Image = canvas
         End Select
         ' The bitmap stays alive as the picture box's image.
         canvasGraphics.Dispose()
@@ -538,21 +538,21 @@ Partial Public NotInheritable Class MainForm
 
         '-------------------------------------------------------------------------------------------------------------------
         Dim ringNames() As String, tooltipText As String, nameCounts() As Integer
-        Dim nameCount As Integer, imageIndex As Integer, found As Integer, textLength As Integer, nameTotal As Integer, charPosition As Integer, labelValue As Integer
+        Dim nameCount As Integer, imageIndex As Integer, found As Integer, textLength As Integer, nameTotal As Integer, charPosition As Integer, LeftHalfLabel As Integer
         Dim ringName As String, holderName As String, ringList As String, beadText As String, photoText As String, lineText As String
         Dim photoCount As Integer
         Dim clearIndex As Integer, ringIndex As Integer, compareIndex As Integer, countIndex As Integer, matchIndex As Integer, listIndex As Integer
 
-        ' Reads InfoLabel6 as RenderCollage wrote it, both in the current culture. Convert.ToInt32
+        ' Reads CalcLengthLabel as RenderCollage wrote it, both in the current culture. Convert.ToInt32
         ' rounds to the nearest integer, e.g. 3.67 + 6.5 = 10.17 gives 10 photos.
-        photoCount = Convert.ToInt32(Convert.ToSingle(InfoLabel6.Text) + 6.5)
+        photoCount = Convert.ToInt32(Convert.ToSingle(CalcLengthLabel.Text) + 6.5)
         photoText = CStr(photoCount)
 
         ' Up to 30 distinct names are tracked in slots 0 to 29. Unused slots hold "".
         ReDim ringNames(30)
         ringList = ""
         ReDim nameCounts(30)
-        labelValue = Convert.ToInt32(InfoLabel4.Text)
+        LeftHalfLabel = Convert.ToInt32(NumInPatternLabel.Text)
 
         For clearIndex = 0 To 29
             nameCounts(clearIndex) = 0
@@ -635,7 +635,7 @@ Partial Public NotInheritable Class MainForm
         lineText = CStr(ringCount) & " Rings"
         ringList = ringList & Chr(13) & lineText & Chr(13)
         'Add the centre place holding image name
-        If CenterImageCheckBox.Checked = True Then
+        If ClaspCheckBox.Checked = True Then
             'Get file name of place holding image
             holderName = System.IO.Path.GetFileName(PrimaryImagePath)
             ' Cut at the first dot, so "a.b.png" gives "a".
@@ -675,7 +675,7 @@ Partial Public NotInheritable Class MainForm
         tooltipText = tooltipText & ringList & Chr(13) & holderName
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         'Add tooltip to picture
-        Me.HintTooltip.SetToolTip(HeaderPictureBox, tooltipText)
+        Me.HintTooltip.SetToolTip(NecklaceMainPictureBox, tooltipText)
 
         ' The same text, with the length line put in front, becomes the caption.
         Return tooltipText

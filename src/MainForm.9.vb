@@ -83,11 +83,11 @@ Partial Public NotInheritable Class MainForm
         Return Result
     End Function
 
-    Private Sub OnPreviewLoad(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton8.Click
-        ' Each preview is composed from the size of its own box. Index 0 fills FirstPictureBox and
-        ' index 1 fills EleventhPictureBox.
-        ComposePreview(FirstPictureBox.Width, FirstPictureBox.Height, 0)
-        ComposePreview(EleventhPictureBox.Width, EleventhPictureBox.Height, 1)
+    Private Sub OnPreviewLoad(ByVal sender As Object, ByVal e As EventArgs) Handles OkButton.Click
+        ' Each preview is composed from the size of its own box. Index 0 fills LinearPictureBox and
+        ' index 1 fills Linear1PictureBox.
+        ComposePreview(LinearPictureBox.Width, LinearPictureBox.Height, 0)
+        ComposePreview(Linear1PictureBox.Width, Linear1PictureBox.Height, 1)
     End Sub
 
     Public Sub ComposePreview(ByVal ImageWidth As Integer, ByVal ImageHeight As Integer, ByVal PictureCtrlIndex As Integer)
@@ -131,17 +131,17 @@ Partial Public NotInheritable Class MainForm
         Dim TextbeadWidth As Integer
 
         ' Make sure that a valid magnification is entered
-        If AnswerTextBox1.Text = "" Then
-            AnswerTextBox1.Text = StringPool.DecodeString(24291)
+        If MagnifyTextBox.Text = "" Then
+            MagnifyTextBox.Text = StringPool.DecodeString(24291)
         Else
-            Integer.TryParse(AnswerTextBox1.Text, MagnifyPercent)
+            Integer.TryParse(MagnifyTextBox.Text, MagnifyPercent)
             ' Any percentage below MaxMagnifyLevel, or text that is not a number, is replaced by
             ' the default text before it is used.
             If MagnifyPercent < MaxMagnifyLevel Then
-                AnswerTextBox1.Text = StringPool.DecodeString(24291)
+                MagnifyTextBox.Text = StringPool.DecodeString(24291)
             End If
         End If
-        MagnifyPercent = System.Convert.ToInt32(AnswerTextBox1.Text)
+        MagnifyPercent = System.Convert.ToInt32(MagnifyTextBox.Text)
         ' 150 percent gives a factor of 1.5. Every drawn size is multiplied by this and by
         ' ScalingFactor.
         MagnifyFactor = CSng(MagnifyPercent / 100)
@@ -190,8 +190,8 @@ Partial Public NotInheritable Class MainForm
         Next i
 
         ' Both labels must hold integers, or the conversion throws.
-        TextbeadWidth = System.Convert.ToInt32(ColumnCountLabel.Text)
-        TextBeadHeight = System.Convert.ToInt32(InfoLabel12.Text)
+        TextbeadWidth = System.Convert.ToInt32(CalcPatternsLabel.Text)
+        TextBeadHeight = System.Convert.ToInt32(PatternPixelsLabel.Text)
 
         ' Define the top and bottom image file names and determine their sizes
         TempString = ""
@@ -249,7 +249,7 @@ Partial Public NotInheritable Class MainForm
 
         ' Determine the total width (in pixels) of the images
         BodyBeadCount = GetSizeMode()
-        If CenterImageCheckBox.Checked = True Then
+        If ClaspCheckBox.Checked = True Then
             ' The body beads are counted twice because BodyBeadCount of them are drawn before the
             ' strand and again after it. The end images and 5 extra units only count when they are
             ' drawn.
@@ -293,7 +293,7 @@ Partial Public NotInheritable Class MainForm
             PicY = CInt(TextbrushBitmap.Height / 2)
 
             ' Draw the top image if it is used
-            If CenterImageCheckBox.Checked = True Then
+            If ClaspCheckBox.Checked = True Then
                 If File.Exists(TempString) Then
                     ' The top image is only scaled when it is drawn. Its unscaled width was
                     ' already counted in TotalRows.
@@ -384,7 +384,7 @@ Partial Public NotInheritable Class MainForm
             Next k
             If ErrorFlag = 0 Then
                 ' The count shows the beads actually drawn, not the beads requested.
-                CountLabel2.Text = CStr(DrawnCount)
+                TotalBeadsLabel.Text = CStr(DrawnCount)
                 ' Draw the body beads after the strand
                 If BodyBeadCount > 0 Then
                     If File.Exists(SecondaryImagePath) Then
@@ -400,7 +400,7 @@ Partial Public NotInheritable Class MainForm
                     End If
                 End If
                 ' Draw the bottom image if it is used
-                If CenterImageCheckBox.Checked = True Then
+                If ClaspCheckBox.Checked = True Then
                     If File.Exists(BottomBead) Then
                         BotRowHeight = CInt(BotRowHeight * ScalingFactor * MagnifyFactor)
                         BotRowWidth = CInt(BotRowWidth * ScalingFactor * MagnifyFactor)
@@ -418,11 +418,11 @@ Partial Public NotInheritable Class MainForm
 
                 Select Case PictureCtrlIndex
                     Case 0
-                        If FirstPictureBox.Image IsNot Nothing Then FirstPictureBox.Image.Dispose()
-                        FirstPictureBox.Image = TextbrushBitmap
+                        If LinearPictureBox.Image IsNot Nothing Then LinearPictureBox.Image.Dispose()
+                        LinearPictureBox.Image = TextbrushBitmap
                     Case 1
-                        If EleventhPictureBox.Image IsNot Nothing Then EleventhPictureBox.Image.Dispose()
-                        EleventhPictureBox.Image = TextbrushBitmap
+                        If Linear1PictureBox.Image IsNot Nothing Then Linear1PictureBox.Image.Dispose()
+                        Linear1PictureBox.Image = TextbrushBitmap
                 End Select
             Else
                 TextbrushBitmap.Dispose()
@@ -470,22 +470,22 @@ Partial Public NotInheritable Class MainForm
         Dim FileItem As FileInfo
         Dim Folder As New DirectoryInfo(LogsFolder)
         ' The label shows the folder even when listing it fails.
-        FolderLabel.Text = LogsFolder
+        BookMarkDirLabel.Text = LogsFolder
         Try
             Files = Folder.GetFiles(StringPool.DecodeString(27030))
-            FileListBox.BeginUpdate()
-            FileListBox.Items.Clear()
+            BookMarksListBox.BeginUpdate()
+            BookMarksListBox.Items.Clear()
             For Each FileItem In Files
                 ' Only file names are listed, without the folder.
-                FileListBox.Items.Add(FileItem.Name)
+                BookMarksListBox.Items.Add(FileItem.Name)
             Next
-            FileListBox.EndUpdate()
+            BookMarksListBox.EndUpdate()
         Catch
             WriteLog(StringPool.DecodeString(27041) + LogsFolder + StringPool.DecodeString(22032))
         End Try
     End Sub
 
-    Private Sub SaveReport(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton2.Click
+    Private Sub SaveReport(ByVal sender As Object, ByVal e As EventArgs) Handles BookMarkButton.Click
         Dim ReportPath As String
         Dim ReportName As String
         Dim NamePrefix As String = ""
@@ -510,7 +510,7 @@ Partial Public NotInheritable Class MainForm
             End If
         Next idx
         LastIndex = BuildSaveData()
-        InfoText = InfoLabel4.Text
+        InfoText = NumInPatternLabel.Text
         Dim Writer As StreamWriter
         Dim LineIndex As Integer
         ReportName = NamePrefix + StringPool.DecodeString(25780) + InfoText + StringPool.DecodeString(25780) + TimeStamp + StringPool.DecodeString(25904)

@@ -2,56 +2,56 @@ Partial Public NotInheritable Class MainForm
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents MainMenu As System.Windows.Forms.MenuStrip
-    Friend WithEvents MenuEntryFirst As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuEntrySecond As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuEntryThird As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuEntryFourth As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenBeadFileMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveBeadFileMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents QuitMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FileOpenDialog As System.Windows.Forms.OpenFileDialog
     Friend WithEvents FileSaveDialog As System.Windows.Forms.SaveFileDialog
-    Friend WithEvents MenuEntryFifth As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HintTooltip As System.Windows.Forms.ToolTip
-    Friend WithEvents RefreshTimer As System.Windows.Forms.Timer
+    Friend WithEvents SlideShowTimer As System.Windows.Forms.Timer
     Friend WithEvents FolderPicker As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents ColorPicker As System.Windows.Forms.ColorDialog
-    Friend WithEvents TabGeneral As System.Windows.Forms.TabPage
-    Friend WithEvents PanelMain As System.Windows.Forms.Panel
-    Friend WithEvents ImagePreview As System.Windows.Forms.PictureBox
-    Friend WithEvents ButtonPrimary As System.Windows.Forms.Button
-    Friend WithEvents ButtonSecondary As System.Windows.Forms.Button
-    Friend WithEvents FolderLabel As System.Windows.Forms.Label
-    Friend WithEvents ButtonTertiary As System.Windows.Forms.Button
-    Friend WithEvents FileListBox As System.Windows.Forms.ListBox
-    Friend WithEvents TabAdvanced As System.Windows.Forms.TabPage
-    Friend WithEvents GroupOptions As System.Windows.Forms.GroupBox
+    Friend WithEvents BookMarksTab As System.Windows.Forms.TabPage
+    Friend WithEvents BookMarkPanel As System.Windows.Forms.Panel
+    Friend WithEvents BookMarkPictureBox As System.Windows.Forms.PictureBox
+    Friend WithEvents SaveBookMarkImageButton As System.Windows.Forms.Button
+    Friend WithEvents BookMarkOkButton As System.Windows.Forms.Button
+    Friend WithEvents BookMarkDirLabel As System.Windows.Forms.Label
+    Friend WithEvents SelectBookMarkDirButton As System.Windows.Forms.Button
+    Friend WithEvents BookMarksListBox As System.Windows.Forms.ListBox
+    Friend WithEvents OptionsTab As System.Windows.Forms.TabPage
+    Friend WithEvents BackgroundGroupBox As System.Windows.Forms.GroupBox
     Friend WithEvents BackgroundLightBlueRadio As System.Windows.Forms.RadioButton
     Friend WithEvents BackgroundLightGreenRadio As System.Windows.Forms.RadioButton
     Friend WithEvents BackgroundBlackRadio As System.Windows.Forms.RadioButton
     Friend WithEvents BackgroundWhiteRadio As System.Windows.Forms.RadioButton
-    Friend WithEvents GroupDetails As System.Windows.Forms.GroupBox
-    Friend WithEvents ModeLargeRadio As System.Windows.Forms.RadioButton
-    Friend WithEvents ModeMediumRadio As System.Windows.Forms.RadioButton
-    Friend WithEvents ModeSmallRadio As System.Windows.Forms.RadioButton
-    Friend WithEvents ImageLogo As System.Windows.Forms.PictureBox
-    Friend WithEvents FileListBox2 As System.Windows.Forms.ListBox
-    Friend WithEvents TabOutput As System.Windows.Forms.TabPage
-    Friend WithEvents ButtonFour As System.Windows.Forms.Button
-    Friend WithEvents PanelFooter As System.Windows.Forms.Panel
-    Friend WithEvents ButtonFive As System.Windows.Forms.Button
-    Friend WithEvents ButtonSix As System.Windows.Forms.Button
-    Friend WithEvents LabelStatus As System.Windows.Forms.Label
-    Friend WithEvents ColumnGapLabel As System.Windows.Forms.Label
-    Friend WithEvents LabelCaption As System.Windows.Forms.Label
-    Friend WithEvents PanelSide As System.Windows.Forms.Panel
-    Friend WithEvents LabelDescription As System.Windows.Forms.Label
-    Friend WithEvents LabelFooter As System.Windows.Forms.Label
-    Friend WithEvents ButtonSeven As System.Windows.Forms.Button
-    Friend WithEvents ButtonEight As System.Windows.Forms.Button
-    Friend WithEvents LabelNote As System.Windows.Forms.Label
-    Friend WithEvents PanelOptions As System.Windows.Forms.Panel
-    Friend WithEvents LabelValue As System.Windows.Forms.Label
-    Friend WithEvents LabelCount As System.Windows.Forms.Label
-    Friend WithEvents ButtonNine As System.Windows.Forms.Button
-    Friend WithEvents ButtonTen As System.Windows.Forms.Button
-    Friend WithEvents LabelError As System.Windows.Forms.Label
-    Friend WithEvents GroupSettings As System.Windows.Forms.GroupBox
+    Friend WithEvents CrimpsGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents Crimp2Radio As System.Windows.Forms.RadioButton
+    Friend WithEvents Crimp1Radio As System.Windows.Forms.RadioButton
+    Friend WithEvents Crimp0Radio As System.Windows.Forms.RadioButton
+    Friend WithEvents ClaspsPictureBox As System.Windows.Forms.PictureBox
+    Friend WithEvents ClaspsListBox As System.Windows.Forms.ListBox
+    Friend WithEvents MainTab As System.Windows.Forms.TabPage
+    Friend WithEvents Swap12Button As System.Windows.Forms.Button
+    Friend WithEvents Pattern2AddSubPanel As System.Windows.Forms.Panel
+    Friend WithEvents AddPattern2BeadsButton As System.Windows.Forms.Button
+    Friend WithEvents SubPattern2BeadsButton As System.Windows.Forms.Button
+    Friend WithEvents AddPattern2BeadsLabel As System.Windows.Forms.Label
+    Friend WithEvents AddSubPattern2Label As System.Windows.Forms.Label
+    Friend WithEvents Pattern2Label As System.Windows.Forms.Label
+    Friend WithEvents RightAddSubPanel As System.Windows.Forms.Panel
+    Friend WithEvents RightHalfLabel As System.Windows.Forms.Label
+    Friend WithEvents AddSubRightBeadsLabel As System.Windows.Forms.Label
+    Friend WithEvents SubRightBeadsButton As System.Windows.Forms.Button
+    Friend WithEvents AddRightBeadsButton As System.Windows.Forms.Button
+    Friend WithEvents AddRightBeadsLabel As System.Windows.Forms.Label
+    Friend WithEvents LeftAddSubPanel As System.Windows.Forms.Panel
+    Friend WithEvents LeftHalfLabel As System.Windows.Forms.Label
+    Friend WithEvents AddSubLeftBeadsLabel As System.Windows.Forms.Label
+    Friend WithEvents SubLeftBeadsButton As System.Windows.Forms.Button
+    Friend WithEvents AddLeftBeadsButton As System.Windows.Forms.Button
+    Friend WithEvents AddLeftBeadsLabel As System.Windows.Forms.Label
+    Friend WithEvents PatternsUsedGroupBox As System.Windows.Forms.GroupBox
 End Class

@@ -39,270 +39,270 @@ Partial Public NotInheritable Class MainForm
     Private Sub InitializeComponent()
         Me._components = New System.ComponentModel.Container()
         Me.MainMenu = New System.Windows.Forms.MenuStrip()
-        Me.MenuEntryFirst = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuEntrySecond = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuEntryThird = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ExitMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuEntryFourth = New System.Windows.Forms.ToolStripMenuItem()
-        Me.OpenMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.FileMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.OpenBeadFileMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveBeadFileMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveIniMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.QuitMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EditMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DuplicatePatternMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MenuEntryFifth = New System.Windows.Forms.ToolStripMenuItem()
-        Me.OpenFolderMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.SaveSettingsMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RegistrationMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AboutMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HintTooltip = New System.Windows.Forms.ToolTip(Me._components)
-        Me.RefreshTimer = New System.Windows.Forms.Timer(Me._components)
+        Me.SlideShowTimer = New System.Windows.Forms.Timer(Me._components)
         Me.FileOpenDialog = New System.Windows.Forms.OpenFileDialog()
         Me.FileSaveDialog = New System.Windows.Forms.SaveFileDialog()
         Me.FolderPicker = New System.Windows.Forms.FolderBrowserDialog()
         Me.MainTabControl = New System.Windows.Forms.TabControl()
-        Me.TabOutput = New System.Windows.Forms.TabPage()
-        Me.FirstTabPage = New System.Windows.Forms.TabPage()
-        Me.SecondTabPage = New System.Windows.Forms.TabPage()
-        Me.TabGeneral = New System.Windows.Forms.TabPage()
-        Me.TabAdvanced = New System.Windows.Forms.TabPage()
-        Me.DetailsTab = New System.Windows.Forms.TabPage()
-        Me.EighthPictureBox = New System.Windows.Forms.PictureBox()
-        Me.EleventhButton = New System.Windows.Forms.Button()
-        Me.FourthButton = New System.Windows.Forms.Button()
-        Me.SeventhPictureBox = New System.Windows.Forms.PictureBox()
-        Me.TenthButton = New System.Windows.Forms.Button()
-        Me.ThirdButton = New System.Windows.Forms.Button()
-        Me.SixthPictureBox = New System.Windows.Forms.PictureBox()
-        Me.NinthButton = New System.Windows.Forms.Button()
-        Me.SecondButton = New System.Windows.Forms.Button()
-        Me.FifthPictureBox = New System.Windows.Forms.PictureBox()
-        Me.EighthButton = New System.Windows.Forms.Button()
-        Me.FirstButton = New System.Windows.Forms.Button()
-        Me.FourthPictureBox = New System.Windows.Forms.PictureBox()
-        Me.SeventhButton = New System.Windows.Forms.Button()
-        Me.ActionButton17 = New System.Windows.Forms.Button()
-        Me.ThirdPictureBox = New System.Windows.Forms.PictureBox()
-        Me.SixthButton = New System.Windows.Forms.Button()
-        Me.ActionButton16 = New System.Windows.Forms.Button()
-        Me.ImagePictureBox5 = New System.Windows.Forms.PictureBox()
-        Me.ActionButton15 = New System.Windows.Forms.Button()
-        Me.ActionButton13 = New System.Windows.Forms.Button()
-        Me.ImagePictureBox4 = New System.Windows.Forms.PictureBox()
-        Me.ActionButton14 = New System.Windows.Forms.Button()
-        Me.ActionButton12 = New System.Windows.Forms.Button()
-        Me.ImagePictureBox3 = New System.Windows.Forms.PictureBox()
-        Me.ActionButton11 = New System.Windows.Forms.Button()
-        Me.ActionButton10 = New System.Windows.Forms.Button()
-        Me.PreviewImage = New System.Windows.Forms.PictureBox()
-        Me.ApplyButton = New System.Windows.Forms.Button()
-        Me.BrowseButton = New System.Windows.Forms.Button()
-        Me.StatusImage = New System.Windows.Forms.PictureBox()
-        Me.MoveDownButton = New System.Windows.Forms.Button()
-        Me.MoveUpButton = New System.Windows.Forms.Button()
-        Me.LogoImage = New System.Windows.Forms.PictureBox()
-        Me.RemoveButton = New System.Windows.Forms.Button()
-        Me.AddButton = New System.Windows.Forms.Button()
-        Me.SecondPictureBox = New System.Windows.Forms.PictureBox()
-        Me.NineteenthButton = New System.Windows.Forms.Button()
-        Me.TwentySecondButton = New System.Windows.Forms.Button()
-        Me.TwentyFirstButton = New System.Windows.Forms.Button()
-        Me.TwentiethButton = New System.Windows.Forms.Button()
-        Me.FirstLabel = New System.Windows.Forms.Label()
-        Me.ItemListBox = New System.Windows.Forms.ListBox()
-        Me.TwelfthButton = New System.Windows.Forms.Button()
-        Me.SecondInfoLabel = New System.Windows.Forms.Label()
-        Me.TenthPictureBox = New System.Windows.Forms.PictureBox()
-        Me.FirstInfoLabel = New System.Windows.Forms.Label()
-        Me.NinthPictureBox = New System.Windows.Forms.PictureBox()
-        Me.ThirteenthButton = New System.Windows.Forms.Button()
-        Me.FileCountLabel = New System.Windows.Forms.Label()
-        Me.StatusLabel = New System.Windows.Forms.Label()
-        Me.OptionsGroupBox2 = New System.Windows.Forms.GroupBox()
-        Me.RadioOption4 = New System.Windows.Forms.RadioButton()
-        Me.RadioOption3 = New System.Windows.Forms.RadioButton()
-        Me.GroupSettings = New System.Windows.Forms.GroupBox()
-        Me.RadioOption2 = New System.Windows.Forms.RadioButton()
+        Me.MainTab = New System.Windows.Forms.TabPage()
+        Me.CircularTab = New System.Windows.Forms.TabPage()
+        Me.LinearTab = New System.Windows.Forms.TabPage()
+        Me.BookMarksTab = New System.Windows.Forms.TabPage()
+        Me.OptionsTab = New System.Windows.Forms.TabPage()
+        Me.BeadDirsTab = New System.Windows.Forms.TabPage()
+        Me.Bead01PictureBox = New System.Windows.Forms.PictureBox()
+        Me.Select01Button = New System.Windows.Forms.Button()
+        Me.Rem01Button = New System.Windows.Forms.Button()
+        Me.Bead02PictureBox = New System.Windows.Forms.PictureBox()
+        Me.Select02Button = New System.Windows.Forms.Button()
+        Me.Rem02Button = New System.Windows.Forms.Button()
+        Me.Bead03PictureBox = New System.Windows.Forms.PictureBox()
+        Me.Select03Button = New System.Windows.Forms.Button()
+        Me.Rem03Button = New System.Windows.Forms.Button()
+        Me.Bead04PictureBox = New System.Windows.Forms.PictureBox()
+        Me.Select04Button = New System.Windows.Forms.Button()
+        Me.Rem04Button = New System.Windows.Forms.Button()
+        Me.Bead05PictureBox = New System.Windows.Forms.PictureBox()
+        Me.Select05Button = New System.Windows.Forms.Button()
+        Me.Rem05Button = New System.Windows.Forms.Button()
+        Me.Bead06PictureBox = New System.Windows.Forms.PictureBox()
+        Me.Select06Button = New System.Windows.Forms.Button()
+        Me.Rem06Button = New System.Windows.Forms.Button()
+        Me.Bead07PictureBox = New System.Windows.Forms.PictureBox()
+        Me.Select07Button = New System.Windows.Forms.Button()
+        Me.Rem07Button = New System.Windows.Forms.Button()
+        Me.Bead08PictureBox = New System.Windows.Forms.PictureBox()
+        Me.Select08Button = New System.Windows.Forms.Button()
+        Me.Rem08Button = New System.Windows.Forms.Button()
+        Me.Bead09PictureBox = New System.Windows.Forms.PictureBox()
+        Me.Select09Button = New System.Windows.Forms.Button()
+        Me.Rem09Button = New System.Windows.Forms.Button()
+        Me.Bead10PictureBox = New System.Windows.Forms.PictureBox()
+        Me.Select10Button = New System.Windows.Forms.Button()
+        Me.Rem10Button = New System.Windows.Forms.Button()
+        Me.Bead11PictureBox = New System.Windows.Forms.PictureBox()
+        Me.Select11Button = New System.Windows.Forms.Button()
+        Me.Rem11Button = New System.Windows.Forms.Button()
+        Me.Bead12PictureBox = New System.Windows.Forms.PictureBox()
+        Me.Select12Button = New System.Windows.Forms.Button()
+        Me.Rem12Button = New System.Windows.Forms.Button()
+        Me.Bead00PictureBox = New System.Windows.Forms.PictureBox()
+        Me.SelDeselectButton = New System.Windows.Forms.Button()
+        Me.SelectAllButton = New System.Windows.Forms.Button()
+        Me.ShiftLeftButton = New System.Windows.Forms.Button()
+        Me.ShiftRightButton = New System.Windows.Forms.Button()
+        Me.DirectoryLabel = New System.Windows.Forms.Label()
+        Me.BeadsListBox = New System.Windows.Forms.ListBox()
+        Me.OpenBeadFileButton = New System.Windows.Forms.Button()
+        Me.Preview1Label = New System.Windows.Forms.Label()
+        Me.Preview1PictureBox = New System.Windows.Forms.PictureBox()
+        Me.Preview2Label = New System.Windows.Forms.Label()
+        Me.Preview2PictureBox = New System.Windows.Forms.PictureBox()
+        Me.DrawPreviewButton = New System.Windows.Forms.Button()
+        Me.MainXLabel = New System.Windows.Forms.Label()
+        Me.MainYLabel = New System.Windows.Forms.Label()
+        Me.PatternNumberGroupBox = New System.Windows.Forms.GroupBox()
+        Me.CurrentPattern1Radio = New System.Windows.Forms.RadioButton()
+        Me.CurrentPattern2Radio = New System.Windows.Forms.RadioButton()
+        Me.PatternsUsedGroupBox = New System.Windows.Forms.GroupBox()
+        Me.OnePatternRadio = New System.Windows.Forms.RadioButton()
         Me.ManualModeRadio = New System.Windows.Forms.RadioButton()
-        Me.PanelOptions = New System.Windows.Forms.Panel()
-        Me.LabelValue = New System.Windows.Forms.Label()
-        Me.ButtonNine = New System.Windows.Forms.Button()
-        Me.LabelCount = New System.Windows.Forms.Label()
-        Me.ButtonTen = New System.Windows.Forms.Button()
-        Me.LabelError = New System.Windows.Forms.Label()
-        Me.PanelSide = New System.Windows.Forms.Panel()
-        Me.LabelDescription = New System.Windows.Forms.Label()
-        Me.ButtonSeven = New System.Windows.Forms.Button()
-        Me.LabelFooter = New System.Windows.Forms.Label()
-        Me.ButtonEight = New System.Windows.Forms.Button()
-        Me.LabelNote = New System.Windows.Forms.Label()
-        Me.PanelFooter = New System.Windows.Forms.Panel()
-        Me.LabelCaption = New System.Windows.Forms.Label()
-        Me.ButtonSix = New System.Windows.Forms.Button()
-        Me.ColumnGapLabel = New System.Windows.Forms.Label()
-        Me.ButtonFive = New System.Windows.Forms.Button()
-        Me.LabelStatus = New System.Windows.Forms.Label()
-        Me.InfoLabel2 = New System.Windows.Forms.Label()
-        Me.AnswerTextBox1 = New System.Windows.Forms.TextBox()
-        Me.ActionButton3 = New System.Windows.Forms.Button()
-        Me.ActionButton4 = New System.Windows.Forms.Button()
-        Me.InfoLabel10 = New System.Windows.Forms.Label()
-        Me.AnswerTextBox4 = New System.Windows.Forms.TextBox()
-        Me.InfoLabel3 = New System.Windows.Forms.Label()
-        Me.AnswerTextBox3 = New System.Windows.Forms.TextBox()
-        Me.InfoLabel1 = New System.Windows.Forms.Label()
-        Me.AnswerTextBox2 = New System.Windows.Forms.TextBox()
-        Me.ActionButton8 = New System.Windows.Forms.Button()
-        Me.InfoLabel5 = New System.Windows.Forms.Label()
-        Me.InfoLabel4 = New System.Windows.Forms.Label()
-        Me.InfoLabel11 = New System.Windows.Forms.Label()
-        Me.InfoLabel12 = New System.Windows.Forms.Label()
-        Me.InfoLabel9 = New System.Windows.Forms.Label()
-        Me.ColumnCountLabel = New System.Windows.Forms.Label()
-        Me.InfoLabel8 = New System.Windows.Forms.Label()
-        Me.InfoLabel6 = New System.Windows.Forms.Label()
-        Me.InfoLabel13 = New System.Windows.Forms.Label()
-        Me.CountLabel2 = New System.Windows.Forms.Label()
-        Me.ActionButton9 = New System.Windows.Forms.Button()
-        Me.ActionButton7 = New System.Windows.Forms.Button()
-        Me.ActionButton6 = New System.Windows.Forms.Button()
-        Me.ActionButton5 = New System.Windows.Forms.Button()
-        Me.ActionButton2 = New System.Windows.Forms.Button()
-        Me.OptionsGroupBox = New System.Windows.Forms.GroupBox()
-        Me.RecursiveCheckBox = New System.Windows.Forms.CheckBox()
-        Me.SmallSizeRadioButton = New System.Windows.Forms.RadioButton()
-        Me.LargeSizeRadioButton = New System.Windows.Forms.RadioButton()
-        Me.ThumbnailPanel = New System.Windows.Forms.Panel()
-        Me.AutoAdvanceCheckBox = New System.Windows.Forms.CheckBox()
-        Me.AutoPlayCheckBox = New System.Windows.Forms.CheckBox()
-        Me.CaptionCheckBox = New System.Windows.Forms.CheckBox()
-        Me.CenterImageCheckBox = New System.Windows.Forms.CheckBox()
-        Me.ShowHiddenCheckBox = New System.Windows.Forms.CheckBox()
-        Me.ControlPanel = New System.Windows.Forms.Panel()
-        Me.InfoLabel = New System.Windows.Forms.Label()
-        Me.SortByDateRadioButton = New System.Windows.Forms.RadioButton()
-        Me.BottomUpRadio = New System.Windows.Forms.RadioButton()
-        Me.FirstPictureBox = New System.Windows.Forms.PictureBox()
-        Me.ImagePictureBox1 = New System.Windows.Forms.PictureBox()
-        Me.HeaderPictureBox = New System.Windows.Forms.PictureBox()
-        Me.ImagePanel = New System.Windows.Forms.Panel()
-        Me.FooterPictureBox = New System.Windows.Forms.PictureBox()
-        Me.FifteenthButton = New System.Windows.Forms.Button()
-        Me.MainPanel = New System.Windows.Forms.Panel()
-        Me.EleventhPictureBox = New System.Windows.Forms.PictureBox()
-        Me.SixteenthButton = New System.Windows.Forms.Button()
-        Me.SeventeenthButton = New System.Windows.Forms.Button()
-        Me.PanelMain = New System.Windows.Forms.Panel()
-        Me.ImagePreview = New System.Windows.Forms.PictureBox()
-        Me.FolderLabel = New System.Windows.Forms.Label()
-        Me.FileListBox = New System.Windows.Forms.ListBox()
-        Me.GroupOptions = New System.Windows.Forms.GroupBox()
+        Me.LeftAddSubPanel = New System.Windows.Forms.Panel()
+        Me.LeftHalfLabel = New System.Windows.Forms.Label()
+        Me.SubLeftBeadsButton = New System.Windows.Forms.Button()
+        Me.AddSubLeftBeadsLabel = New System.Windows.Forms.Label()
+        Me.AddLeftBeadsButton = New System.Windows.Forms.Button()
+        Me.AddLeftBeadsLabel = New System.Windows.Forms.Label()
+        Me.RightAddSubPanel = New System.Windows.Forms.Panel()
+        Me.RightHalfLabel = New System.Windows.Forms.Label()
+        Me.SubRightBeadsButton = New System.Windows.Forms.Button()
+        Me.AddSubRightBeadsLabel = New System.Windows.Forms.Label()
+        Me.AddRightBeadsButton = New System.Windows.Forms.Button()
+        Me.AddRightBeadsLabel = New System.Windows.Forms.Label()
+        Me.Pattern2AddSubPanel = New System.Windows.Forms.Panel()
+        Me.Pattern2Label = New System.Windows.Forms.Label()
+        Me.SubPattern2BeadsButton = New System.Windows.Forms.Button()
+        Me.AddSubPattern2Label = New System.Windows.Forms.Label()
+        Me.AddPattern2BeadsButton = New System.Windows.Forms.Button()
+        Me.AddPattern2BeadsLabel = New System.Windows.Forms.Label()
+        Me.MagnifyLabel = New System.Windows.Forms.Label()
+        Me.MagnifyTextBox = New System.Windows.Forms.TextBox()
+        Me.MagnifyDownButton = New System.Windows.Forms.Button()
+        Me.MagnifyUpButton = New System.Windows.Forms.Button()
+        Me.NeckLengthLabel = New System.Windows.Forms.Label()
+        Me.NeckLengthTextBox = New System.Windows.Forms.TextBox()
+        Me.MinBeadsLabel = New System.Windows.Forms.Label()
+        Me.MinBeadsTextBox = New System.Windows.Forms.TextBox()
+        Me.MaxBeadsLabel = New System.Windows.Forms.Label()
+        Me.MaxBeadsTextBox = New System.Windows.Forms.TextBox()
+        Me.OkButton = New System.Windows.Forms.Button()
+        Me.NumBeadsLabel = New System.Windows.Forms.Label()
+        Me.NumInPatternLabel = New System.Windows.Forms.Label()
+        Me.PatternInchesLabel = New System.Windows.Forms.Label()
+        Me.PatternPixelsLabel = New System.Windows.Forms.Label()
+        Me.NumPatternsLabel = New System.Windows.Forms.Label()
+        Me.CalcPatternsLabel = New System.Windows.Forms.Label()
+        Me.ActualLengthLabel = New System.Windows.Forms.Label()
+        Me.CalcLengthLabel = New System.Windows.Forms.Label()
+        Me.TotalLabel = New System.Windows.Forms.Label()
+        Me.TotalBeadsLabel = New System.Windows.Forms.Label()
+        Me.CirPatternButton = New System.Windows.Forms.Button()
+        Me.AutoMakeButton = New System.Windows.Forms.Button()
+        Me.SlideShowButton = New System.Windows.Forms.Button()
+        Me.StopSlidesButton = New System.Windows.Forms.Button()
+        Me.BookMarkButton = New System.Windows.Forms.Button()
+        Me.AutoDesignGroupBox = New System.Windows.Forms.GroupBox()
+        Me.AutoPatternCheckBox = New System.Windows.Forms.CheckBox()
+        Me.AutoRandomRadio = New System.Windows.Forms.RadioButton()
+        Me.AutoSymmetricRadio = New System.Windows.Forms.RadioButton()
+        Me.ChecksPanel = New System.Windows.Forms.Panel()
+        Me.AutoRefreshCheckBox = New System.Windows.Forms.CheckBox()
+        Me.GridCheckBox = New System.Windows.Forms.CheckBox()
+        Me.MaterialsListCheckBox = New System.Windows.Forms.CheckBox()
+        Me.ClaspCheckBox = New System.Windows.Forms.CheckBox()
+        Me.ToolTipsCheckBox = New System.Windows.Forms.CheckBox()
+        Me.BeadOrientationPanel = New System.Windows.Forms.Panel()
+        Me.OrientationLabel = New System.Windows.Forms.Label()
+        Me.LinearRadio = New System.Windows.Forms.RadioButton()
+        Me.MirrorRadio = New System.Windows.Forms.RadioButton()
+        Me.LinearPictureBox = New System.Windows.Forms.PictureBox()
+        Me.ClaspPictureBox = New System.Windows.Forms.PictureBox()
+        Me.NecklaceMainPictureBox = New System.Windows.Forms.PictureBox()
+        Me.CircularPanel = New System.Windows.Forms.Panel()
+        Me.NecklaceCirPictureBox = New System.Windows.Forms.PictureBox()
+        Me.CirQuitButton = New System.Windows.Forms.Button()
+        Me.LinearPanel = New System.Windows.Forms.Panel()
+        Me.Linear1PictureBox = New System.Windows.Forms.PictureBox()
+        Me.ReorderButton = New System.Windows.Forms.Button()
+        Me.LinQuitButton = New System.Windows.Forms.Button()
+        Me.BookMarkPanel = New System.Windows.Forms.Panel()
+        Me.BookMarkPictureBox = New System.Windows.Forms.PictureBox()
+        Me.BookMarkDirLabel = New System.Windows.Forms.Label()
+        Me.BookMarksListBox = New System.Windows.Forms.ListBox()
+        Me.BackgroundGroupBox = New System.Windows.Forms.GroupBox()
         Me.BackgroundWhiteRadio = New System.Windows.Forms.RadioButton()
         Me.BackgroundBlackRadio = New System.Windows.Forms.RadioButton()
         Me.BackgroundLightBlueRadio = New System.Windows.Forms.RadioButton()
         Me.BackgroundLightGreenRadio = New System.Windows.Forms.RadioButton()
-        Me.GroupDetails = New System.Windows.Forms.GroupBox()
-        Me.ModeSmallRadio = New System.Windows.Forms.RadioButton()
-        Me.ModeMediumRadio = New System.Windows.Forms.RadioButton()
-        Me.ModeLargeRadio = New System.Windows.Forms.RadioButton()
-        Me.FieldList = New System.Windows.Forms.ListBox()
-        Me.FooterImage = New System.Windows.Forms.PictureBox()
-        Me.FileListBox2 = New System.Windows.Forms.ListBox()
-        Me.ImageLogo = New System.Windows.Forms.PictureBox()
-        Me.CancelButton = New System.Windows.Forms.Button()
-        Me.RefreshButton = New System.Windows.Forms.Button()
-        Me.StatusLabel2 = New System.Windows.Forms.Label()
-        Me.FolderList = New System.Windows.Forms.ListBox()
-        Me.CountLabel = New System.Windows.Forms.Label()
-        Me.ColumnList = New System.Windows.Forms.ListBox()
-        Me.ThumbnailImage = New System.Windows.Forms.PictureBox()
-        Me.UpButton = New System.Windows.Forms.Button()
-        Me.DownButton = New System.Windows.Forms.Button()
-        Me.ResetButton = New System.Windows.Forms.Button()
+        Me.CrimpsGroupBox = New System.Windows.Forms.GroupBox()
+        Me.Crimp0Radio = New System.Windows.Forms.RadioButton()
+        Me.Crimp1Radio = New System.Windows.Forms.RadioButton()
+        Me.Crimp2Radio = New System.Windows.Forms.RadioButton()
+        Me.CrimpsListBox = New System.Windows.Forms.ListBox()
+        Me.CrimpPictureBox = New System.Windows.Forms.PictureBox()
+        Me.ClaspsListBox = New System.Windows.Forms.ListBox()
+        Me.ClaspsPictureBox = New System.Windows.Forms.PictureBox()
+        Me.OptQuitButton = New System.Windows.Forms.Button()
+        Me.SelBeadDirsButton = New System.Windows.Forms.Button()
+        Me.BeadDir2Label = New System.Windows.Forms.Label()
+        Me.BeadDirListBox = New System.Windows.Forms.ListBox()
+        Me.BeadDir3Label = New System.Windows.Forms.Label()
+        Me.BeadsCurrentListBox = New System.Windows.Forms.ListBox()
+        Me.BeadFoldersPictureBox = New System.Windows.Forms.PictureBox()
+        Me.SelCurBeadDirButton = New System.Windows.Forms.Button()
+        Me.SaveBeadDirsButton = New System.Windows.Forms.Button()
+        Me.BeadFoldersQuitButton = New System.Windows.Forms.Button()
         Me.MainMenu.SuspendLayout()
         Me.MainTabControl.SuspendLayout()
-        Me.TabOutput.SuspendLayout()
-        Me.FirstTabPage.SuspendLayout()
-        Me.SecondTabPage.SuspendLayout()
-        Me.TabGeneral.SuspendLayout()
-        Me.TabAdvanced.SuspendLayout()
-        Me.DetailsTab.SuspendLayout()
-        Me.OptionsGroupBox2.SuspendLayout()
-        Me.GroupSettings.SuspendLayout()
-        Me.PanelOptions.SuspendLayout()
-        Me.PanelSide.SuspendLayout()
-        Me.PanelFooter.SuspendLayout()
-        Me.OptionsGroupBox.SuspendLayout()
-        Me.ThumbnailPanel.SuspendLayout()
-        Me.ControlPanel.SuspendLayout()
-        Me.ImagePanel.SuspendLayout()
-        Me.MainPanel.SuspendLayout()
-        Me.PanelMain.SuspendLayout()
-        Me.GroupOptions.SuspendLayout()
-        Me.GroupDetails.SuspendLayout()
+        Me.MainTab.SuspendLayout()
+        Me.CircularTab.SuspendLayout()
+        Me.LinearTab.SuspendLayout()
+        Me.BookMarksTab.SuspendLayout()
+        Me.OptionsTab.SuspendLayout()
+        Me.BeadDirsTab.SuspendLayout()
+        Me.PatternNumberGroupBox.SuspendLayout()
+        Me.PatternsUsedGroupBox.SuspendLayout()
+        Me.LeftAddSubPanel.SuspendLayout()
+        Me.RightAddSubPanel.SuspendLayout()
+        Me.Pattern2AddSubPanel.SuspendLayout()
+        Me.AutoDesignGroupBox.SuspendLayout()
+        Me.ChecksPanel.SuspendLayout()
+        Me.BeadOrientationPanel.SuspendLayout()
+        Me.CircularPanel.SuspendLayout()
+        Me.LinearPanel.SuspendLayout()
+        Me.BookMarkPanel.SuspendLayout()
+        Me.BackgroundGroupBox.SuspendLayout()
+        Me.CrimpsGroupBox.SuspendLayout()
         Me.SuspendLayout()
         '
         'MainMenu
         '
-        Me.MainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuEntryFirst, Me.OpenMenuItem, Me.MenuEntryFifth})
+        Me.MainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenuItem, Me.EditMenuItem, Me.HelpMenuItem})
         Me.MainMenu.Location = New System.Drawing.Point(0, 0)
         Me.MainMenu.Name = "MainMenu"
         Me.MainMenu.Size = New System.Drawing.Size(1016, 24)
         Me.MainMenu.TabIndex = 0
         '
-        'MenuEntryFirst
+        'FileMenuItem
         '
-        Me.MenuEntryFirst.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuEntrySecond, Me.MenuEntryThird, Me.ExitMenuItem, Me.MenuEntryFourth})
-        Me.MenuEntryFirst.Name = "MenuEntryFirst"
-        Me.MenuEntryFirst.Text = "&File"
+        Me.FileMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenBeadFileMenuItem, Me.SaveBeadFileMenuItem, Me.SaveIniMenuItem, Me.QuitMenuItem})
+        Me.FileMenuItem.Name = "FileMenuItem"
+        Me.FileMenuItem.Text = "&File"
         '
-        'MenuEntrySecond
+        'OpenBeadFileMenuItem
         '
-        Me.MenuEntrySecond.Name = "MenuEntrySecond"
-        Me.MenuEntrySecond.Text = "&Open Pattern..."
+        Me.OpenBeadFileMenuItem.Name = "OpenBeadFileMenuItem"
+        Me.OpenBeadFileMenuItem.Text = "&Open Pattern..."
         '
-        'MenuEntryThird
+        'SaveBeadFileMenuItem
         '
-        Me.MenuEntryThird.Name = "MenuEntryThird"
-        Me.MenuEntryThird.Text = "&Save Pattern..."
+        Me.SaveBeadFileMenuItem.Name = "SaveBeadFileMenuItem"
+        Me.SaveBeadFileMenuItem.Text = "&Save Pattern..."
         '
-        'ExitMenuItem
+        'SaveIniMenuItem
         '
-        Me.ExitMenuItem.Name = "ExitMenuItem"
-        Me.ExitMenuItem.Text = "Save Se&ttings"
+        Me.SaveIniMenuItem.Name = "SaveIniMenuItem"
+        Me.SaveIniMenuItem.Text = "Save Se&ttings"
         '
-        'MenuEntryFourth
+        'QuitMenuItem
         '
-        Me.MenuEntryFourth.Name = "MenuEntryFourth"
-        Me.MenuEntryFourth.Text = "&Quit"
+        Me.QuitMenuItem.Name = "QuitMenuItem"
+        Me.QuitMenuItem.Text = "&Quit"
         '
-        'OpenMenuItem
+        'EditMenuItem
         '
-        Me.OpenMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpMenuItem})
-        Me.OpenMenuItem.Name = "OpenMenuItem"
-        Me.OpenMenuItem.Text = "&Edit"
+        Me.EditMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DuplicatePatternMenuItem})
+        Me.EditMenuItem.Name = "EditMenuItem"
+        Me.EditMenuItem.Text = "&Edit"
+        '
+        'DuplicatePatternMenuItem
+        '
+        Me.DuplicatePatternMenuItem.Name = "DuplicatePatternMenuItem"
+        Me.DuplicatePatternMenuItem.Text = "&Duplicate Pattern 1 to 2"
         '
         'HelpMenuItem
         '
+        Me.HelpMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RegistrationMenuItem, Me.AboutMenuItem})
         Me.HelpMenuItem.Name = "HelpMenuItem"
-        Me.HelpMenuItem.Text = "&Duplicate Pattern 1 to 2"
+        Me.HelpMenuItem.Text = "&Help"
         '
-        'MenuEntryFifth
+        'RegistrationMenuItem
         '
-        Me.MenuEntryFifth.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenFolderMenuItem, Me.SaveSettingsMenuItem})
-        Me.MenuEntryFifth.Name = "MenuEntryFifth"
-        Me.MenuEntryFifth.Text = "&Help"
+        Me.RegistrationMenuItem.Name = "RegistrationMenuItem"
+        Me.RegistrationMenuItem.Text = "&Registration..."
         '
-        'OpenFolderMenuItem
+        'AboutMenuItem
         '
-        Me.OpenFolderMenuItem.Name = "OpenFolderMenuItem"
-        Me.OpenFolderMenuItem.Text = "&Registration..."
-        '
-        'SaveSettingsMenuItem
-        '
-        Me.SaveSettingsMenuItem.Name = "SaveSettingsMenuItem"
-        Me.SaveSettingsMenuItem.Text = "&About..."
+        Me.AboutMenuItem.Name = "AboutMenuItem"
+        Me.AboutMenuItem.Text = "&About..."
         '
         'HintTooltip
         '
         '
-        'RefreshTimer
+        'SlideShowTimer
         '
-        Me.RefreshTimer.Interval = 3000
+        Me.SlideShowTimer.Interval = 3000
         '
         'FileOpenDialog
         '
@@ -316,636 +316,636 @@ Partial Public NotInheritable Class MainForm
         '
         'MainTabControl
         '
-        Me.MainTabControl.Controls.Add(Me.TabOutput)
-        Me.MainTabControl.Controls.Add(Me.FirstTabPage)
-        Me.MainTabControl.Controls.Add(Me.SecondTabPage)
-        Me.MainTabControl.Controls.Add(Me.TabGeneral)
-        Me.MainTabControl.Controls.Add(Me.TabAdvanced)
-        Me.MainTabControl.Controls.Add(Me.DetailsTab)
+        Me.MainTabControl.Controls.Add(Me.MainTab)
+        Me.MainTabControl.Controls.Add(Me.CircularTab)
+        Me.MainTabControl.Controls.Add(Me.LinearTab)
+        Me.MainTabControl.Controls.Add(Me.BookMarksTab)
+        Me.MainTabControl.Controls.Add(Me.OptionsTab)
+        Me.MainTabControl.Controls.Add(Me.BeadDirsTab)
         Me.MainTabControl.Location = New System.Drawing.Point(8, 30)
         Me.MainTabControl.Name = "MainTabControl"
         Me.MainTabControl.Size = New System.Drawing.Size(999, 670)
         Me.MainTabControl.TabIndex = 1
         '
-        'TabOutput
-        '
-        Me.TabOutput.Controls.Add(Me.EighthPictureBox)
-        Me.TabOutput.Controls.Add(Me.EleventhButton)
-        Me.TabOutput.Controls.Add(Me.FourthButton)
-        Me.TabOutput.Controls.Add(Me.SeventhPictureBox)
-        Me.TabOutput.Controls.Add(Me.TenthButton)
-        Me.TabOutput.Controls.Add(Me.ThirdButton)
-        Me.TabOutput.Controls.Add(Me.SixthPictureBox)
-        Me.TabOutput.Controls.Add(Me.NinthButton)
-        Me.TabOutput.Controls.Add(Me.SecondButton)
-        Me.TabOutput.Controls.Add(Me.FifthPictureBox)
-        Me.TabOutput.Controls.Add(Me.EighthButton)
-        Me.TabOutput.Controls.Add(Me.FirstButton)
-        Me.TabOutput.Controls.Add(Me.FourthPictureBox)
-        Me.TabOutput.Controls.Add(Me.SeventhButton)
-        Me.TabOutput.Controls.Add(Me.ActionButton17)
-        Me.TabOutput.Controls.Add(Me.ThirdPictureBox)
-        Me.TabOutput.Controls.Add(Me.SixthButton)
-        Me.TabOutput.Controls.Add(Me.ActionButton16)
-        Me.TabOutput.Controls.Add(Me.ImagePictureBox5)
-        Me.TabOutput.Controls.Add(Me.ActionButton15)
-        Me.TabOutput.Controls.Add(Me.ActionButton13)
-        Me.TabOutput.Controls.Add(Me.ImagePictureBox4)
-        Me.TabOutput.Controls.Add(Me.ActionButton14)
-        Me.TabOutput.Controls.Add(Me.ActionButton12)
-        Me.TabOutput.Controls.Add(Me.ImagePictureBox3)
-        Me.TabOutput.Controls.Add(Me.ActionButton11)
-        Me.TabOutput.Controls.Add(Me.ActionButton10)
-        Me.TabOutput.Controls.Add(Me.PreviewImage)
-        Me.TabOutput.Controls.Add(Me.ApplyButton)
-        Me.TabOutput.Controls.Add(Me.BrowseButton)
-        Me.TabOutput.Controls.Add(Me.StatusImage)
-        Me.TabOutput.Controls.Add(Me.MoveDownButton)
-        Me.TabOutput.Controls.Add(Me.MoveUpButton)
-        Me.TabOutput.Controls.Add(Me.LogoImage)
-        Me.TabOutput.Controls.Add(Me.RemoveButton)
-        Me.TabOutput.Controls.Add(Me.AddButton)
-        Me.TabOutput.Controls.Add(Me.SecondPictureBox)
-        Me.TabOutput.Controls.Add(Me.NineteenthButton)
-        Me.TabOutput.Controls.Add(Me.TwentySecondButton)
-        Me.TabOutput.Controls.Add(Me.TwentyFirstButton)
-        Me.TabOutput.Controls.Add(Me.TwentiethButton)
-        Me.TabOutput.Controls.Add(Me.FirstLabel)
-        Me.TabOutput.Controls.Add(Me.ItemListBox)
-        Me.TabOutput.Controls.Add(Me.TwelfthButton)
-        Me.TabOutput.Controls.Add(Me.SecondInfoLabel)
-        Me.TabOutput.Controls.Add(Me.TenthPictureBox)
-        Me.TabOutput.Controls.Add(Me.FirstInfoLabel)
-        Me.TabOutput.Controls.Add(Me.NinthPictureBox)
-        Me.TabOutput.Controls.Add(Me.ThirteenthButton)
-        Me.TabOutput.Controls.Add(Me.FileCountLabel)
-        Me.TabOutput.Controls.Add(Me.StatusLabel)
-        Me.TabOutput.Controls.Add(Me.OptionsGroupBox2)
-        Me.TabOutput.Controls.Add(Me.GroupSettings)
-        Me.TabOutput.Controls.Add(Me.PanelOptions)
-        Me.TabOutput.Controls.Add(Me.PanelSide)
-        Me.TabOutput.Controls.Add(Me.PanelFooter)
-        Me.TabOutput.Controls.Add(Me.InfoLabel2)
-        Me.TabOutput.Controls.Add(Me.AnswerTextBox1)
-        Me.TabOutput.Controls.Add(Me.ActionButton3)
-        Me.TabOutput.Controls.Add(Me.ActionButton4)
-        Me.TabOutput.Controls.Add(Me.InfoLabel10)
-        Me.TabOutput.Controls.Add(Me.AnswerTextBox4)
-        Me.TabOutput.Controls.Add(Me.InfoLabel3)
-        Me.TabOutput.Controls.Add(Me.AnswerTextBox3)
-        Me.TabOutput.Controls.Add(Me.InfoLabel1)
-        Me.TabOutput.Controls.Add(Me.AnswerTextBox2)
-        Me.TabOutput.Controls.Add(Me.ActionButton8)
-        Me.TabOutput.Controls.Add(Me.InfoLabel5)
-        Me.TabOutput.Controls.Add(Me.InfoLabel4)
-        Me.TabOutput.Controls.Add(Me.InfoLabel11)
-        Me.TabOutput.Controls.Add(Me.InfoLabel12)
-        Me.TabOutput.Controls.Add(Me.InfoLabel9)
-        Me.TabOutput.Controls.Add(Me.ColumnCountLabel)
-        Me.TabOutput.Controls.Add(Me.InfoLabel8)
-        Me.TabOutput.Controls.Add(Me.InfoLabel6)
-        Me.TabOutput.Controls.Add(Me.InfoLabel13)
-        Me.TabOutput.Controls.Add(Me.CountLabel2)
-        Me.TabOutput.Controls.Add(Me.ActionButton9)
-        Me.TabOutput.Controls.Add(Me.ActionButton7)
-        Me.TabOutput.Controls.Add(Me.ActionButton6)
-        Me.TabOutput.Controls.Add(Me.ActionButton5)
-        Me.TabOutput.Controls.Add(Me.ActionButton2)
-        Me.TabOutput.Controls.Add(Me.OptionsGroupBox)
-        Me.TabOutput.Controls.Add(Me.ThumbnailPanel)
-        Me.TabOutput.Controls.Add(Me.ControlPanel)
-        Me.TabOutput.Controls.Add(Me.FirstPictureBox)
-        Me.TabOutput.Controls.Add(Me.ImagePictureBox1)
-        Me.TabOutput.Controls.Add(Me.HeaderPictureBox)
-        Me.TabOutput.Location = New System.Drawing.Point(4, 22)
-        Me.TabOutput.Name = "TabOutput"
-        Me.TabOutput.Size = New System.Drawing.Size(991, 644)
-        Me.TabOutput.TabIndex = 0
-        Me.TabOutput.Text = "Main"
-        '
-        'FirstTabPage
-        '
-        Me.FirstTabPage.Controls.Add(Me.ImagePanel)
-        Me.FirstTabPage.Controls.Add(Me.FifteenthButton)
-        Me.FirstTabPage.Location = New System.Drawing.Point(4, 22)
-        Me.FirstTabPage.Name = "FirstTabPage"
-        Me.FirstTabPage.Size = New System.Drawing.Size(991, 644)
-        Me.FirstTabPage.TabIndex = 1
-        Me.FirstTabPage.Text = "Circular"
-        '
-        'SecondTabPage
-        '
-        Me.SecondTabPage.Controls.Add(Me.MainPanel)
-        Me.SecondTabPage.Controls.Add(Me.SixteenthButton)
-        Me.SecondTabPage.Controls.Add(Me.SeventeenthButton)
-        Me.SecondTabPage.Location = New System.Drawing.Point(4, 22)
-        Me.SecondTabPage.Name = "SecondTabPage"
-        Me.SecondTabPage.Size = New System.Drawing.Size(991, 644)
-        Me.SecondTabPage.TabIndex = 2
-        Me.SecondTabPage.Text = "Linear"
-        '
-        'TabGeneral
-        '
-        Me.TabGeneral.Controls.Add(Me.PanelMain)
-        Me.TabGeneral.Controls.Add(Me.FolderLabel)
-        Me.TabGeneral.Controls.Add(Me.FileListBox)
-        Me.TabGeneral.Location = New System.Drawing.Point(4, 22)
-        Me.TabGeneral.Name = "TabGeneral"
-        Me.TabGeneral.Size = New System.Drawing.Size(991, 644)
-        Me.TabGeneral.TabIndex = 3
-        Me.TabGeneral.Text = "Bookmarks"
-        '
-        'TabAdvanced
-        '
-        Me.TabAdvanced.Controls.Add(Me.GroupOptions)
-        Me.TabAdvanced.Controls.Add(Me.GroupDetails)
-        Me.TabAdvanced.Controls.Add(Me.FileListBox2)
-        Me.TabAdvanced.Controls.Add(Me.ImageLogo)
-        Me.TabAdvanced.Controls.Add(Me.CancelButton)
-        Me.TabAdvanced.Location = New System.Drawing.Point(4, 22)
-        Me.TabAdvanced.Name = "TabAdvanced"
-        Me.TabAdvanced.Size = New System.Drawing.Size(991, 644)
-        Me.TabAdvanced.TabIndex = 4
-        Me.TabAdvanced.Text = "Options"
-        '
-        'DetailsTab
-        '
-        Me.DetailsTab.Controls.Add(Me.RefreshButton)
-        Me.DetailsTab.Controls.Add(Me.StatusLabel2)
-        Me.DetailsTab.Controls.Add(Me.FolderList)
-        Me.DetailsTab.Controls.Add(Me.CountLabel)
-        Me.DetailsTab.Controls.Add(Me.ColumnList)
-        Me.DetailsTab.Controls.Add(Me.ThumbnailImage)
-        Me.DetailsTab.Controls.Add(Me.UpButton)
-        Me.DetailsTab.Controls.Add(Me.DownButton)
-        Me.DetailsTab.Controls.Add(Me.ResetButton)
-        Me.DetailsTab.Location = New System.Drawing.Point(4, 22)
-        Me.DetailsTab.Name = "DetailsTab"
-        Me.DetailsTab.Size = New System.Drawing.Size(991, 644)
-        Me.DetailsTab.TabIndex = 5
-        Me.DetailsTab.Text = "Bead Folders"
-        '
-        'EighthPictureBox
-        '
-        Me.EighthPictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.EighthPictureBox.Location = New System.Drawing.Point(6, 6)
-        Me.EighthPictureBox.Name = "EighthPictureBox"
-        Me.EighthPictureBox.Size = New System.Drawing.Size(56, 56)
-        Me.EighthPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.EighthPictureBox.TabIndex = 0
-        '
-        'EleventhButton
-        '
-        Me.EleventhButton.Location = New System.Drawing.Point(6, 64)
-        Me.EleventhButton.Name = "EleventhButton"
-        Me.EleventhButton.Size = New System.Drawing.Size(56, 22)
-        Me.EleventhButton.TabIndex = 1
-        Me.EleventhButton.Text = "1"
-        '
-        'FourthButton
-        '
-        Me.FourthButton.Location = New System.Drawing.Point(6, 88)
-        Me.FourthButton.Name = "FourthButton"
-        Me.FourthButton.Size = New System.Drawing.Size(56, 22)
-        Me.FourthButton.TabIndex = 2
-        Me.FourthButton.Text = "Remove"
-        '
-        'SeventhPictureBox
-        '
-        Me.SeventhPictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.SeventhPictureBox.Location = New System.Drawing.Point(68, 6)
-        Me.SeventhPictureBox.Name = "SeventhPictureBox"
-        Me.SeventhPictureBox.Size = New System.Drawing.Size(56, 56)
-        Me.SeventhPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.SeventhPictureBox.TabIndex = 3
-        '
-        'TenthButton
-        '
-        Me.TenthButton.Location = New System.Drawing.Point(68, 64)
-        Me.TenthButton.Name = "TenthButton"
-        Me.TenthButton.Size = New System.Drawing.Size(56, 22)
-        Me.TenthButton.TabIndex = 4
-        Me.TenthButton.Text = "2"
-        '
-        'ThirdButton
-        '
-        Me.ThirdButton.Location = New System.Drawing.Point(68, 88)
-        Me.ThirdButton.Name = "ThirdButton"
-        Me.ThirdButton.Size = New System.Drawing.Size(56, 22)
-        Me.ThirdButton.TabIndex = 5
-        Me.ThirdButton.Text = "Remove"
-        '
-        'SixthPictureBox
-        '
-        Me.SixthPictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.SixthPictureBox.Location = New System.Drawing.Point(130, 6)
-        Me.SixthPictureBox.Name = "SixthPictureBox"
-        Me.SixthPictureBox.Size = New System.Drawing.Size(56, 56)
-        Me.SixthPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.SixthPictureBox.TabIndex = 6
-        '
-        'NinthButton
-        '
-        Me.NinthButton.Location = New System.Drawing.Point(130, 64)
-        Me.NinthButton.Name = "NinthButton"
-        Me.NinthButton.Size = New System.Drawing.Size(56, 22)
-        Me.NinthButton.TabIndex = 7
-        Me.NinthButton.Text = "3"
-        '
-        'SecondButton
-        '
-        Me.SecondButton.Location = New System.Drawing.Point(130, 88)
-        Me.SecondButton.Name = "SecondButton"
-        Me.SecondButton.Size = New System.Drawing.Size(56, 22)
-        Me.SecondButton.TabIndex = 8
-        Me.SecondButton.Text = "Remove"
-        '
-        'FifthPictureBox
-        '
-        Me.FifthPictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.FifthPictureBox.Location = New System.Drawing.Point(192, 6)
-        Me.FifthPictureBox.Name = "FifthPictureBox"
-        Me.FifthPictureBox.Size = New System.Drawing.Size(56, 56)
-        Me.FifthPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.FifthPictureBox.TabIndex = 9
-        '
-        'EighthButton
-        '
-        Me.EighthButton.Location = New System.Drawing.Point(192, 64)
-        Me.EighthButton.Name = "EighthButton"
-        Me.EighthButton.Size = New System.Drawing.Size(56, 22)
-        Me.EighthButton.TabIndex = 10
-        Me.EighthButton.Text = "4"
-        '
-        'FirstButton
-        '
-        Me.FirstButton.Location = New System.Drawing.Point(192, 88)
-        Me.FirstButton.Name = "FirstButton"
-        Me.FirstButton.Size = New System.Drawing.Size(56, 22)
-        Me.FirstButton.TabIndex = 11
-        Me.FirstButton.Text = "Remove"
-        '
-        'FourthPictureBox
-        '
-        Me.FourthPictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.FourthPictureBox.Location = New System.Drawing.Point(254, 6)
-        Me.FourthPictureBox.Name = "FourthPictureBox"
-        Me.FourthPictureBox.Size = New System.Drawing.Size(56, 56)
-        Me.FourthPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.FourthPictureBox.TabIndex = 12
-        '
-        'SeventhButton
-        '
-        Me.SeventhButton.Location = New System.Drawing.Point(254, 64)
-        Me.SeventhButton.Name = "SeventhButton"
-        Me.SeventhButton.Size = New System.Drawing.Size(56, 22)
-        Me.SeventhButton.TabIndex = 13
-        Me.SeventhButton.Text = "5"
-        '
-        'ActionButton17
-        '
-        Me.ActionButton17.Location = New System.Drawing.Point(254, 88)
-        Me.ActionButton17.Name = "ActionButton17"
-        Me.ActionButton17.Size = New System.Drawing.Size(56, 22)
-        Me.ActionButton17.TabIndex = 14
-        Me.ActionButton17.Text = "Remove"
-        '
-        'ThirdPictureBox
-        '
-        Me.ThirdPictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.ThirdPictureBox.Location = New System.Drawing.Point(316, 6)
-        Me.ThirdPictureBox.Name = "ThirdPictureBox"
-        Me.ThirdPictureBox.Size = New System.Drawing.Size(56, 56)
-        Me.ThirdPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.ThirdPictureBox.TabIndex = 15
-        '
-        'SixthButton
-        '
-        Me.SixthButton.Location = New System.Drawing.Point(316, 64)
-        Me.SixthButton.Name = "SixthButton"
-        Me.SixthButton.Size = New System.Drawing.Size(56, 22)
-        Me.SixthButton.TabIndex = 16
-        Me.SixthButton.Text = "6"
-        '
-        'ActionButton16
-        '
-        Me.ActionButton16.Location = New System.Drawing.Point(316, 88)
-        Me.ActionButton16.Name = "ActionButton16"
-        Me.ActionButton16.Size = New System.Drawing.Size(56, 22)
-        Me.ActionButton16.TabIndex = 17
-        Me.ActionButton16.Text = "Remove"
-        '
-        'ImagePictureBox5
-        '
-        Me.ImagePictureBox5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.ImagePictureBox5.Location = New System.Drawing.Point(378, 6)
-        Me.ImagePictureBox5.Name = "ImagePictureBox5"
-        Me.ImagePictureBox5.Size = New System.Drawing.Size(56, 56)
-        Me.ImagePictureBox5.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.ImagePictureBox5.TabIndex = 18
-        '
-        'ActionButton15
-        '
-        Me.ActionButton15.Location = New System.Drawing.Point(378, 64)
-        Me.ActionButton15.Name = "ActionButton15"
-        Me.ActionButton15.Size = New System.Drawing.Size(56, 22)
-        Me.ActionButton15.TabIndex = 19
-        Me.ActionButton15.Text = "7"
-        '
-        'ActionButton13
-        '
-        Me.ActionButton13.Location = New System.Drawing.Point(378, 88)
-        Me.ActionButton13.Name = "ActionButton13"
-        Me.ActionButton13.Size = New System.Drawing.Size(56, 22)
-        Me.ActionButton13.TabIndex = 20
-        Me.ActionButton13.Text = "Remove"
-        '
-        'ImagePictureBox4
-        '
-        Me.ImagePictureBox4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.ImagePictureBox4.Location = New System.Drawing.Point(440, 6)
-        Me.ImagePictureBox4.Name = "ImagePictureBox4"
-        Me.ImagePictureBox4.Size = New System.Drawing.Size(56, 56)
-        Me.ImagePictureBox4.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.ImagePictureBox4.TabIndex = 21
-        '
-        'ActionButton14
-        '
-        Me.ActionButton14.Location = New System.Drawing.Point(440, 64)
-        Me.ActionButton14.Name = "ActionButton14"
-        Me.ActionButton14.Size = New System.Drawing.Size(56, 22)
-        Me.ActionButton14.TabIndex = 22
-        Me.ActionButton14.Text = "8"
-        '
-        'ActionButton12
-        '
-        Me.ActionButton12.Location = New System.Drawing.Point(440, 88)
-        Me.ActionButton12.Name = "ActionButton12"
-        Me.ActionButton12.Size = New System.Drawing.Size(56, 22)
-        Me.ActionButton12.TabIndex = 23
-        Me.ActionButton12.Text = "Remove"
-        '
-        'ImagePictureBox3
-        '
-        Me.ImagePictureBox3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.ImagePictureBox3.Location = New System.Drawing.Point(502, 6)
-        Me.ImagePictureBox3.Name = "ImagePictureBox3"
-        Me.ImagePictureBox3.Size = New System.Drawing.Size(56, 56)
-        Me.ImagePictureBox3.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.ImagePictureBox3.TabIndex = 24
-        '
-        'ActionButton11
-        '
-        Me.ActionButton11.Location = New System.Drawing.Point(502, 64)
-        Me.ActionButton11.Name = "ActionButton11"
-        Me.ActionButton11.Size = New System.Drawing.Size(56, 22)
-        Me.ActionButton11.TabIndex = 25
-        Me.ActionButton11.Text = "9"
-        '
-        'ActionButton10
-        '
-        Me.ActionButton10.Location = New System.Drawing.Point(502, 88)
-        Me.ActionButton10.Name = "ActionButton10"
-        Me.ActionButton10.Size = New System.Drawing.Size(56, 22)
-        Me.ActionButton10.TabIndex = 26
-        Me.ActionButton10.Text = "Remove"
-        '
-        'PreviewImage
-        '
-        Me.PreviewImage.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.PreviewImage.Location = New System.Drawing.Point(564, 6)
-        Me.PreviewImage.Name = "PreviewImage"
-        Me.PreviewImage.Size = New System.Drawing.Size(56, 56)
-        Me.PreviewImage.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.PreviewImage.TabIndex = 27
-        '
-        'ApplyButton
-        '
-        Me.ApplyButton.Location = New System.Drawing.Point(564, 64)
-        Me.ApplyButton.Name = "ApplyButton"
-        Me.ApplyButton.Size = New System.Drawing.Size(56, 22)
-        Me.ApplyButton.TabIndex = 28
-        Me.ApplyButton.Text = "10"
-        '
-        'BrowseButton
-        '
-        Me.BrowseButton.Location = New System.Drawing.Point(564, 88)
-        Me.BrowseButton.Name = "BrowseButton"
-        Me.BrowseButton.Size = New System.Drawing.Size(56, 22)
-        Me.BrowseButton.TabIndex = 29
-        Me.BrowseButton.Text = "Remove"
-        '
-        'StatusImage
-        '
-        Me.StatusImage.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.StatusImage.Location = New System.Drawing.Point(626, 6)
-        Me.StatusImage.Name = "StatusImage"
-        Me.StatusImage.Size = New System.Drawing.Size(56, 56)
-        Me.StatusImage.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.StatusImage.TabIndex = 30
-        '
-        'MoveDownButton
-        '
-        Me.MoveDownButton.Location = New System.Drawing.Point(626, 64)
-        Me.MoveDownButton.Name = "MoveDownButton"
-        Me.MoveDownButton.Size = New System.Drawing.Size(56, 22)
-        Me.MoveDownButton.TabIndex = 31
-        Me.MoveDownButton.Text = "11"
-        '
-        'MoveUpButton
-        '
-        Me.MoveUpButton.Location = New System.Drawing.Point(626, 88)
-        Me.MoveUpButton.Name = "MoveUpButton"
-        Me.MoveUpButton.Size = New System.Drawing.Size(56, 22)
-        Me.MoveUpButton.TabIndex = 32
-        Me.MoveUpButton.Text = "Remove"
-        '
-        'LogoImage
-        '
-        Me.LogoImage.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.LogoImage.Location = New System.Drawing.Point(688, 6)
-        Me.LogoImage.Name = "LogoImage"
-        Me.LogoImage.Size = New System.Drawing.Size(56, 56)
-        Me.LogoImage.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.LogoImage.TabIndex = 33
-        '
-        'RemoveButton
-        '
-        Me.RemoveButton.Location = New System.Drawing.Point(688, 64)
-        Me.RemoveButton.Name = "RemoveButton"
-        Me.RemoveButton.Size = New System.Drawing.Size(56, 22)
-        Me.RemoveButton.TabIndex = 34
-        Me.RemoveButton.Text = "12"
-        '
-        'AddButton
-        '
-        Me.AddButton.Location = New System.Drawing.Point(688, 88)
-        Me.AddButton.Name = "AddButton"
-        Me.AddButton.Size = New System.Drawing.Size(56, 22)
-        Me.AddButton.TabIndex = 35
-        Me.AddButton.Text = "Remove"
-        '
-        'SecondPictureBox
-        '
-        Me.SecondPictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.SecondPictureBox.Location = New System.Drawing.Point(756, 6)
-        Me.SecondPictureBox.Name = "SecondPictureBox"
-        Me.SecondPictureBox.Size = New System.Drawing.Size(70, 70)
-        Me.SecondPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.SecondPictureBox.TabIndex = 36
-        '
-        'NineteenthButton
-        '
-        Me.NineteenthButton.Location = New System.Drawing.Point(836, 6)
-        Me.NineteenthButton.Name = "NineteenthButton"
-        Me.NineteenthButton.Size = New System.Drawing.Size(72, 24)
-        Me.NineteenthButton.TabIndex = 37
-        Me.NineteenthButton.Text = "Select"
-        '
-        'TwentySecondButton
-        '
-        Me.TwentySecondButton.Location = New System.Drawing.Point(912, 6)
-        Me.TwentySecondButton.Name = "TwentySecondButton"
-        Me.TwentySecondButton.Size = New System.Drawing.Size(72, 24)
-        Me.TwentySecondButton.TabIndex = 38
-        Me.TwentySecondButton.Text = "Select All"
-        '
-        'TwentyFirstButton
-        '
-        Me.TwentyFirstButton.Location = New System.Drawing.Point(836, 34)
-        Me.TwentyFirstButton.Name = "TwentyFirstButton"
-        Me.TwentyFirstButton.Size = New System.Drawing.Size(72, 24)
-        Me.TwentyFirstButton.TabIndex = 39
-        Me.TwentyFirstButton.Text = "Shift Left"
-        '
-        'TwentiethButton
-        '
-        Me.TwentiethButton.Location = New System.Drawing.Point(912, 34)
-        Me.TwentiethButton.Name = "TwentiethButton"
-        Me.TwentiethButton.Size = New System.Drawing.Size(72, 24)
-        Me.TwentiethButton.TabIndex = 40
-        Me.TwentiethButton.Text = "Shift Right"
-        '
-        'FirstLabel
-        '
-        Me.FirstLabel.AutoEllipsis = True
-        Me.FirstLabel.Location = New System.Drawing.Point(6, 118)
-        Me.FirstLabel.Name = "FirstLabel"
-        Me.FirstLabel.Size = New System.Drawing.Size(180, 16)
-        Me.FirstLabel.TabIndex = 41
-        '
-        'ItemListBox
-        '
-        Me.ItemListBox.Location = New System.Drawing.Point(6, 136)
-        Me.ItemListBox.Name = "ItemListBox"
-        Me.ItemListBox.Size = New System.Drawing.Size(180, 160)
-        Me.ItemListBox.TabIndex = 42
-        '
-        'TwelfthButton
-        '
-        Me.TwelfthButton.Location = New System.Drawing.Point(6, 300)
-        Me.TwelfthButton.Name = "TwelfthButton"
-        Me.TwelfthButton.Size = New System.Drawing.Size(80, 24)
-        Me.TwelfthButton.TabIndex = 43
-        Me.TwelfthButton.Text = "Open..."
-        '
-        'SecondInfoLabel
-        '
-        Me.SecondInfoLabel.Location = New System.Drawing.Point(196, 118)
-        Me.SecondInfoLabel.Name = "SecondInfoLabel"
-        Me.SecondInfoLabel.Size = New System.Drawing.Size(120, 16)
-        Me.SecondInfoLabel.TabIndex = 44
-        Me.SecondInfoLabel.Text = "Pattern 1"
-        '
-        'TenthPictureBox
-        '
-        Me.TenthPictureBox.Location = New System.Drawing.Point(196, 136)
-        Me.TenthPictureBox.Name = "TenthPictureBox"
-        Me.TenthPictureBox.Size = New System.Drawing.Size(520, 64)
-        Me.TenthPictureBox.TabIndex = 45
-        '
-        'FirstInfoLabel
-        '
-        Me.FirstInfoLabel.Location = New System.Drawing.Point(196, 204)
-        Me.FirstInfoLabel.Name = "FirstInfoLabel"
-        Me.FirstInfoLabel.Size = New System.Drawing.Size(120, 16)
-        Me.FirstInfoLabel.TabIndex = 46
-        Me.FirstInfoLabel.Text = "Pattern 2"
-        '
-        'NinthPictureBox
-        '
-        Me.NinthPictureBox.Location = New System.Drawing.Point(196, 222)
-        Me.NinthPictureBox.Name = "NinthPictureBox"
-        Me.NinthPictureBox.Size = New System.Drawing.Size(520, 64)
-        Me.NinthPictureBox.TabIndex = 47
-        '
-        'ThirteenthButton
-        '
-        Me.ThirteenthButton.Location = New System.Drawing.Point(196, 292)
-        Me.ThirteenthButton.Name = "ThirteenthButton"
-        Me.ThirteenthButton.Size = New System.Drawing.Size(70, 24)
-        Me.ThirteenthButton.TabIndex = 48
-        Me.ThirteenthButton.Text = "Draw"
-        '
-        'FileCountLabel
-        '
-        Me.FileCountLabel.Location = New System.Drawing.Point(276, 296)
-        Me.FileCountLabel.Name = "FileCountLabel"
-        Me.FileCountLabel.Size = New System.Drawing.Size(40, 16)
-        Me.FileCountLabel.TabIndex = 49
-        '
-        'StatusLabel
-        '
-        Me.StatusLabel.Location = New System.Drawing.Point(320, 296)
-        Me.StatusLabel.Name = "StatusLabel"
-        Me.StatusLabel.Size = New System.Drawing.Size(40, 16)
-        Me.StatusLabel.TabIndex = 50
-        '
-        'OptionsGroupBox2
-        '
-        Me.OptionsGroupBox2.Controls.Add(Me.RadioOption4)
-        Me.OptionsGroupBox2.Controls.Add(Me.RadioOption3)
-        Me.OptionsGroupBox2.Location = New System.Drawing.Point(726, 114)
-        Me.OptionsGroupBox2.Name = "OptionsGroupBox2"
-        Me.OptionsGroupBox2.Size = New System.Drawing.Size(80, 70)
-        Me.OptionsGroupBox2.TabIndex = 51
-        Me.OptionsGroupBox2.Text = "Pattern"
-        '
-        'RadioOption4
-        '
-        Me.RadioOption4.Checked = True
-        Me.RadioOption4.Location = New System.Drawing.Point(10, 18)
-        Me.RadioOption4.Name = "RadioOption4"
-        Me.RadioOption4.Size = New System.Drawing.Size(60, 20)
-        Me.RadioOption4.TabIndex = 0
-        Me.RadioOption4.Text = "1"
-        '
-        'RadioOption3
-        '
-        Me.RadioOption3.Location = New System.Drawing.Point(10, 42)
-        Me.RadioOption3.Name = "RadioOption3"
-        Me.RadioOption3.Size = New System.Drawing.Size(60, 20)
-        Me.RadioOption3.TabIndex = 1
-        Me.RadioOption3.Text = "2"
-        '
-        'GroupSettings
-        '
-        Me.GroupSettings.Controls.Add(Me.RadioOption2)
-        Me.GroupSettings.Controls.Add(Me.ManualModeRadio)
-        Me.GroupSettings.Location = New System.Drawing.Point(812, 114)
-        Me.GroupSettings.Name = "GroupSettings"
-        Me.GroupSettings.Size = New System.Drawing.Size(172, 70)
-        Me.GroupSettings.TabIndex = 52
-        Me.GroupSettings.Text = "Patterns used"
-        '
-        'RadioOption2
-        '
-        Me.RadioOption2.Checked = True
-        Me.RadioOption2.Location = New System.Drawing.Point(10, 18)
-        Me.RadioOption2.Name = "RadioOption2"
-        Me.RadioOption2.Size = New System.Drawing.Size(150, 20)
-        Me.RadioOption2.TabIndex = 0
-        Me.RadioOption2.Text = "One pattern"
+        'MainTab
+        '
+        Me.MainTab.Controls.Add(Me.Bead01PictureBox)
+        Me.MainTab.Controls.Add(Me.Select01Button)
+        Me.MainTab.Controls.Add(Me.Rem01Button)
+        Me.MainTab.Controls.Add(Me.Bead02PictureBox)
+        Me.MainTab.Controls.Add(Me.Select02Button)
+        Me.MainTab.Controls.Add(Me.Rem02Button)
+        Me.MainTab.Controls.Add(Me.Bead03PictureBox)
+        Me.MainTab.Controls.Add(Me.Select03Button)
+        Me.MainTab.Controls.Add(Me.Rem03Button)
+        Me.MainTab.Controls.Add(Me.Bead04PictureBox)
+        Me.MainTab.Controls.Add(Me.Select04Button)
+        Me.MainTab.Controls.Add(Me.Rem04Button)
+        Me.MainTab.Controls.Add(Me.Bead05PictureBox)
+        Me.MainTab.Controls.Add(Me.Select05Button)
+        Me.MainTab.Controls.Add(Me.Rem05Button)
+        Me.MainTab.Controls.Add(Me.Bead06PictureBox)
+        Me.MainTab.Controls.Add(Me.Select06Button)
+        Me.MainTab.Controls.Add(Me.Rem06Button)
+        Me.MainTab.Controls.Add(Me.Bead07PictureBox)
+        Me.MainTab.Controls.Add(Me.Select07Button)
+        Me.MainTab.Controls.Add(Me.Rem07Button)
+        Me.MainTab.Controls.Add(Me.Bead08PictureBox)
+        Me.MainTab.Controls.Add(Me.Select08Button)
+        Me.MainTab.Controls.Add(Me.Rem08Button)
+        Me.MainTab.Controls.Add(Me.Bead09PictureBox)
+        Me.MainTab.Controls.Add(Me.Select09Button)
+        Me.MainTab.Controls.Add(Me.Rem09Button)
+        Me.MainTab.Controls.Add(Me.Bead10PictureBox)
+        Me.MainTab.Controls.Add(Me.Select10Button)
+        Me.MainTab.Controls.Add(Me.Rem10Button)
+        Me.MainTab.Controls.Add(Me.Bead11PictureBox)
+        Me.MainTab.Controls.Add(Me.Select11Button)
+        Me.MainTab.Controls.Add(Me.Rem11Button)
+        Me.MainTab.Controls.Add(Me.Bead12PictureBox)
+        Me.MainTab.Controls.Add(Me.Select12Button)
+        Me.MainTab.Controls.Add(Me.Rem12Button)
+        Me.MainTab.Controls.Add(Me.Bead00PictureBox)
+        Me.MainTab.Controls.Add(Me.SelDeselectButton)
+        Me.MainTab.Controls.Add(Me.SelectAllButton)
+        Me.MainTab.Controls.Add(Me.ShiftLeftButton)
+        Me.MainTab.Controls.Add(Me.ShiftRightButton)
+        Me.MainTab.Controls.Add(Me.DirectoryLabel)
+        Me.MainTab.Controls.Add(Me.BeadsListBox)
+        Me.MainTab.Controls.Add(Me.OpenBeadFileButton)
+        Me.MainTab.Controls.Add(Me.Preview1Label)
+        Me.MainTab.Controls.Add(Me.Preview1PictureBox)
+        Me.MainTab.Controls.Add(Me.Preview2Label)
+        Me.MainTab.Controls.Add(Me.Preview2PictureBox)
+        Me.MainTab.Controls.Add(Me.DrawPreviewButton)
+        Me.MainTab.Controls.Add(Me.MainXLabel)
+        Me.MainTab.Controls.Add(Me.MainYLabel)
+        Me.MainTab.Controls.Add(Me.PatternNumberGroupBox)
+        Me.MainTab.Controls.Add(Me.PatternsUsedGroupBox)
+        Me.MainTab.Controls.Add(Me.LeftAddSubPanel)
+        Me.MainTab.Controls.Add(Me.RightAddSubPanel)
+        Me.MainTab.Controls.Add(Me.Pattern2AddSubPanel)
+        Me.MainTab.Controls.Add(Me.MagnifyLabel)
+        Me.MainTab.Controls.Add(Me.MagnifyTextBox)
+        Me.MainTab.Controls.Add(Me.MagnifyDownButton)
+        Me.MainTab.Controls.Add(Me.MagnifyUpButton)
+        Me.MainTab.Controls.Add(Me.NeckLengthLabel)
+        Me.MainTab.Controls.Add(Me.NeckLengthTextBox)
+        Me.MainTab.Controls.Add(Me.MinBeadsLabel)
+        Me.MainTab.Controls.Add(Me.MinBeadsTextBox)
+        Me.MainTab.Controls.Add(Me.MaxBeadsLabel)
+        Me.MainTab.Controls.Add(Me.MaxBeadsTextBox)
+        Me.MainTab.Controls.Add(Me.OkButton)
+        Me.MainTab.Controls.Add(Me.NumBeadsLabel)
+        Me.MainTab.Controls.Add(Me.NumInPatternLabel)
+        Me.MainTab.Controls.Add(Me.PatternInchesLabel)
+        Me.MainTab.Controls.Add(Me.PatternPixelsLabel)
+        Me.MainTab.Controls.Add(Me.NumPatternsLabel)
+        Me.MainTab.Controls.Add(Me.CalcPatternsLabel)
+        Me.MainTab.Controls.Add(Me.ActualLengthLabel)
+        Me.MainTab.Controls.Add(Me.CalcLengthLabel)
+        Me.MainTab.Controls.Add(Me.TotalLabel)
+        Me.MainTab.Controls.Add(Me.TotalBeadsLabel)
+        Me.MainTab.Controls.Add(Me.CirPatternButton)
+        Me.MainTab.Controls.Add(Me.AutoMakeButton)
+        Me.MainTab.Controls.Add(Me.SlideShowButton)
+        Me.MainTab.Controls.Add(Me.StopSlidesButton)
+        Me.MainTab.Controls.Add(Me.BookMarkButton)
+        Me.MainTab.Controls.Add(Me.AutoDesignGroupBox)
+        Me.MainTab.Controls.Add(Me.ChecksPanel)
+        Me.MainTab.Controls.Add(Me.BeadOrientationPanel)
+        Me.MainTab.Controls.Add(Me.LinearPictureBox)
+        Me.MainTab.Controls.Add(Me.ClaspPictureBox)
+        Me.MainTab.Controls.Add(Me.NecklaceMainPictureBox)
+        Me.MainTab.Location = New System.Drawing.Point(4, 22)
+        Me.MainTab.Name = "MainTab"
+        Me.MainTab.Size = New System.Drawing.Size(991, 644)
+        Me.MainTab.TabIndex = 0
+        Me.MainTab.Text = "Main"
+        '
+        'CircularTab
+        '
+        Me.CircularTab.Controls.Add(Me.CircularPanel)
+        Me.CircularTab.Controls.Add(Me.CirQuitButton)
+        Me.CircularTab.Location = New System.Drawing.Point(4, 22)
+        Me.CircularTab.Name = "CircularTab"
+        Me.CircularTab.Size = New System.Drawing.Size(991, 644)
+        Me.CircularTab.TabIndex = 1
+        Me.CircularTab.Text = "Circular"
+        '
+        'LinearTab
+        '
+        Me.LinearTab.Controls.Add(Me.LinearPanel)
+        Me.LinearTab.Controls.Add(Me.ReorderButton)
+        Me.LinearTab.Controls.Add(Me.LinQuitButton)
+        Me.LinearTab.Location = New System.Drawing.Point(4, 22)
+        Me.LinearTab.Name = "LinearTab"
+        Me.LinearTab.Size = New System.Drawing.Size(991, 644)
+        Me.LinearTab.TabIndex = 2
+        Me.LinearTab.Text = "Linear"
+        '
+        'BookMarksTab
+        '
+        Me.BookMarksTab.Controls.Add(Me.BookMarkPanel)
+        Me.BookMarksTab.Controls.Add(Me.BookMarkDirLabel)
+        Me.BookMarksTab.Controls.Add(Me.BookMarksListBox)
+        Me.BookMarksTab.Location = New System.Drawing.Point(4, 22)
+        Me.BookMarksTab.Name = "BookMarksTab"
+        Me.BookMarksTab.Size = New System.Drawing.Size(991, 644)
+        Me.BookMarksTab.TabIndex = 3
+        Me.BookMarksTab.Text = "Bookmarks"
+        '
+        'OptionsTab
+        '
+        Me.OptionsTab.Controls.Add(Me.BackgroundGroupBox)
+        Me.OptionsTab.Controls.Add(Me.CrimpsGroupBox)
+        Me.OptionsTab.Controls.Add(Me.ClaspsListBox)
+        Me.OptionsTab.Controls.Add(Me.ClaspsPictureBox)
+        Me.OptionsTab.Controls.Add(Me.OptQuitButton)
+        Me.OptionsTab.Location = New System.Drawing.Point(4, 22)
+        Me.OptionsTab.Name = "OptionsTab"
+        Me.OptionsTab.Size = New System.Drawing.Size(991, 644)
+        Me.OptionsTab.TabIndex = 4
+        Me.OptionsTab.Text = "Options"
+        '
+        'BeadDirsTab
+        '
+        Me.BeadDirsTab.Controls.Add(Me.SelBeadDirsButton)
+        Me.BeadDirsTab.Controls.Add(Me.BeadDir2Label)
+        Me.BeadDirsTab.Controls.Add(Me.BeadDirListBox)
+        Me.BeadDirsTab.Controls.Add(Me.BeadDir3Label)
+        Me.BeadDirsTab.Controls.Add(Me.BeadsCurrentListBox)
+        Me.BeadDirsTab.Controls.Add(Me.BeadFoldersPictureBox)
+        Me.BeadDirsTab.Controls.Add(Me.SelCurBeadDirButton)
+        Me.BeadDirsTab.Controls.Add(Me.SaveBeadDirsButton)
+        Me.BeadDirsTab.Controls.Add(Me.BeadFoldersQuitButton)
+        Me.BeadDirsTab.Location = New System.Drawing.Point(4, 22)
+        Me.BeadDirsTab.Name = "BeadDirsTab"
+        Me.BeadDirsTab.Size = New System.Drawing.Size(991, 644)
+        Me.BeadDirsTab.TabIndex = 5
+        Me.BeadDirsTab.Text = "Bead Folders"
+        '
+        'Bead01PictureBox
+        '
+        Me.Bead01PictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Bead01PictureBox.Location = New System.Drawing.Point(6, 6)
+        Me.Bead01PictureBox.Name = "Bead01PictureBox"
+        Me.Bead01PictureBox.Size = New System.Drawing.Size(56, 56)
+        Me.Bead01PictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.Bead01PictureBox.TabIndex = 0
+        '
+        'Select01Button
+        '
+        Me.Select01Button.Location = New System.Drawing.Point(6, 64)
+        Me.Select01Button.Name = "Select01Button"
+        Me.Select01Button.Size = New System.Drawing.Size(56, 22)
+        Me.Select01Button.TabIndex = 1
+        Me.Select01Button.Text = "1"
+        '
+        'Rem01Button
+        '
+        Me.Rem01Button.Location = New System.Drawing.Point(6, 88)
+        Me.Rem01Button.Name = "Rem01Button"
+        Me.Rem01Button.Size = New System.Drawing.Size(56, 22)
+        Me.Rem01Button.TabIndex = 2
+        Me.Rem01Button.Text = "Remove"
+        '
+        'Bead02PictureBox
+        '
+        Me.Bead02PictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Bead02PictureBox.Location = New System.Drawing.Point(68, 6)
+        Me.Bead02PictureBox.Name = "Bead02PictureBox"
+        Me.Bead02PictureBox.Size = New System.Drawing.Size(56, 56)
+        Me.Bead02PictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.Bead02PictureBox.TabIndex = 3
+        '
+        'Select02Button
+        '
+        Me.Select02Button.Location = New System.Drawing.Point(68, 64)
+        Me.Select02Button.Name = "Select02Button"
+        Me.Select02Button.Size = New System.Drawing.Size(56, 22)
+        Me.Select02Button.TabIndex = 4
+        Me.Select02Button.Text = "2"
+        '
+        'Rem02Button
+        '
+        Me.Rem02Button.Location = New System.Drawing.Point(68, 88)
+        Me.Rem02Button.Name = "Rem02Button"
+        Me.Rem02Button.Size = New System.Drawing.Size(56, 22)
+        Me.Rem02Button.TabIndex = 5
+        Me.Rem02Button.Text = "Remove"
+        '
+        'Bead03PictureBox
+        '
+        Me.Bead03PictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Bead03PictureBox.Location = New System.Drawing.Point(130, 6)
+        Me.Bead03PictureBox.Name = "Bead03PictureBox"
+        Me.Bead03PictureBox.Size = New System.Drawing.Size(56, 56)
+        Me.Bead03PictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.Bead03PictureBox.TabIndex = 6
+        '
+        'Select03Button
+        '
+        Me.Select03Button.Location = New System.Drawing.Point(130, 64)
+        Me.Select03Button.Name = "Select03Button"
+        Me.Select03Button.Size = New System.Drawing.Size(56, 22)
+        Me.Select03Button.TabIndex = 7
+        Me.Select03Button.Text = "3"
+        '
+        'Rem03Button
+        '
+        Me.Rem03Button.Location = New System.Drawing.Point(130, 88)
+        Me.Rem03Button.Name = "Rem03Button"
+        Me.Rem03Button.Size = New System.Drawing.Size(56, 22)
+        Me.Rem03Button.TabIndex = 8
+        Me.Rem03Button.Text = "Remove"
+        '
+        'Bead04PictureBox
+        '
+        Me.Bead04PictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Bead04PictureBox.Location = New System.Drawing.Point(192, 6)
+        Me.Bead04PictureBox.Name = "Bead04PictureBox"
+        Me.Bead04PictureBox.Size = New System.Drawing.Size(56, 56)
+        Me.Bead04PictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.Bead04PictureBox.TabIndex = 9
+        '
+        'Select04Button
+        '
+        Me.Select04Button.Location = New System.Drawing.Point(192, 64)
+        Me.Select04Button.Name = "Select04Button"
+        Me.Select04Button.Size = New System.Drawing.Size(56, 22)
+        Me.Select04Button.TabIndex = 10
+        Me.Select04Button.Text = "4"
+        '
+        'Rem04Button
+        '
+        Me.Rem04Button.Location = New System.Drawing.Point(192, 88)
+        Me.Rem04Button.Name = "Rem04Button"
+        Me.Rem04Button.Size = New System.Drawing.Size(56, 22)
+        Me.Rem04Button.TabIndex = 11
+        Me.Rem04Button.Text = "Remove"
+        '
+        'Bead05PictureBox
+        '
+        Me.Bead05PictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Bead05PictureBox.Location = New System.Drawing.Point(254, 6)
+        Me.Bead05PictureBox.Name = "Bead05PictureBox"
+        Me.Bead05PictureBox.Size = New System.Drawing.Size(56, 56)
+        Me.Bead05PictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.Bead05PictureBox.TabIndex = 12
+        '
+        'Select05Button
+        '
+        Me.Select05Button.Location = New System.Drawing.Point(254, 64)
+        Me.Select05Button.Name = "Select05Button"
+        Me.Select05Button.Size = New System.Drawing.Size(56, 22)
+        Me.Select05Button.TabIndex = 13
+        Me.Select05Button.Text = "5"
+        '
+        'Rem05Button
+        '
+        Me.Rem05Button.Location = New System.Drawing.Point(254, 88)
+        Me.Rem05Button.Name = "Rem05Button"
+        Me.Rem05Button.Size = New System.Drawing.Size(56, 22)
+        Me.Rem05Button.TabIndex = 14
+        Me.Rem05Button.Text = "Remove"
+        '
+        'Bead06PictureBox
+        '
+        Me.Bead06PictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Bead06PictureBox.Location = New System.Drawing.Point(316, 6)
+        Me.Bead06PictureBox.Name = "Bead06PictureBox"
+        Me.Bead06PictureBox.Size = New System.Drawing.Size(56, 56)
+        Me.Bead06PictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.Bead06PictureBox.TabIndex = 15
+        '
+        'Select06Button
+        '
+        Me.Select06Button.Location = New System.Drawing.Point(316, 64)
+        Me.Select06Button.Name = "Select06Button"
+        Me.Select06Button.Size = New System.Drawing.Size(56, 22)
+        Me.Select06Button.TabIndex = 16
+        Me.Select06Button.Text = "6"
+        '
+        'Rem06Button
+        '
+        Me.Rem06Button.Location = New System.Drawing.Point(316, 88)
+        Me.Rem06Button.Name = "Rem06Button"
+        Me.Rem06Button.Size = New System.Drawing.Size(56, 22)
+        Me.Rem06Button.TabIndex = 17
+        Me.Rem06Button.Text = "Remove"
+        '
+        'Bead07PictureBox
+        '
+        Me.Bead07PictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Bead07PictureBox.Location = New System.Drawing.Point(378, 6)
+        Me.Bead07PictureBox.Name = "Bead07PictureBox"
+        Me.Bead07PictureBox.Size = New System.Drawing.Size(56, 56)
+        Me.Bead07PictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.Bead07PictureBox.TabIndex = 18
+        '
+        'Select07Button
+        '
+        Me.Select07Button.Location = New System.Drawing.Point(378, 64)
+        Me.Select07Button.Name = "Select07Button"
+        Me.Select07Button.Size = New System.Drawing.Size(56, 22)
+        Me.Select07Button.TabIndex = 19
+        Me.Select07Button.Text = "7"
+        '
+        'Rem07Button
+        '
+        Me.Rem07Button.Location = New System.Drawing.Point(378, 88)
+        Me.Rem07Button.Name = "Rem07Button"
+        Me.Rem07Button.Size = New System.Drawing.Size(56, 22)
+        Me.Rem07Button.TabIndex = 20
+        Me.Rem07Button.Text = "Remove"
+        '
+        'Bead08PictureBox
+        '
+        Me.Bead08PictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Bead08PictureBox.Location = New System.Drawing.Point(440, 6)
+        Me.Bead08PictureBox.Name = "Bead08PictureBox"
+        Me.Bead08PictureBox.Size = New System.Drawing.Size(56, 56)
+        Me.Bead08PictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.Bead08PictureBox.TabIndex = 21
+        '
+        'Select08Button
+        '
+        Me.Select08Button.Location = New System.Drawing.Point(440, 64)
+        Me.Select08Button.Name = "Select08Button"
+        Me.Select08Button.Size = New System.Drawing.Size(56, 22)
+        Me.Select08Button.TabIndex = 22
+        Me.Select08Button.Text = "8"
+        '
+        'Rem08Button
+        '
+        Me.Rem08Button.Location = New System.Drawing.Point(440, 88)
+        Me.Rem08Button.Name = "Rem08Button"
+        Me.Rem08Button.Size = New System.Drawing.Size(56, 22)
+        Me.Rem08Button.TabIndex = 23
+        Me.Rem08Button.Text = "Remove"
+        '
+        'Bead09PictureBox
+        '
+        Me.Bead09PictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Bead09PictureBox.Location = New System.Drawing.Point(502, 6)
+        Me.Bead09PictureBox.Name = "Bead09PictureBox"
+        Me.Bead09PictureBox.Size = New System.Drawing.Size(56, 56)
+        Me.Bead09PictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.Bead09PictureBox.TabIndex = 24
+        '
+        'Select09Button
+        '
+        Me.Select09Button.Location = New System.Drawing.Point(502, 64)
+        Me.Select09Button.Name = "Select09Button"
+        Me.Select09Button.Size = New System.Drawing.Size(56, 22)
+        Me.Select09Button.TabIndex = 25
+        Me.Select09Button.Text = "9"
+        '
+        'Rem09Button
+        '
+        Me.Rem09Button.Location = New System.Drawing.Point(502, 88)
+        Me.Rem09Button.Name = "Rem09Button"
+        Me.Rem09Button.Size = New System.Drawing.Size(56, 22)
+        Me.Rem09Button.TabIndex = 26
+        Me.Rem09Button.Text = "Remove"
+        '
+        'Bead10PictureBox
+        '
+        Me.Bead10PictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Bead10PictureBox.Location = New System.Drawing.Point(564, 6)
+        Me.Bead10PictureBox.Name = "Bead10PictureBox"
+        Me.Bead10PictureBox.Size = New System.Drawing.Size(56, 56)
+        Me.Bead10PictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.Bead10PictureBox.TabIndex = 27
+        '
+        'Select10Button
+        '
+        Me.Select10Button.Location = New System.Drawing.Point(564, 64)
+        Me.Select10Button.Name = "Select10Button"
+        Me.Select10Button.Size = New System.Drawing.Size(56, 22)
+        Me.Select10Button.TabIndex = 28
+        Me.Select10Button.Text = "10"
+        '
+        'Rem10Button
+        '
+        Me.Rem10Button.Location = New System.Drawing.Point(564, 88)
+        Me.Rem10Button.Name = "Rem10Button"
+        Me.Rem10Button.Size = New System.Drawing.Size(56, 22)
+        Me.Rem10Button.TabIndex = 29
+        Me.Rem10Button.Text = "Remove"
+        '
+        'Bead11PictureBox
+        '
+        Me.Bead11PictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Bead11PictureBox.Location = New System.Drawing.Point(626, 6)
+        Me.Bead11PictureBox.Name = "Bead11PictureBox"
+        Me.Bead11PictureBox.Size = New System.Drawing.Size(56, 56)
+        Me.Bead11PictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.Bead11PictureBox.TabIndex = 30
+        '
+        'Select11Button
+        '
+        Me.Select11Button.Location = New System.Drawing.Point(626, 64)
+        Me.Select11Button.Name = "Select11Button"
+        Me.Select11Button.Size = New System.Drawing.Size(56, 22)
+        Me.Select11Button.TabIndex = 31
+        Me.Select11Button.Text = "11"
+        '
+        'Rem11Button
+        '
+        Me.Rem11Button.Location = New System.Drawing.Point(626, 88)
+        Me.Rem11Button.Name = "Rem11Button"
+        Me.Rem11Button.Size = New System.Drawing.Size(56, 22)
+        Me.Rem11Button.TabIndex = 32
+        Me.Rem11Button.Text = "Remove"
+        '
+        'Bead12PictureBox
+        '
+        Me.Bead12PictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Bead12PictureBox.Location = New System.Drawing.Point(688, 6)
+        Me.Bead12PictureBox.Name = "Bead12PictureBox"
+        Me.Bead12PictureBox.Size = New System.Drawing.Size(56, 56)
+        Me.Bead12PictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.Bead12PictureBox.TabIndex = 33
+        '
+        'Select12Button
+        '
+        Me.Select12Button.Location = New System.Drawing.Point(688, 64)
+        Me.Select12Button.Name = "Select12Button"
+        Me.Select12Button.Size = New System.Drawing.Size(56, 22)
+        Me.Select12Button.TabIndex = 34
+        Me.Select12Button.Text = "12"
+        '
+        'Rem12Button
+        '
+        Me.Rem12Button.Location = New System.Drawing.Point(688, 88)
+        Me.Rem12Button.Name = "Rem12Button"
+        Me.Rem12Button.Size = New System.Drawing.Size(56, 22)
+        Me.Rem12Button.TabIndex = 35
+        Me.Rem12Button.Text = "Remove"
+        '
+        'Bead00PictureBox
+        '
+        Me.Bead00PictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Bead00PictureBox.Location = New System.Drawing.Point(756, 6)
+        Me.Bead00PictureBox.Name = "Bead00PictureBox"
+        Me.Bead00PictureBox.Size = New System.Drawing.Size(70, 70)
+        Me.Bead00PictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.Bead00PictureBox.TabIndex = 36
+        '
+        'SelDeselectButton
+        '
+        Me.SelDeselectButton.Location = New System.Drawing.Point(836, 6)
+        Me.SelDeselectButton.Name = "SelDeselectButton"
+        Me.SelDeselectButton.Size = New System.Drawing.Size(72, 24)
+        Me.SelDeselectButton.TabIndex = 37
+        Me.SelDeselectButton.Text = "Select"
+        '
+        'SelectAllButton
+        '
+        Me.SelectAllButton.Location = New System.Drawing.Point(912, 6)
+        Me.SelectAllButton.Name = "SelectAllButton"
+        Me.SelectAllButton.Size = New System.Drawing.Size(72, 24)
+        Me.SelectAllButton.TabIndex = 38
+        Me.SelectAllButton.Text = "Select All"
+        '
+        'ShiftLeftButton
+        '
+        Me.ShiftLeftButton.Location = New System.Drawing.Point(836, 34)
+        Me.ShiftLeftButton.Name = "ShiftLeftButton"
+        Me.ShiftLeftButton.Size = New System.Drawing.Size(72, 24)
+        Me.ShiftLeftButton.TabIndex = 39
+        Me.ShiftLeftButton.Text = "Shift Left"
+        '
+        'ShiftRightButton
+        '
+        Me.ShiftRightButton.Location = New System.Drawing.Point(912, 34)
+        Me.ShiftRightButton.Name = "ShiftRightButton"
+        Me.ShiftRightButton.Size = New System.Drawing.Size(72, 24)
+        Me.ShiftRightButton.TabIndex = 40
+        Me.ShiftRightButton.Text = "Shift Right"
+        '
+        'DirectoryLabel
+        '
+        Me.DirectoryLabel.AutoEllipsis = True
+        Me.DirectoryLabel.Location = New System.Drawing.Point(6, 118)
+        Me.DirectoryLabel.Name = "DirectoryLabel"
+        Me.DirectoryLabel.Size = New System.Drawing.Size(180, 16)
+        Me.DirectoryLabel.TabIndex = 41
+        '
+        'BeadsListBox
+        '
+        Me.BeadsListBox.Location = New System.Drawing.Point(6, 136)
+        Me.BeadsListBox.Name = "BeadsListBox"
+        Me.BeadsListBox.Size = New System.Drawing.Size(180, 160)
+        Me.BeadsListBox.TabIndex = 42
+        '
+        'OpenBeadFileButton
+        '
+        Me.OpenBeadFileButton.Location = New System.Drawing.Point(6, 300)
+        Me.OpenBeadFileButton.Name = "OpenBeadFileButton"
+        Me.OpenBeadFileButton.Size = New System.Drawing.Size(80, 24)
+        Me.OpenBeadFileButton.TabIndex = 43
+        Me.OpenBeadFileButton.Text = "Open..."
+        '
+        'Preview1Label
+        '
+        Me.Preview1Label.Location = New System.Drawing.Point(196, 118)
+        Me.Preview1Label.Name = "Preview1Label"
+        Me.Preview1Label.Size = New System.Drawing.Size(120, 16)
+        Me.Preview1Label.TabIndex = 44
+        Me.Preview1Label.Text = "Pattern 1"
+        '
+        'Preview1PictureBox
+        '
+        Me.Preview1PictureBox.Location = New System.Drawing.Point(196, 136)
+        Me.Preview1PictureBox.Name = "Preview1PictureBox"
+        Me.Preview1PictureBox.Size = New System.Drawing.Size(520, 64)
+        Me.Preview1PictureBox.TabIndex = 45
+        '
+        'Preview2Label
+        '
+        Me.Preview2Label.Location = New System.Drawing.Point(196, 204)
+        Me.Preview2Label.Name = "Preview2Label"
+        Me.Preview2Label.Size = New System.Drawing.Size(120, 16)
+        Me.Preview2Label.TabIndex = 46
+        Me.Preview2Label.Text = "Pattern 2"
+        '
+        'Preview2PictureBox
+        '
+        Me.Preview2PictureBox.Location = New System.Drawing.Point(196, 222)
+        Me.Preview2PictureBox.Name = "Preview2PictureBox"
+        Me.Preview2PictureBox.Size = New System.Drawing.Size(520, 64)
+        Me.Preview2PictureBox.TabIndex = 47
+        '
+        'DrawPreviewButton
+        '
+        Me.DrawPreviewButton.Location = New System.Drawing.Point(196, 292)
+        Me.DrawPreviewButton.Name = "DrawPreviewButton"
+        Me.DrawPreviewButton.Size = New System.Drawing.Size(70, 24)
+        Me.DrawPreviewButton.TabIndex = 48
+        Me.DrawPreviewButton.Text = "Draw"
+        '
+        'MainXLabel
+        '
+        Me.MainXLabel.Location = New System.Drawing.Point(276, 296)
+        Me.MainXLabel.Name = "MainXLabel"
+        Me.MainXLabel.Size = New System.Drawing.Size(40, 16)
+        Me.MainXLabel.TabIndex = 49
+        '
+        'MainYLabel
+        '
+        Me.MainYLabel.Location = New System.Drawing.Point(320, 296)
+        Me.MainYLabel.Name = "MainYLabel"
+        Me.MainYLabel.Size = New System.Drawing.Size(40, 16)
+        Me.MainYLabel.TabIndex = 50
+        '
+        'PatternNumberGroupBox
+        '
+        Me.PatternNumberGroupBox.Controls.Add(Me.CurrentPattern1Radio)
+        Me.PatternNumberGroupBox.Controls.Add(Me.CurrentPattern2Radio)
+        Me.PatternNumberGroupBox.Location = New System.Drawing.Point(726, 114)
+        Me.PatternNumberGroupBox.Name = "PatternNumberGroupBox"
+        Me.PatternNumberGroupBox.Size = New System.Drawing.Size(80, 70)
+        Me.PatternNumberGroupBox.TabIndex = 51
+        Me.PatternNumberGroupBox.Text = "Pattern"
+        '
+        'CurrentPattern1Radio
+        '
+        Me.CurrentPattern1Radio.Checked = True
+        Me.CurrentPattern1Radio.Location = New System.Drawing.Point(10, 18)
+        Me.CurrentPattern1Radio.Name = "CurrentPattern1Radio"
+        Me.CurrentPattern1Radio.Size = New System.Drawing.Size(60, 20)
+        Me.CurrentPattern1Radio.TabIndex = 0
+        Me.CurrentPattern1Radio.Text = "1"
+        '
+        'CurrentPattern2Radio
+        '
+        Me.CurrentPattern2Radio.Location = New System.Drawing.Point(10, 42)
+        Me.CurrentPattern2Radio.Name = "CurrentPattern2Radio"
+        Me.CurrentPattern2Radio.Size = New System.Drawing.Size(60, 20)
+        Me.CurrentPattern2Radio.TabIndex = 1
+        Me.CurrentPattern2Radio.Text = "2"
+        '
+        'PatternsUsedGroupBox
+        '
+        Me.PatternsUsedGroupBox.Controls.Add(Me.OnePatternRadio)
+        Me.PatternsUsedGroupBox.Controls.Add(Me.ManualModeRadio)
+        Me.PatternsUsedGroupBox.Location = New System.Drawing.Point(812, 114)
+        Me.PatternsUsedGroupBox.Name = "PatternsUsedGroupBox"
+        Me.PatternsUsedGroupBox.Size = New System.Drawing.Size(172, 70)
+        Me.PatternsUsedGroupBox.TabIndex = 52
+        Me.PatternsUsedGroupBox.Text = "Patterns used"
+        '
+        'OnePatternRadio
+        '
+        Me.OnePatternRadio.Checked = True
+        Me.OnePatternRadio.Location = New System.Drawing.Point(10, 18)
+        Me.OnePatternRadio.Name = "OnePatternRadio"
+        Me.OnePatternRadio.Size = New System.Drawing.Size(150, 20)
+        Me.OnePatternRadio.TabIndex = 0
+        Me.OnePatternRadio.Text = "One pattern"
         '
         'ManualModeRadio
         '
@@ -955,617 +955,617 @@ Partial Public NotInheritable Class MainForm
         Me.ManualModeRadio.TabIndex = 1
         Me.ManualModeRadio.Text = "Patterns 1 and 2"
         '
-        'PanelOptions
-        '
-        Me.PanelOptions.Controls.Add(Me.LabelValue)
-        Me.PanelOptions.Controls.Add(Me.ButtonNine)
-        Me.PanelOptions.Controls.Add(Me.LabelCount)
-        Me.PanelOptions.Controls.Add(Me.ButtonTen)
-        Me.PanelOptions.Controls.Add(Me.LabelError)
-        Me.PanelOptions.Location = New System.Drawing.Point(726, 190)
-        Me.PanelOptions.Name = "PanelOptions"
-        Me.PanelOptions.Size = New System.Drawing.Size(258, 28)
-        Me.PanelOptions.TabIndex = 53
-        '
-        'LabelValue
-        '
-        Me.LabelValue.Location = New System.Drawing.Point(2, 6)
-        Me.LabelValue.Name = "LabelValue"
-        Me.LabelValue.Size = New System.Drawing.Size(70, 16)
-        Me.LabelValue.TabIndex = 0
-        Me.LabelValue.Text = "Left half"
-        '
-        'ButtonNine
-        '
-        Me.ButtonNine.Location = New System.Drawing.Point(74, 2)
-        Me.ButtonNine.Name = "ButtonNine"
-        Me.ButtonNine.Size = New System.Drawing.Size(26, 24)
-        Me.ButtonNine.TabIndex = 1
-        Me.ButtonNine.Text = "-"
-        '
-        'LabelCount
-        '
-        Me.LabelCount.Location = New System.Drawing.Point(102, 6)
-        Me.LabelCount.Name = "LabelCount"
-        Me.LabelCount.Size = New System.Drawing.Size(30, 16)
-        Me.LabelCount.TabIndex = 2
-        Me.LabelCount.Text = "0"
-        Me.LabelCount.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        '
-        'ButtonTen
-        '
-        Me.ButtonTen.Location = New System.Drawing.Point(134, 2)
-        Me.ButtonTen.Name = "ButtonTen"
-        Me.ButtonTen.Size = New System.Drawing.Size(26, 24)
-        Me.ButtonTen.TabIndex = 3
-        Me.ButtonTen.Text = "+"
-        '
-        'LabelError
-        '
-        Me.LabelError.Location = New System.Drawing.Point(164, 6)
-        Me.LabelError.Name = "LabelError"
-        Me.LabelError.Size = New System.Drawing.Size(90, 16)
-        Me.LabelError.TabIndex = 4
-        Me.LabelError.Text = "beads added"
-        '
-        'PanelSide
-        '
-        Me.PanelSide.Controls.Add(Me.LabelDescription)
-        Me.PanelSide.Controls.Add(Me.ButtonSeven)
-        Me.PanelSide.Controls.Add(Me.LabelFooter)
-        Me.PanelSide.Controls.Add(Me.ButtonEight)
-        Me.PanelSide.Controls.Add(Me.LabelNote)
-        Me.PanelSide.Location = New System.Drawing.Point(726, 220)
-        Me.PanelSide.Name = "PanelSide"
-        Me.PanelSide.Size = New System.Drawing.Size(258, 28)
-        Me.PanelSide.TabIndex = 54
-        '
-        'LabelDescription
-        '
-        Me.LabelDescription.Location = New System.Drawing.Point(2, 6)
-        Me.LabelDescription.Name = "LabelDescription"
-        Me.LabelDescription.Size = New System.Drawing.Size(70, 16)
-        Me.LabelDescription.TabIndex = 0
-        Me.LabelDescription.Text = "Right half"
-        '
-        'ButtonSeven
-        '
-        Me.ButtonSeven.Location = New System.Drawing.Point(74, 2)
-        Me.ButtonSeven.Name = "ButtonSeven"
-        Me.ButtonSeven.Size = New System.Drawing.Size(26, 24)
-        Me.ButtonSeven.TabIndex = 1
-        Me.ButtonSeven.Text = "-"
-        '
-        'LabelFooter
-        '
-        Me.LabelFooter.Location = New System.Drawing.Point(102, 6)
-        Me.LabelFooter.Name = "LabelFooter"
-        Me.LabelFooter.Size = New System.Drawing.Size(30, 16)
-        Me.LabelFooter.TabIndex = 2
-        Me.LabelFooter.Text = "0"
-        Me.LabelFooter.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        '
-        'ButtonEight
-        '
-        Me.ButtonEight.Location = New System.Drawing.Point(134, 2)
-        Me.ButtonEight.Name = "ButtonEight"
-        Me.ButtonEight.Size = New System.Drawing.Size(26, 24)
-        Me.ButtonEight.TabIndex = 3
-        Me.ButtonEight.Text = "+"
-        '
-        'LabelNote
-        '
-        Me.LabelNote.Location = New System.Drawing.Point(164, 6)
-        Me.LabelNote.Name = "LabelNote"
-        Me.LabelNote.Size = New System.Drawing.Size(90, 16)
-        Me.LabelNote.TabIndex = 4
-        Me.LabelNote.Text = "beads added"
-        '
-        'PanelFooter
-        '
-        Me.PanelFooter.Controls.Add(Me.LabelCaption)
-        Me.PanelFooter.Controls.Add(Me.ButtonSix)
-        Me.PanelFooter.Controls.Add(Me.ColumnGapLabel)
-        Me.PanelFooter.Controls.Add(Me.ButtonFive)
-        Me.PanelFooter.Controls.Add(Me.LabelStatus)
-        Me.PanelFooter.Location = New System.Drawing.Point(726, 250)
-        Me.PanelFooter.Name = "PanelFooter"
-        Me.PanelFooter.Size = New System.Drawing.Size(258, 28)
-        Me.PanelFooter.TabIndex = 55
-        '
-        'LabelCaption
-        '
-        Me.LabelCaption.Location = New System.Drawing.Point(2, 6)
-        Me.LabelCaption.Name = "LabelCaption"
-        Me.LabelCaption.Size = New System.Drawing.Size(70, 16)
-        Me.LabelCaption.TabIndex = 0
-        Me.LabelCaption.Text = "Pattern 2"
-        '
-        'ButtonSix
-        '
-        Me.ButtonSix.Location = New System.Drawing.Point(74, 2)
-        Me.ButtonSix.Name = "ButtonSix"
-        Me.ButtonSix.Size = New System.Drawing.Size(26, 24)
-        Me.ButtonSix.TabIndex = 1
-        Me.ButtonSix.Text = "-"
-        '
-        'ColumnGapLabel
-        '
-        Me.ColumnGapLabel.Location = New System.Drawing.Point(102, 6)
-        Me.ColumnGapLabel.Name = "ColumnGapLabel"
-        Me.ColumnGapLabel.Size = New System.Drawing.Size(30, 16)
-        Me.ColumnGapLabel.TabIndex = 2
-        Me.ColumnGapLabel.Text = "0"
-        Me.ColumnGapLabel.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        '
-        'ButtonFive
-        '
-        Me.ButtonFive.Location = New System.Drawing.Point(134, 2)
-        Me.ButtonFive.Name = "ButtonFive"
-        Me.ButtonFive.Size = New System.Drawing.Size(26, 24)
-        Me.ButtonFive.TabIndex = 3
-        Me.ButtonFive.Text = "+"
-        '
-        'LabelStatus
-        '
-        Me.LabelStatus.Location = New System.Drawing.Point(164, 6)
-        Me.LabelStatus.Name = "LabelStatus"
-        Me.LabelStatus.Size = New System.Drawing.Size(90, 16)
-        Me.LabelStatus.TabIndex = 4
-        Me.LabelStatus.Text = "beads added"
-        '
-        'InfoLabel2
-        '
-        Me.InfoLabel2.Location = New System.Drawing.Point(6, 333)
-        Me.InfoLabel2.Name = "InfoLabel2"
-        Me.InfoLabel2.Size = New System.Drawing.Size(92, 16)
-        Me.InfoLabel2.TabIndex = 56
-        Me.InfoLabel2.Text = "Magnify %"
-        '
-        'AnswerTextBox1
-        '
-        Me.AnswerTextBox1.Location = New System.Drawing.Point(100, 330)
-        Me.AnswerTextBox1.Name = "AnswerTextBox1"
-        Me.AnswerTextBox1.Size = New System.Drawing.Size(44, 20)
-        Me.AnswerTextBox1.TabIndex = 57
-        Me.AnswerTextBox1.Text = "100"
-        '
-        'ActionButton3
-        '
-        Me.ActionButton3.Location = New System.Drawing.Point(148, 329)
-        Me.ActionButton3.Name = "ActionButton3"
-        Me.ActionButton3.Size = New System.Drawing.Size(24, 22)
-        Me.ActionButton3.TabIndex = 58
-        Me.ActionButton3.Text = "-"
-        '
-        'ActionButton4
-        '
-        Me.ActionButton4.Location = New System.Drawing.Point(174, 329)
-        Me.ActionButton4.Name = "ActionButton4"
-        Me.ActionButton4.Size = New System.Drawing.Size(24, 22)
-        Me.ActionButton4.TabIndex = 59
-        Me.ActionButton4.Text = "+"
-        '
-        'InfoLabel10
-        '
-        Me.InfoLabel10.Location = New System.Drawing.Point(6, 359)
-        Me.InfoLabel10.Name = "InfoLabel10"
-        Me.InfoLabel10.Size = New System.Drawing.Size(92, 16)
-        Me.InfoLabel10.TabIndex = 60
-        Me.InfoLabel10.Text = "Length (inches)"
-        '
-        'AnswerTextBox4
-        '
-        Me.AnswerTextBox4.Location = New System.Drawing.Point(100, 356)
-        Me.AnswerTextBox4.Name = "AnswerTextBox4"
-        Me.AnswerTextBox4.Size = New System.Drawing.Size(44, 20)
-        Me.AnswerTextBox4.TabIndex = 61
-        Me.AnswerTextBox4.Text = "18"
-        '
-        'InfoLabel3
-        '
-        Me.InfoLabel3.Location = New System.Drawing.Point(6, 385)
-        Me.InfoLabel3.Name = "InfoLabel3"
-        Me.InfoLabel3.Size = New System.Drawing.Size(92, 16)
-        Me.InfoLabel3.TabIndex = 62
-        Me.InfoLabel3.Text = "Min beads"
-        '
-        'AnswerTextBox3
-        '
-        Me.AnswerTextBox3.Location = New System.Drawing.Point(100, 382)
-        Me.AnswerTextBox3.Name = "AnswerTextBox3"
-        Me.AnswerTextBox3.Size = New System.Drawing.Size(44, 20)
-        Me.AnswerTextBox3.TabIndex = 63
-        Me.AnswerTextBox3.Text = "3"
-        '
-        'InfoLabel1
-        '
-        Me.InfoLabel1.Location = New System.Drawing.Point(6, 411)
-        Me.InfoLabel1.Name = "InfoLabel1"
-        Me.InfoLabel1.Size = New System.Drawing.Size(92, 16)
-        Me.InfoLabel1.TabIndex = 64
-        Me.InfoLabel1.Text = "Max beads"
-        '
-        'AnswerTextBox2
-        '
-        Me.AnswerTextBox2.Location = New System.Drawing.Point(100, 408)
-        Me.AnswerTextBox2.Name = "AnswerTextBox2"
-        Me.AnswerTextBox2.Size = New System.Drawing.Size(44, 20)
-        Me.AnswerTextBox2.TabIndex = 65
-        Me.AnswerTextBox2.Text = "7"
-        '
-        'ActionButton8
-        '
-        Me.ActionButton8.Location = New System.Drawing.Point(148, 356)
-        Me.ActionButton8.Name = "ActionButton8"
-        Me.ActionButton8.Size = New System.Drawing.Size(50, 24)
-        Me.ActionButton8.TabIndex = 66
-        Me.ActionButton8.Text = "OK"
-        '
-        'InfoLabel5
-        '
-        Me.InfoLabel5.Location = New System.Drawing.Point(6, 438)
-        Me.InfoLabel5.Name = "InfoLabel5"
-        Me.InfoLabel5.Size = New System.Drawing.Size(120, 16)
-        Me.InfoLabel5.TabIndex = 67
-        Me.InfoLabel5.Text = "Beads in pattern"
-        '
-        'InfoLabel4
-        '
-        Me.InfoLabel4.Location = New System.Drawing.Point(130, 438)
-        Me.InfoLabel4.Name = "InfoLabel4"
-        Me.InfoLabel4.Size = New System.Drawing.Size(60, 16)
-        Me.InfoLabel4.TabIndex = 68
-        Me.InfoLabel4.Text = "0"
-        '
-        'InfoLabel11
-        '
-        Me.InfoLabel11.Location = New System.Drawing.Point(6, 458)
-        Me.InfoLabel11.Name = "InfoLabel11"
-        Me.InfoLabel11.Size = New System.Drawing.Size(120, 16)
-        Me.InfoLabel11.TabIndex = 69
-        Me.InfoLabel11.Text = "Pattern width"
-        '
-        'InfoLabel12
-        '
-        Me.InfoLabel12.Location = New System.Drawing.Point(130, 458)
-        Me.InfoLabel12.Name = "InfoLabel12"
-        Me.InfoLabel12.Size = New System.Drawing.Size(60, 16)
-        Me.InfoLabel12.TabIndex = 70
-        Me.InfoLabel12.Text = "0"
-        '
-        'InfoLabel9
-        '
-        Me.InfoLabel9.Location = New System.Drawing.Point(6, 478)
-        Me.InfoLabel9.Name = "InfoLabel9"
-        Me.InfoLabel9.Size = New System.Drawing.Size(120, 16)
-        Me.InfoLabel9.TabIndex = 71
-        Me.InfoLabel9.Text = "Patterns in length"
-        '
-        'ColumnCountLabel
-        '
-        Me.ColumnCountLabel.Location = New System.Drawing.Point(130, 478)
-        Me.ColumnCountLabel.Name = "ColumnCountLabel"
-        Me.ColumnCountLabel.Size = New System.Drawing.Size(60, 16)
-        Me.ColumnCountLabel.TabIndex = 72
-        Me.ColumnCountLabel.Text = "0"
-        '
-        'InfoLabel8
-        '
-        Me.InfoLabel8.Location = New System.Drawing.Point(6, 498)
-        Me.InfoLabel8.Name = "InfoLabel8"
-        Me.InfoLabel8.Size = New System.Drawing.Size(120, 16)
-        Me.InfoLabel8.TabIndex = 73
-        Me.InfoLabel8.Text = "Actual length"
-        '
-        'InfoLabel6
-        '
-        Me.InfoLabel6.Location = New System.Drawing.Point(130, 498)
-        Me.InfoLabel6.Name = "InfoLabel6"
-        Me.InfoLabel6.Size = New System.Drawing.Size(60, 16)
-        Me.InfoLabel6.TabIndex = 74
-        Me.InfoLabel6.Text = "0"
-        '
-        'InfoLabel13
-        '
-        Me.InfoLabel13.Location = New System.Drawing.Point(6, 518)
-        Me.InfoLabel13.Name = "InfoLabel13"
-        Me.InfoLabel13.Size = New System.Drawing.Size(120, 16)
-        Me.InfoLabel13.TabIndex = 75
-        Me.InfoLabel13.Text = "Beads drawn"
-        '
-        'CountLabel2
-        '
-        Me.CountLabel2.Location = New System.Drawing.Point(130, 518)
-        Me.CountLabel2.Name = "CountLabel2"
-        Me.CountLabel2.Size = New System.Drawing.Size(60, 16)
-        Me.CountLabel2.TabIndex = 76
-        Me.CountLabel2.Text = "0"
-        '
-        'ActionButton9
-        '
-        Me.ActionButton9.Location = New System.Drawing.Point(6, 544)
-        Me.ActionButton9.Name = "ActionButton9"
-        Me.ActionButton9.Size = New System.Drawing.Size(94, 24)
-        Me.ActionButton9.TabIndex = 77
-        Me.ActionButton9.Text = "Circular"
-        '
-        'ActionButton7
-        '
-        Me.ActionButton7.Location = New System.Drawing.Point(104, 544)
-        Me.ActionButton7.Name = "ActionButton7"
-        Me.ActionButton7.Size = New System.Drawing.Size(94, 24)
-        Me.ActionButton7.TabIndex = 78
-        Me.ActionButton7.Text = "Auto Design"
-        '
-        'ActionButton6
-        '
-        Me.ActionButton6.Location = New System.Drawing.Point(6, 572)
-        Me.ActionButton6.Name = "ActionButton6"
-        Me.ActionButton6.Size = New System.Drawing.Size(94, 24)
-        Me.ActionButton6.TabIndex = 79
-        Me.ActionButton6.Text = "Slide Show"
-        '
-        'ActionButton5
-        '
-        Me.ActionButton5.Location = New System.Drawing.Point(104, 572)
-        Me.ActionButton5.Name = "ActionButton5"
-        Me.ActionButton5.Size = New System.Drawing.Size(94, 24)
-        Me.ActionButton5.TabIndex = 80
-        Me.ActionButton5.Text = "Stop"
-        '
-        'ActionButton2
-        '
-        Me.ActionButton2.Location = New System.Drawing.Point(6, 600)
-        Me.ActionButton2.Name = "ActionButton2"
-        Me.ActionButton2.Size = New System.Drawing.Size(94, 24)
-        Me.ActionButton2.TabIndex = 81
-        Me.ActionButton2.Text = "Bookmark"
-        '
-        'OptionsGroupBox
-        '
-        Me.OptionsGroupBox.Controls.Add(Me.RecursiveCheckBox)
-        Me.OptionsGroupBox.Controls.Add(Me.SmallSizeRadioButton)
-        Me.OptionsGroupBox.Controls.Add(Me.LargeSizeRadioButton)
-        Me.OptionsGroupBox.Location = New System.Drawing.Point(210, 326)
-        Me.OptionsGroupBox.Name = "OptionsGroupBox"
-        Me.OptionsGroupBox.Size = New System.Drawing.Size(180, 90)
-        Me.OptionsGroupBox.TabIndex = 82
-        Me.OptionsGroupBox.Text = "Auto design"
-        '
-        'RecursiveCheckBox
-        '
-        Me.RecursiveCheckBox.Location = New System.Drawing.Point(10, 18)
-        Me.RecursiveCheckBox.Name = "RecursiveCheckBox"
-        Me.RecursiveCheckBox.Size = New System.Drawing.Size(160, 20)
-        Me.RecursiveCheckBox.TabIndex = 0
-        Me.RecursiveCheckBox.Text = "This folder only"
-        '
-        'SmallSizeRadioButton
-        '
-        Me.SmallSizeRadioButton.Location = New System.Drawing.Point(10, 40)
-        Me.SmallSizeRadioButton.Name = "SmallSizeRadioButton"
-        Me.SmallSizeRadioButton.Size = New System.Drawing.Size(160, 20)
-        Me.SmallSizeRadioButton.TabIndex = 1
-        Me.SmallSizeRadioButton.Text = "Random"
-        '
-        'LargeSizeRadioButton
-        '
-        Me.LargeSizeRadioButton.Checked = True
-        Me.LargeSizeRadioButton.Location = New System.Drawing.Point(10, 62)
-        Me.LargeSizeRadioButton.Name = "LargeSizeRadioButton"
-        Me.LargeSizeRadioButton.Size = New System.Drawing.Size(160, 20)
-        Me.LargeSizeRadioButton.TabIndex = 2
-        Me.LargeSizeRadioButton.Text = "Symmetric"
-        '
-        'ThumbnailPanel
-        '
-        Me.ThumbnailPanel.Controls.Add(Me.AutoAdvanceCheckBox)
-        Me.ThumbnailPanel.Controls.Add(Me.AutoPlayCheckBox)
-        Me.ThumbnailPanel.Controls.Add(Me.CaptionCheckBox)
-        Me.ThumbnailPanel.Controls.Add(Me.CenterImageCheckBox)
-        Me.ThumbnailPanel.Controls.Add(Me.ShowHiddenCheckBox)
-        Me.ThumbnailPanel.Location = New System.Drawing.Point(210, 422)
-        Me.ThumbnailPanel.Name = "ThumbnailPanel"
-        Me.ThumbnailPanel.Size = New System.Drawing.Size(180, 112)
-        Me.ThumbnailPanel.TabIndex = 83
-        '
-        'AutoAdvanceCheckBox
-        '
-        Me.AutoAdvanceCheckBox.Location = New System.Drawing.Point(4, 2)
-        Me.AutoAdvanceCheckBox.Name = "AutoAdvanceCheckBox"
-        Me.AutoAdvanceCheckBox.Size = New System.Drawing.Size(170, 20)
-        Me.AutoAdvanceCheckBox.TabIndex = 0
-        Me.AutoAdvanceCheckBox.Text = "Auto refresh"
-        '
-        'AutoPlayCheckBox
-        '
-        Me.AutoPlayCheckBox.Location = New System.Drawing.Point(4, 24)
-        Me.AutoPlayCheckBox.Name = "AutoPlayCheckBox"
-        Me.AutoPlayCheckBox.Size = New System.Drawing.Size(170, 20)
-        Me.AutoPlayCheckBox.TabIndex = 1
-        Me.AutoPlayCheckBox.Text = "Grid"
-        '
-        'CaptionCheckBox
-        '
-        Me.CaptionCheckBox.Location = New System.Drawing.Point(4, 46)
-        Me.CaptionCheckBox.Name = "CaptionCheckBox"
-        Me.CaptionCheckBox.Size = New System.Drawing.Size(170, 20)
-        Me.CaptionCheckBox.TabIndex = 2
-        Me.CaptionCheckBox.Text = "Materials list"
-        '
-        'CenterImageCheckBox
-        '
-        Me.CenterImageCheckBox.Location = New System.Drawing.Point(4, 68)
-        Me.CenterImageCheckBox.Name = "CenterImageCheckBox"
-        Me.CenterImageCheckBox.Size = New System.Drawing.Size(170, 20)
-        Me.CenterImageCheckBox.TabIndex = 3
-        Me.CenterImageCheckBox.Text = "Clasp"
-        '
-        'ShowHiddenCheckBox
-        '
-        Me.ShowHiddenCheckBox.Checked = True
-        Me.ShowHiddenCheckBox.Location = New System.Drawing.Point(4, 90)
-        Me.ShowHiddenCheckBox.Name = "ShowHiddenCheckBox"
-        Me.ShowHiddenCheckBox.Size = New System.Drawing.Size(170, 20)
-        Me.ShowHiddenCheckBox.TabIndex = 4
-        Me.ShowHiddenCheckBox.Text = "Tool tips"
-        '
-        'ControlPanel
-        '
-        Me.ControlPanel.Controls.Add(Me.InfoLabel)
-        Me.ControlPanel.Controls.Add(Me.SortByDateRadioButton)
-        Me.ControlPanel.Controls.Add(Me.BottomUpRadio)
-        Me.ControlPanel.Location = New System.Drawing.Point(210, 540)
-        Me.ControlPanel.Name = "ControlPanel"
-        Me.ControlPanel.Size = New System.Drawing.Size(180, 70)
-        Me.ControlPanel.TabIndex = 84
-        '
-        'InfoLabel
-        '
-        Me.InfoLabel.Location = New System.Drawing.Point(4, 4)
-        Me.InfoLabel.Name = "InfoLabel"
-        Me.InfoLabel.Size = New System.Drawing.Size(170, 16)
-        Me.InfoLabel.TabIndex = 0
-        Me.InfoLabel.Text = "Orientation"
-        '
-        'SortByDateRadioButton
-        '
-        Me.SortByDateRadioButton.Checked = True
-        Me.SortByDateRadioButton.Location = New System.Drawing.Point(4, 22)
-        Me.SortByDateRadioButton.Name = "SortByDateRadioButton"
-        Me.SortByDateRadioButton.Size = New System.Drawing.Size(170, 20)
-        Me.SortByDateRadioButton.TabIndex = 1
-        Me.SortByDateRadioButton.Text = "Linear"
-        '
-        'BottomUpRadio
-        '
-        Me.BottomUpRadio.Location = New System.Drawing.Point(4, 44)
-        Me.BottomUpRadio.Name = "BottomUpRadio"
-        Me.BottomUpRadio.Size = New System.Drawing.Size(170, 20)
-        Me.BottomUpRadio.TabIndex = 2
-        Me.BottomUpRadio.Text = "Mirror"
-        '
-        'FirstPictureBox
-        '
-        Me.FirstPictureBox.Location = New System.Drawing.Point(400, 330)
-        Me.FirstPictureBox.Name = "FirstPictureBox"
-        Me.FirstPictureBox.Size = New System.Drawing.Size(270, 120)
-        Me.FirstPictureBox.TabIndex = 85
-        '
-        'ImagePictureBox1
-        '
-        Me.ImagePictureBox1.Location = New System.Drawing.Point(400, 460)
-        Me.ImagePictureBox1.Name = "ImagePictureBox1"
-        Me.ImagePictureBox1.Size = New System.Drawing.Size(64, 64)
-        Me.ImagePictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.ImagePictureBox1.TabIndex = 86
-        '
-        'HeaderPictureBox
-        '
-        Me.HeaderPictureBox.Location = New System.Drawing.Point(676, 326)
-        Me.HeaderPictureBox.Name = "HeaderPictureBox"
-        Me.HeaderPictureBox.Size = New System.Drawing.Size(306, 306)
-        Me.HeaderPictureBox.TabIndex = 87
-        '
-        'ImagePanel
-        '
-        Me.ImagePanel.AutoScroll = True
-        Me.ImagePanel.Controls.Add(Me.FooterPictureBox)
-        Me.ImagePanel.Location = New System.Drawing.Point(6, 6)
-        Me.ImagePanel.Name = "ImagePanel"
-        Me.ImagePanel.Size = New System.Drawing.Size(900, 630)
-        Me.ImagePanel.TabIndex = 0
-        '
-        'FooterPictureBox
-        '
-        Me.FooterPictureBox.Location = New System.Drawing.Point(0, 0)
-        Me.FooterPictureBox.Name = "FooterPictureBox"
-        Me.FooterPictureBox.Size = New System.Drawing.Size(620, 620)
-        Me.FooterPictureBox.TabIndex = 0
-        '
-        'FifteenthButton
-        '
-        Me.FifteenthButton.Location = New System.Drawing.Point(912, 6)
-        Me.FifteenthButton.Name = "FifteenthButton"
-        Me.FifteenthButton.Size = New System.Drawing.Size(70, 24)
-        Me.FifteenthButton.TabIndex = 1
-        Me.FifteenthButton.Text = "Quit"
-        '
-        'MainPanel
-        '
-        Me.MainPanel.AutoScroll = True
-        Me.MainPanel.Controls.Add(Me.EleventhPictureBox)
-        Me.MainPanel.Location = New System.Drawing.Point(6, 6)
-        Me.MainPanel.Name = "MainPanel"
-        Me.MainPanel.Size = New System.Drawing.Size(976, 260)
-        Me.MainPanel.TabIndex = 0
-        '
-        'EleventhPictureBox
-        '
-        Me.EleventhPictureBox.Location = New System.Drawing.Point(0, 0)
-        Me.EleventhPictureBox.Name = "EleventhPictureBox"
-        Me.EleventhPictureBox.Size = New System.Drawing.Size(1800, 200)
-        Me.EleventhPictureBox.TabIndex = 0
-        '
-        'SixteenthButton
-        '
-        Me.SixteenthButton.Location = New System.Drawing.Point(6, 272)
-        Me.SixteenthButton.Name = "SixteenthButton"
-        Me.SixteenthButton.Size = New System.Drawing.Size(80, 24)
-        Me.SixteenthButton.TabIndex = 1
-        Me.SixteenthButton.Text = "Reorder"
-        '
-        'SeventeenthButton
-        '
-        Me.SeventeenthButton.Location = New System.Drawing.Point(92, 272)
-        Me.SeventeenthButton.Name = "SeventeenthButton"
-        Me.SeventeenthButton.Size = New System.Drawing.Size(70, 24)
-        Me.SeventeenthButton.TabIndex = 2
-        Me.SeventeenthButton.Text = "Quit"
-        '
-        'PanelMain
-        '
-        Me.PanelMain.AutoScroll = True
-        Me.PanelMain.Controls.Add(Me.ImagePreview)
-        Me.PanelMain.Location = New System.Drawing.Point(6, 6)
-        Me.PanelMain.Name = "PanelMain"
-        Me.PanelMain.Size = New System.Drawing.Size(620, 630)
-        Me.PanelMain.TabIndex = 0
-        '
-        'ImagePreview
-        '
-        Me.ImagePreview.Location = New System.Drawing.Point(0, 0)
-        Me.ImagePreview.Name = "ImagePreview"
-        Me.ImagePreview.Size = New System.Drawing.Size(600, 600)
-        Me.ImagePreview.TabIndex = 0
-        '
-        'FolderLabel
-        '
-        Me.FolderLabel.AutoEllipsis = True
-        Me.FolderLabel.Location = New System.Drawing.Point(636, 6)
-        Me.FolderLabel.Name = "FolderLabel"
-        Me.FolderLabel.Size = New System.Drawing.Size(346, 16)
-        Me.FolderLabel.TabIndex = 1
-        '
-        'FileListBox
-        '
-        Me.FileListBox.Location = New System.Drawing.Point(636, 26)
-        Me.FileListBox.Name = "FileListBox"
-        Me.FileListBox.Size = New System.Drawing.Size(346, 400)
-        Me.FileListBox.TabIndex = 2
-        '
-        'GroupOptions
-        '
-        Me.GroupOptions.Controls.Add(Me.BackgroundWhiteRadio)
-        Me.GroupOptions.Controls.Add(Me.BackgroundBlackRadio)
-        Me.GroupOptions.Controls.Add(Me.BackgroundLightBlueRadio)
-        Me.GroupOptions.Controls.Add(Me.BackgroundLightGreenRadio)
-        Me.GroupOptions.Location = New System.Drawing.Point(6, 6)
-        Me.GroupOptions.Name = "GroupOptions"
-        Me.GroupOptions.Size = New System.Drawing.Size(160, 118)
-        Me.GroupOptions.TabIndex = 0
-        Me.GroupOptions.Text = "Background"
+        'LeftAddSubPanel
+        '
+        Me.LeftAddSubPanel.Controls.Add(Me.LeftHalfLabel)
+        Me.LeftAddSubPanel.Controls.Add(Me.SubLeftBeadsButton)
+        Me.LeftAddSubPanel.Controls.Add(Me.AddSubLeftBeadsLabel)
+        Me.LeftAddSubPanel.Controls.Add(Me.AddLeftBeadsButton)
+        Me.LeftAddSubPanel.Controls.Add(Me.AddLeftBeadsLabel)
+        Me.LeftAddSubPanel.Location = New System.Drawing.Point(726, 190)
+        Me.LeftAddSubPanel.Name = "LeftAddSubPanel"
+        Me.LeftAddSubPanel.Size = New System.Drawing.Size(258, 28)
+        Me.LeftAddSubPanel.TabIndex = 53
+        '
+        'LeftHalfLabel
+        '
+        Me.LeftHalfLabel.Location = New System.Drawing.Point(2, 6)
+        Me.LeftHalfLabel.Name = "LeftHalfLabel"
+        Me.LeftHalfLabel.Size = New System.Drawing.Size(70, 16)
+        Me.LeftHalfLabel.TabIndex = 0
+        Me.LeftHalfLabel.Text = "Left half"
+        '
+        'SubLeftBeadsButton
+        '
+        Me.SubLeftBeadsButton.Location = New System.Drawing.Point(74, 2)
+        Me.SubLeftBeadsButton.Name = "SubLeftBeadsButton"
+        Me.SubLeftBeadsButton.Size = New System.Drawing.Size(26, 24)
+        Me.SubLeftBeadsButton.TabIndex = 1
+        Me.SubLeftBeadsButton.Text = "-"
+        '
+        'AddSubLeftBeadsLabel
+        '
+        Me.AddSubLeftBeadsLabel.Location = New System.Drawing.Point(102, 6)
+        Me.AddSubLeftBeadsLabel.Name = "AddSubLeftBeadsLabel"
+        Me.AddSubLeftBeadsLabel.Size = New System.Drawing.Size(30, 16)
+        Me.AddSubLeftBeadsLabel.TabIndex = 2
+        Me.AddSubLeftBeadsLabel.Text = "0"
+        Me.AddSubLeftBeadsLabel.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'AddLeftBeadsButton
+        '
+        Me.AddLeftBeadsButton.Location = New System.Drawing.Point(134, 2)
+        Me.AddLeftBeadsButton.Name = "AddLeftBeadsButton"
+        Me.AddLeftBeadsButton.Size = New System.Drawing.Size(26, 24)
+        Me.AddLeftBeadsButton.TabIndex = 3
+        Me.AddLeftBeadsButton.Text = "+"
+        '
+        'AddLeftBeadsLabel
+        '
+        Me.AddLeftBeadsLabel.Location = New System.Drawing.Point(164, 6)
+        Me.AddLeftBeadsLabel.Name = "AddLeftBeadsLabel"
+        Me.AddLeftBeadsLabel.Size = New System.Drawing.Size(90, 16)
+        Me.AddLeftBeadsLabel.TabIndex = 4
+        Me.AddLeftBeadsLabel.Text = "beads added"
+        '
+        'RightAddSubPanel
+        '
+        Me.RightAddSubPanel.Controls.Add(Me.RightHalfLabel)
+        Me.RightAddSubPanel.Controls.Add(Me.SubRightBeadsButton)
+        Me.RightAddSubPanel.Controls.Add(Me.AddSubRightBeadsLabel)
+        Me.RightAddSubPanel.Controls.Add(Me.AddRightBeadsButton)
+        Me.RightAddSubPanel.Controls.Add(Me.AddRightBeadsLabel)
+        Me.RightAddSubPanel.Location = New System.Drawing.Point(726, 220)
+        Me.RightAddSubPanel.Name = "RightAddSubPanel"
+        Me.RightAddSubPanel.Size = New System.Drawing.Size(258, 28)
+        Me.RightAddSubPanel.TabIndex = 54
+        '
+        'RightHalfLabel
+        '
+        Me.RightHalfLabel.Location = New System.Drawing.Point(2, 6)
+        Me.RightHalfLabel.Name = "RightHalfLabel"
+        Me.RightHalfLabel.Size = New System.Drawing.Size(70, 16)
+        Me.RightHalfLabel.TabIndex = 0
+        Me.RightHalfLabel.Text = "Right half"
+        '
+        'SubRightBeadsButton
+        '
+        Me.SubRightBeadsButton.Location = New System.Drawing.Point(74, 2)
+        Me.SubRightBeadsButton.Name = "SubRightBeadsButton"
+        Me.SubRightBeadsButton.Size = New System.Drawing.Size(26, 24)
+        Me.SubRightBeadsButton.TabIndex = 1
+        Me.SubRightBeadsButton.Text = "-"
+        '
+        'AddSubRightBeadsLabel
+        '
+        Me.AddSubRightBeadsLabel.Location = New System.Drawing.Point(102, 6)
+        Me.AddSubRightBeadsLabel.Name = "AddSubRightBeadsLabel"
+        Me.AddSubRightBeadsLabel.Size = New System.Drawing.Size(30, 16)
+        Me.AddSubRightBeadsLabel.TabIndex = 2
+        Me.AddSubRightBeadsLabel.Text = "0"
+        Me.AddSubRightBeadsLabel.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'AddRightBeadsButton
+        '
+        Me.AddRightBeadsButton.Location = New System.Drawing.Point(134, 2)
+        Me.AddRightBeadsButton.Name = "AddRightBeadsButton"
+        Me.AddRightBeadsButton.Size = New System.Drawing.Size(26, 24)
+        Me.AddRightBeadsButton.TabIndex = 3
+        Me.AddRightBeadsButton.Text = "+"
+        '
+        'AddRightBeadsLabel
+        '
+        Me.AddRightBeadsLabel.Location = New System.Drawing.Point(164, 6)
+        Me.AddRightBeadsLabel.Name = "AddRightBeadsLabel"
+        Me.AddRightBeadsLabel.Size = New System.Drawing.Size(90, 16)
+        Me.AddRightBeadsLabel.TabIndex = 4
+        Me.AddRightBeadsLabel.Text = "beads added"
+        '
+        'Pattern2AddSubPanel
+        '
+        Me.Pattern2AddSubPanel.Controls.Add(Me.Pattern2Label)
+        Me.Pattern2AddSubPanel.Controls.Add(Me.SubPattern2BeadsButton)
+        Me.Pattern2AddSubPanel.Controls.Add(Me.AddSubPattern2Label)
+        Me.Pattern2AddSubPanel.Controls.Add(Me.AddPattern2BeadsButton)
+        Me.Pattern2AddSubPanel.Controls.Add(Me.AddPattern2BeadsLabel)
+        Me.Pattern2AddSubPanel.Location = New System.Drawing.Point(726, 250)
+        Me.Pattern2AddSubPanel.Name = "Pattern2AddSubPanel"
+        Me.Pattern2AddSubPanel.Size = New System.Drawing.Size(258, 28)
+        Me.Pattern2AddSubPanel.TabIndex = 55
+        '
+        'Pattern2Label
+        '
+        Me.Pattern2Label.Location = New System.Drawing.Point(2, 6)
+        Me.Pattern2Label.Name = "Pattern2Label"
+        Me.Pattern2Label.Size = New System.Drawing.Size(70, 16)
+        Me.Pattern2Label.TabIndex = 0
+        Me.Pattern2Label.Text = "Pattern 2"
+        '
+        'SubPattern2BeadsButton
+        '
+        Me.SubPattern2BeadsButton.Location = New System.Drawing.Point(74, 2)
+        Me.SubPattern2BeadsButton.Name = "SubPattern2BeadsButton"
+        Me.SubPattern2BeadsButton.Size = New System.Drawing.Size(26, 24)
+        Me.SubPattern2BeadsButton.TabIndex = 1
+        Me.SubPattern2BeadsButton.Text = "-"
+        '
+        'AddSubPattern2Label
+        '
+        Me.AddSubPattern2Label.Location = New System.Drawing.Point(102, 6)
+        Me.AddSubPattern2Label.Name = "AddSubPattern2Label"
+        Me.AddSubPattern2Label.Size = New System.Drawing.Size(30, 16)
+        Me.AddSubPattern2Label.TabIndex = 2
+        Me.AddSubPattern2Label.Text = "0"
+        Me.AddSubPattern2Label.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'AddPattern2BeadsButton
+        '
+        Me.AddPattern2BeadsButton.Location = New System.Drawing.Point(134, 2)
+        Me.AddPattern2BeadsButton.Name = "AddPattern2BeadsButton"
+        Me.AddPattern2BeadsButton.Size = New System.Drawing.Size(26, 24)
+        Me.AddPattern2BeadsButton.TabIndex = 3
+        Me.AddPattern2BeadsButton.Text = "+"
+        '
+        'AddPattern2BeadsLabel
+        '
+        Me.AddPattern2BeadsLabel.Location = New System.Drawing.Point(164, 6)
+        Me.AddPattern2BeadsLabel.Name = "AddPattern2BeadsLabel"
+        Me.AddPattern2BeadsLabel.Size = New System.Drawing.Size(90, 16)
+        Me.AddPattern2BeadsLabel.TabIndex = 4
+        Me.AddPattern2BeadsLabel.Text = "beads added"
+        '
+        'MagnifyLabel
+        '
+        Me.MagnifyLabel.Location = New System.Drawing.Point(6, 333)
+        Me.MagnifyLabel.Name = "MagnifyLabel"
+        Me.MagnifyLabel.Size = New System.Drawing.Size(92, 16)
+        Me.MagnifyLabel.TabIndex = 56
+        Me.MagnifyLabel.Text = "Magnify %"
+        '
+        'MagnifyTextBox
+        '
+        Me.MagnifyTextBox.Location = New System.Drawing.Point(100, 330)
+        Me.MagnifyTextBox.Name = "MagnifyTextBox"
+        Me.MagnifyTextBox.Size = New System.Drawing.Size(44, 20)
+        Me.MagnifyTextBox.TabIndex = 57
+        Me.MagnifyTextBox.Text = "100"
+        '
+        'MagnifyDownButton
+        '
+        Me.MagnifyDownButton.Location = New System.Drawing.Point(148, 329)
+        Me.MagnifyDownButton.Name = "MagnifyDownButton"
+        Me.MagnifyDownButton.Size = New System.Drawing.Size(24, 22)
+        Me.MagnifyDownButton.TabIndex = 58
+        Me.MagnifyDownButton.Text = "-"
+        '
+        'MagnifyUpButton
+        '
+        Me.MagnifyUpButton.Location = New System.Drawing.Point(174, 329)
+        Me.MagnifyUpButton.Name = "MagnifyUpButton"
+        Me.MagnifyUpButton.Size = New System.Drawing.Size(24, 22)
+        Me.MagnifyUpButton.TabIndex = 59
+        Me.MagnifyUpButton.Text = "+"
+        '
+        'NeckLengthLabel
+        '
+        Me.NeckLengthLabel.Location = New System.Drawing.Point(6, 359)
+        Me.NeckLengthLabel.Name = "NeckLengthLabel"
+        Me.NeckLengthLabel.Size = New System.Drawing.Size(92, 16)
+        Me.NeckLengthLabel.TabIndex = 60
+        Me.NeckLengthLabel.Text = "Length (inches)"
+        '
+        'NeckLengthTextBox
+        '
+        Me.NeckLengthTextBox.Location = New System.Drawing.Point(100, 356)
+        Me.NeckLengthTextBox.Name = "NeckLengthTextBox"
+        Me.NeckLengthTextBox.Size = New System.Drawing.Size(44, 20)
+        Me.NeckLengthTextBox.TabIndex = 61
+        Me.NeckLengthTextBox.Text = "18"
+        '
+        'MinBeadsLabel
+        '
+        Me.MinBeadsLabel.Location = New System.Drawing.Point(6, 385)
+        Me.MinBeadsLabel.Name = "MinBeadsLabel"
+        Me.MinBeadsLabel.Size = New System.Drawing.Size(92, 16)
+        Me.MinBeadsLabel.TabIndex = 62
+        Me.MinBeadsLabel.Text = "Min beads"
+        '
+        'MinBeadsTextBox
+        '
+        Me.MinBeadsTextBox.Location = New System.Drawing.Point(100, 382)
+        Me.MinBeadsTextBox.Name = "MinBeadsTextBox"
+        Me.MinBeadsTextBox.Size = New System.Drawing.Size(44, 20)
+        Me.MinBeadsTextBox.TabIndex = 63
+        Me.MinBeadsTextBox.Text = "3"
+        '
+        'MaxBeadsLabel
+        '
+        Me.MaxBeadsLabel.Location = New System.Drawing.Point(6, 411)
+        Me.MaxBeadsLabel.Name = "MaxBeadsLabel"
+        Me.MaxBeadsLabel.Size = New System.Drawing.Size(92, 16)
+        Me.MaxBeadsLabel.TabIndex = 64
+        Me.MaxBeadsLabel.Text = "Max beads"
+        '
+        'MaxBeadsTextBox
+        '
+        Me.MaxBeadsTextBox.Location = New System.Drawing.Point(100, 408)
+        Me.MaxBeadsTextBox.Name = "MaxBeadsTextBox"
+        Me.MaxBeadsTextBox.Size = New System.Drawing.Size(44, 20)
+        Me.MaxBeadsTextBox.TabIndex = 65
+        Me.MaxBeadsTextBox.Text = "7"
+        '
+        'OkButton
+        '
+        Me.OkButton.Location = New System.Drawing.Point(148, 356)
+        Me.OkButton.Name = "OkButton"
+        Me.OkButton.Size = New System.Drawing.Size(50, 24)
+        Me.OkButton.TabIndex = 66
+        Me.OkButton.Text = "OK"
+        '
+        'NumBeadsLabel
+        '
+        Me.NumBeadsLabel.Location = New System.Drawing.Point(6, 438)
+        Me.NumBeadsLabel.Name = "NumBeadsLabel"
+        Me.NumBeadsLabel.Size = New System.Drawing.Size(120, 16)
+        Me.NumBeadsLabel.TabIndex = 67
+        Me.NumBeadsLabel.Text = "Beads in pattern"
+        '
+        'NumInPatternLabel
+        '
+        Me.NumInPatternLabel.Location = New System.Drawing.Point(130, 438)
+        Me.NumInPatternLabel.Name = "NumInPatternLabel"
+        Me.NumInPatternLabel.Size = New System.Drawing.Size(60, 16)
+        Me.NumInPatternLabel.TabIndex = 68
+        Me.NumInPatternLabel.Text = "0"
+        '
+        'PatternInchesLabel
+        '
+        Me.PatternInchesLabel.Location = New System.Drawing.Point(6, 458)
+        Me.PatternInchesLabel.Name = "PatternInchesLabel"
+        Me.PatternInchesLabel.Size = New System.Drawing.Size(120, 16)
+        Me.PatternInchesLabel.TabIndex = 69
+        Me.PatternInchesLabel.Text = "Pattern width"
+        '
+        'PatternPixelsLabel
+        '
+        Me.PatternPixelsLabel.Location = New System.Drawing.Point(130, 458)
+        Me.PatternPixelsLabel.Name = "PatternPixelsLabel"
+        Me.PatternPixelsLabel.Size = New System.Drawing.Size(60, 16)
+        Me.PatternPixelsLabel.TabIndex = 70
+        Me.PatternPixelsLabel.Text = "0"
+        '
+        'NumPatternsLabel
+        '
+        Me.NumPatternsLabel.Location = New System.Drawing.Point(6, 478)
+        Me.NumPatternsLabel.Name = "NumPatternsLabel"
+        Me.NumPatternsLabel.Size = New System.Drawing.Size(120, 16)
+        Me.NumPatternsLabel.TabIndex = 71
+        Me.NumPatternsLabel.Text = "Patterns in length"
+        '
+        'CalcPatternsLabel
+        '
+        Me.CalcPatternsLabel.Location = New System.Drawing.Point(130, 478)
+        Me.CalcPatternsLabel.Name = "CalcPatternsLabel"
+        Me.CalcPatternsLabel.Size = New System.Drawing.Size(60, 16)
+        Me.CalcPatternsLabel.TabIndex = 72
+        Me.CalcPatternsLabel.Text = "0"
+        '
+        'ActualLengthLabel
+        '
+        Me.ActualLengthLabel.Location = New System.Drawing.Point(6, 498)
+        Me.ActualLengthLabel.Name = "ActualLengthLabel"
+        Me.ActualLengthLabel.Size = New System.Drawing.Size(120, 16)
+        Me.ActualLengthLabel.TabIndex = 73
+        Me.ActualLengthLabel.Text = "Actual length"
+        '
+        'CalcLengthLabel
+        '
+        Me.CalcLengthLabel.Location = New System.Drawing.Point(130, 498)
+        Me.CalcLengthLabel.Name = "CalcLengthLabel"
+        Me.CalcLengthLabel.Size = New System.Drawing.Size(60, 16)
+        Me.CalcLengthLabel.TabIndex = 74
+        Me.CalcLengthLabel.Text = "0"
+        '
+        'TotalLabel
+        '
+        Me.TotalLabel.Location = New System.Drawing.Point(6, 518)
+        Me.TotalLabel.Name = "TotalLabel"
+        Me.TotalLabel.Size = New System.Drawing.Size(120, 16)
+        Me.TotalLabel.TabIndex = 75
+        Me.TotalLabel.Text = "Beads drawn"
+        '
+        'TotalBeadsLabel
+        '
+        Me.TotalBeadsLabel.Location = New System.Drawing.Point(130, 518)
+        Me.TotalBeadsLabel.Name = "TotalBeadsLabel"
+        Me.TotalBeadsLabel.Size = New System.Drawing.Size(60, 16)
+        Me.TotalBeadsLabel.TabIndex = 76
+        Me.TotalBeadsLabel.Text = "0"
+        '
+        'CirPatternButton
+        '
+        Me.CirPatternButton.Location = New System.Drawing.Point(6, 544)
+        Me.CirPatternButton.Name = "CirPatternButton"
+        Me.CirPatternButton.Size = New System.Drawing.Size(94, 24)
+        Me.CirPatternButton.TabIndex = 77
+        Me.CirPatternButton.Text = "Circular"
+        '
+        'AutoMakeButton
+        '
+        Me.AutoMakeButton.Location = New System.Drawing.Point(104, 544)
+        Me.AutoMakeButton.Name = "AutoMakeButton"
+        Me.AutoMakeButton.Size = New System.Drawing.Size(94, 24)
+        Me.AutoMakeButton.TabIndex = 78
+        Me.AutoMakeButton.Text = "Auto Design"
+        '
+        'SlideShowButton
+        '
+        Me.SlideShowButton.Location = New System.Drawing.Point(6, 572)
+        Me.SlideShowButton.Name = "SlideShowButton"
+        Me.SlideShowButton.Size = New System.Drawing.Size(94, 24)
+        Me.SlideShowButton.TabIndex = 79
+        Me.SlideShowButton.Text = "Slide Show"
+        '
+        'StopSlidesButton
+        '
+        Me.StopSlidesButton.Location = New System.Drawing.Point(104, 572)
+        Me.StopSlidesButton.Name = "StopSlidesButton"
+        Me.StopSlidesButton.Size = New System.Drawing.Size(94, 24)
+        Me.StopSlidesButton.TabIndex = 80
+        Me.StopSlidesButton.Text = "Stop"
+        '
+        'BookMarkButton
+        '
+        Me.BookMarkButton.Location = New System.Drawing.Point(6, 600)
+        Me.BookMarkButton.Name = "BookMarkButton"
+        Me.BookMarkButton.Size = New System.Drawing.Size(94, 24)
+        Me.BookMarkButton.TabIndex = 81
+        Me.BookMarkButton.Text = "Bookmark"
+        '
+        'AutoDesignGroupBox
+        '
+        Me.AutoDesignGroupBox.Controls.Add(Me.AutoPatternCheckBox)
+        Me.AutoDesignGroupBox.Controls.Add(Me.AutoRandomRadio)
+        Me.AutoDesignGroupBox.Controls.Add(Me.AutoSymmetricRadio)
+        Me.AutoDesignGroupBox.Location = New System.Drawing.Point(210, 326)
+        Me.AutoDesignGroupBox.Name = "AutoDesignGroupBox"
+        Me.AutoDesignGroupBox.Size = New System.Drawing.Size(180, 90)
+        Me.AutoDesignGroupBox.TabIndex = 82
+        Me.AutoDesignGroupBox.Text = "Auto design"
+        '
+        'AutoPatternCheckBox
+        '
+        Me.AutoPatternCheckBox.Location = New System.Drawing.Point(10, 18)
+        Me.AutoPatternCheckBox.Name = "AutoPatternCheckBox"
+        Me.AutoPatternCheckBox.Size = New System.Drawing.Size(160, 20)
+        Me.AutoPatternCheckBox.TabIndex = 0
+        Me.AutoPatternCheckBox.Text = "This folder only"
+        '
+        'AutoRandomRadio
+        '
+        Me.AutoRandomRadio.Location = New System.Drawing.Point(10, 40)
+        Me.AutoRandomRadio.Name = "AutoRandomRadio"
+        Me.AutoRandomRadio.Size = New System.Drawing.Size(160, 20)
+        Me.AutoRandomRadio.TabIndex = 1
+        Me.AutoRandomRadio.Text = "Random"
+        '
+        'AutoSymmetricRadio
+        '
+        Me.AutoSymmetricRadio.Checked = True
+        Me.AutoSymmetricRadio.Location = New System.Drawing.Point(10, 62)
+        Me.AutoSymmetricRadio.Name = "AutoSymmetricRadio"
+        Me.AutoSymmetricRadio.Size = New System.Drawing.Size(160, 20)
+        Me.AutoSymmetricRadio.TabIndex = 2
+        Me.AutoSymmetricRadio.Text = "Symmetric"
+        '
+        'ChecksPanel
+        '
+        Me.ChecksPanel.Controls.Add(Me.AutoRefreshCheckBox)
+        Me.ChecksPanel.Controls.Add(Me.GridCheckBox)
+        Me.ChecksPanel.Controls.Add(Me.MaterialsListCheckBox)
+        Me.ChecksPanel.Controls.Add(Me.ClaspCheckBox)
+        Me.ChecksPanel.Controls.Add(Me.ToolTipsCheckBox)
+        Me.ChecksPanel.Location = New System.Drawing.Point(210, 422)
+        Me.ChecksPanel.Name = "ChecksPanel"
+        Me.ChecksPanel.Size = New System.Drawing.Size(180, 112)
+        Me.ChecksPanel.TabIndex = 83
+        '
+        'AutoRefreshCheckBox
+        '
+        Me.AutoRefreshCheckBox.Location = New System.Drawing.Point(4, 2)
+        Me.AutoRefreshCheckBox.Name = "AutoRefreshCheckBox"
+        Me.AutoRefreshCheckBox.Size = New System.Drawing.Size(170, 20)
+        Me.AutoRefreshCheckBox.TabIndex = 0
+        Me.AutoRefreshCheckBox.Text = "Auto refresh"
+        '
+        'GridCheckBox
+        '
+        Me.GridCheckBox.Location = New System.Drawing.Point(4, 24)
+        Me.GridCheckBox.Name = "GridCheckBox"
+        Me.GridCheckBox.Size = New System.Drawing.Size(170, 20)
+        Me.GridCheckBox.TabIndex = 1
+        Me.GridCheckBox.Text = "Grid"
+        '
+        'MaterialsListCheckBox
+        '
+        Me.MaterialsListCheckBox.Location = New System.Drawing.Point(4, 46)
+        Me.MaterialsListCheckBox.Name = "MaterialsListCheckBox"
+        Me.MaterialsListCheckBox.Size = New System.Drawing.Size(170, 20)
+        Me.MaterialsListCheckBox.TabIndex = 2
+        Me.MaterialsListCheckBox.Text = "Materials list"
+        '
+        'ClaspCheckBox
+        '
+        Me.ClaspCheckBox.Location = New System.Drawing.Point(4, 68)
+        Me.ClaspCheckBox.Name = "ClaspCheckBox"
+        Me.ClaspCheckBox.Size = New System.Drawing.Size(170, 20)
+        Me.ClaspCheckBox.TabIndex = 3
+        Me.ClaspCheckBox.Text = "Clasp"
+        '
+        'ToolTipsCheckBox
+        '
+        Me.ToolTipsCheckBox.Checked = True
+        Me.ToolTipsCheckBox.Location = New System.Drawing.Point(4, 90)
+        Me.ToolTipsCheckBox.Name = "ToolTipsCheckBox"
+        Me.ToolTipsCheckBox.Size = New System.Drawing.Size(170, 20)
+        Me.ToolTipsCheckBox.TabIndex = 4
+        Me.ToolTipsCheckBox.Text = "Tool tips"
+        '
+        'BeadOrientationPanel
+        '
+        Me.BeadOrientationPanel.Controls.Add(Me.OrientationLabel)
+        Me.BeadOrientationPanel.Controls.Add(Me.LinearRadio)
+        Me.BeadOrientationPanel.Controls.Add(Me.MirrorRadio)
+        Me.BeadOrientationPanel.Location = New System.Drawing.Point(210, 540)
+        Me.BeadOrientationPanel.Name = "BeadOrientationPanel"
+        Me.BeadOrientationPanel.Size = New System.Drawing.Size(180, 70)
+        Me.BeadOrientationPanel.TabIndex = 84
+        '
+        'OrientationLabel
+        '
+        Me.OrientationLabel.Location = New System.Drawing.Point(4, 4)
+        Me.OrientationLabel.Name = "OrientationLabel"
+        Me.OrientationLabel.Size = New System.Drawing.Size(170, 16)
+        Me.OrientationLabel.TabIndex = 0
+        Me.OrientationLabel.Text = "Orientation"
+        '
+        'LinearRadio
+        '
+        Me.LinearRadio.Checked = True
+        Me.LinearRadio.Location = New System.Drawing.Point(4, 22)
+        Me.LinearRadio.Name = "LinearRadio"
+        Me.LinearRadio.Size = New System.Drawing.Size(170, 20)
+        Me.LinearRadio.TabIndex = 1
+        Me.LinearRadio.Text = "Linear"
+        '
+        'MirrorRadio
+        '
+        Me.MirrorRadio.Location = New System.Drawing.Point(4, 44)
+        Me.MirrorRadio.Name = "MirrorRadio"
+        Me.MirrorRadio.Size = New System.Drawing.Size(170, 20)
+        Me.MirrorRadio.TabIndex = 2
+        Me.MirrorRadio.Text = "Mirror"
+        '
+        'LinearPictureBox
+        '
+        Me.LinearPictureBox.Location = New System.Drawing.Point(400, 330)
+        Me.LinearPictureBox.Name = "LinearPictureBox"
+        Me.LinearPictureBox.Size = New System.Drawing.Size(270, 120)
+        Me.LinearPictureBox.TabIndex = 85
+        '
+        'ClaspPictureBox
+        '
+        Me.ClaspPictureBox.Location = New System.Drawing.Point(400, 460)
+        Me.ClaspPictureBox.Name = "ClaspPictureBox"
+        Me.ClaspPictureBox.Size = New System.Drawing.Size(64, 64)
+        Me.ClaspPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.ClaspPictureBox.TabIndex = 86
+        '
+        'NecklaceMainPictureBox
+        '
+        Me.NecklaceMainPictureBox.Location = New System.Drawing.Point(676, 326)
+        Me.NecklaceMainPictureBox.Name = "NecklaceMainPictureBox"
+        Me.NecklaceMainPictureBox.Size = New System.Drawing.Size(306, 306)
+        Me.NecklaceMainPictureBox.TabIndex = 87
+        '
+        'CircularPanel
+        '
+        Me.CircularPanel.AutoScroll = True
+        Me.CircularPanel.Controls.Add(Me.NecklaceCirPictureBox)
+        Me.CircularPanel.Location = New System.Drawing.Point(6, 6)
+        Me.CircularPanel.Name = "CircularPanel"
+        Me.CircularPanel.Size = New System.Drawing.Size(900, 630)
+        Me.CircularPanel.TabIndex = 0
+        '
+        'NecklaceCirPictureBox
+        '
+        Me.NecklaceCirPictureBox.Location = New System.Drawing.Point(0, 0)
+        Me.NecklaceCirPictureBox.Name = "NecklaceCirPictureBox"
+        Me.NecklaceCirPictureBox.Size = New System.Drawing.Size(620, 620)
+        Me.NecklaceCirPictureBox.TabIndex = 0
+        '
+        'CirQuitButton
+        '
+        Me.CirQuitButton.Location = New System.Drawing.Point(912, 6)
+        Me.CirQuitButton.Name = "CirQuitButton"
+        Me.CirQuitButton.Size = New System.Drawing.Size(70, 24)
+        Me.CirQuitButton.TabIndex = 1
+        Me.CirQuitButton.Text = "Quit"
+        '
+        'LinearPanel
+        '
+        Me.LinearPanel.AutoScroll = True
+        Me.LinearPanel.Controls.Add(Me.Linear1PictureBox)
+        Me.LinearPanel.Location = New System.Drawing.Point(6, 6)
+        Me.LinearPanel.Name = "LinearPanel"
+        Me.LinearPanel.Size = New System.Drawing.Size(976, 260)
+        Me.LinearPanel.TabIndex = 0
+        '
+        'Linear1PictureBox
+        '
+        Me.Linear1PictureBox.Location = New System.Drawing.Point(0, 0)
+        Me.Linear1PictureBox.Name = "Linear1PictureBox"
+        Me.Linear1PictureBox.Size = New System.Drawing.Size(1800, 200)
+        Me.Linear1PictureBox.TabIndex = 0
+        '
+        'ReorderButton
+        '
+        Me.ReorderButton.Location = New System.Drawing.Point(6, 272)
+        Me.ReorderButton.Name = "ReorderButton"
+        Me.ReorderButton.Size = New System.Drawing.Size(80, 24)
+        Me.ReorderButton.TabIndex = 1
+        Me.ReorderButton.Text = "Reorder"
+        '
+        'LinQuitButton
+        '
+        Me.LinQuitButton.Location = New System.Drawing.Point(92, 272)
+        Me.LinQuitButton.Name = "LinQuitButton"
+        Me.LinQuitButton.Size = New System.Drawing.Size(70, 24)
+        Me.LinQuitButton.TabIndex = 2
+        Me.LinQuitButton.Text = "Quit"
+        '
+        'BookMarkPanel
+        '
+        Me.BookMarkPanel.AutoScroll = True
+        Me.BookMarkPanel.Controls.Add(Me.BookMarkPictureBox)
+        Me.BookMarkPanel.Location = New System.Drawing.Point(6, 6)
+        Me.BookMarkPanel.Name = "BookMarkPanel"
+        Me.BookMarkPanel.Size = New System.Drawing.Size(620, 630)
+        Me.BookMarkPanel.TabIndex = 0
+        '
+        'BookMarkPictureBox
+        '
+        Me.BookMarkPictureBox.Location = New System.Drawing.Point(0, 0)
+        Me.BookMarkPictureBox.Name = "BookMarkPictureBox"
+        Me.BookMarkPictureBox.Size = New System.Drawing.Size(600, 600)
+        Me.BookMarkPictureBox.TabIndex = 0
+        '
+        'BookMarkDirLabel
+        '
+        Me.BookMarkDirLabel.AutoEllipsis = True
+        Me.BookMarkDirLabel.Location = New System.Drawing.Point(636, 6)
+        Me.BookMarkDirLabel.Name = "BookMarkDirLabel"
+        Me.BookMarkDirLabel.Size = New System.Drawing.Size(346, 16)
+        Me.BookMarkDirLabel.TabIndex = 1
+        '
+        'BookMarksListBox
+        '
+        Me.BookMarksListBox.Location = New System.Drawing.Point(636, 26)
+        Me.BookMarksListBox.Name = "BookMarksListBox"
+        Me.BookMarksListBox.Size = New System.Drawing.Size(346, 400)
+        Me.BookMarksListBox.TabIndex = 2
+        '
+        'BackgroundGroupBox
+        '
+        Me.BackgroundGroupBox.Controls.Add(Me.BackgroundWhiteRadio)
+        Me.BackgroundGroupBox.Controls.Add(Me.BackgroundBlackRadio)
+        Me.BackgroundGroupBox.Controls.Add(Me.BackgroundLightBlueRadio)
+        Me.BackgroundGroupBox.Controls.Add(Me.BackgroundLightGreenRadio)
+        Me.BackgroundGroupBox.Location = New System.Drawing.Point(6, 6)
+        Me.BackgroundGroupBox.Name = "BackgroundGroupBox"
+        Me.BackgroundGroupBox.Size = New System.Drawing.Size(160, 118)
+        Me.BackgroundGroupBox.TabIndex = 0
+        Me.BackgroundGroupBox.Text = "Background"
         '
         'BackgroundWhiteRadio
         '
@@ -1600,151 +1600,151 @@ Partial Public NotInheritable Class MainForm
         Me.BackgroundLightGreenRadio.TabIndex = 3
         Me.BackgroundLightGreenRadio.Text = "Light green"
         '
-        'GroupDetails
+        'CrimpsGroupBox
         '
-        Me.GroupDetails.Controls.Add(Me.ModeSmallRadio)
-        Me.GroupDetails.Controls.Add(Me.ModeMediumRadio)
-        Me.GroupDetails.Controls.Add(Me.ModeLargeRadio)
-        Me.GroupDetails.Controls.Add(Me.FieldList)
-        Me.GroupDetails.Controls.Add(Me.FooterImage)
-        Me.GroupDetails.Location = New System.Drawing.Point(176, 6)
-        Me.GroupDetails.Name = "GroupDetails"
-        Me.GroupDetails.Size = New System.Drawing.Size(330, 230)
-        Me.GroupDetails.TabIndex = 1
-        Me.GroupDetails.Text = "Crimps"
+        Me.CrimpsGroupBox.Controls.Add(Me.Crimp0Radio)
+        Me.CrimpsGroupBox.Controls.Add(Me.Crimp1Radio)
+        Me.CrimpsGroupBox.Controls.Add(Me.Crimp2Radio)
+        Me.CrimpsGroupBox.Controls.Add(Me.CrimpsListBox)
+        Me.CrimpsGroupBox.Controls.Add(Me.CrimpPictureBox)
+        Me.CrimpsGroupBox.Location = New System.Drawing.Point(176, 6)
+        Me.CrimpsGroupBox.Name = "CrimpsGroupBox"
+        Me.CrimpsGroupBox.Size = New System.Drawing.Size(330, 230)
+        Me.CrimpsGroupBox.TabIndex = 1
+        Me.CrimpsGroupBox.Text = "Crimps"
         '
-        'ModeSmallRadio
+        'Crimp0Radio
         '
-        Me.ModeSmallRadio.Checked = True
-        Me.ModeSmallRadio.Location = New System.Drawing.Point(10, 20)
-        Me.ModeSmallRadio.Name = "ModeSmallRadio"
-        Me.ModeSmallRadio.Size = New System.Drawing.Size(140, 20)
-        Me.ModeSmallRadio.TabIndex = 0
-        Me.ModeSmallRadio.Text = "None"
+        Me.Crimp0Radio.Checked = True
+        Me.Crimp0Radio.Location = New System.Drawing.Point(10, 20)
+        Me.Crimp0Radio.Name = "Crimp0Radio"
+        Me.Crimp0Radio.Size = New System.Drawing.Size(140, 20)
+        Me.Crimp0Radio.TabIndex = 0
+        Me.Crimp0Radio.Text = "None"
         '
-        'ModeMediumRadio
+        'Crimp1Radio
         '
-        Me.ModeMediumRadio.Location = New System.Drawing.Point(10, 44)
-        Me.ModeMediumRadio.Name = "ModeMediumRadio"
-        Me.ModeMediumRadio.Size = New System.Drawing.Size(140, 20)
-        Me.ModeMediumRadio.TabIndex = 1
-        Me.ModeMediumRadio.Text = "One each side"
+        Me.Crimp1Radio.Location = New System.Drawing.Point(10, 44)
+        Me.Crimp1Radio.Name = "Crimp1Radio"
+        Me.Crimp1Radio.Size = New System.Drawing.Size(140, 20)
+        Me.Crimp1Radio.TabIndex = 1
+        Me.Crimp1Radio.Text = "One each side"
         '
-        'ModeLargeRadio
+        'Crimp2Radio
         '
-        Me.ModeLargeRadio.Location = New System.Drawing.Point(10, 68)
-        Me.ModeLargeRadio.Name = "ModeLargeRadio"
-        Me.ModeLargeRadio.Size = New System.Drawing.Size(140, 20)
-        Me.ModeLargeRadio.TabIndex = 2
-        Me.ModeLargeRadio.Text = "Two each side"
+        Me.Crimp2Radio.Location = New System.Drawing.Point(10, 68)
+        Me.Crimp2Radio.Name = "Crimp2Radio"
+        Me.Crimp2Radio.Size = New System.Drawing.Size(140, 20)
+        Me.Crimp2Radio.TabIndex = 2
+        Me.Crimp2Radio.Text = "Two each side"
         '
-        'FieldList
+        'CrimpsListBox
         '
-        Me.FieldList.Location = New System.Drawing.Point(10, 96)
-        Me.FieldList.Name = "FieldList"
-        Me.FieldList.Size = New System.Drawing.Size(200, 124)
-        Me.FieldList.TabIndex = 3
+        Me.CrimpsListBox.Location = New System.Drawing.Point(10, 96)
+        Me.CrimpsListBox.Name = "CrimpsListBox"
+        Me.CrimpsListBox.Size = New System.Drawing.Size(200, 124)
+        Me.CrimpsListBox.TabIndex = 3
         '
-        'FooterImage
+        'CrimpPictureBox
         '
-        Me.FooterImage.Location = New System.Drawing.Point(220, 96)
-        Me.FooterImage.Name = "FooterImage"
-        Me.FooterImage.Size = New System.Drawing.Size(100, 100)
-        Me.FooterImage.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.FooterImage.TabIndex = 4
+        Me.CrimpPictureBox.Location = New System.Drawing.Point(220, 96)
+        Me.CrimpPictureBox.Name = "CrimpPictureBox"
+        Me.CrimpPictureBox.Size = New System.Drawing.Size(100, 100)
+        Me.CrimpPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.CrimpPictureBox.TabIndex = 4
         '
-        'FileListBox2
+        'ClaspsListBox
         '
-        Me.FileListBox2.Location = New System.Drawing.Point(516, 14)
-        Me.FileListBox2.Name = "FileListBox2"
-        Me.FileListBox2.Size = New System.Drawing.Size(200, 222)
-        Me.FileListBox2.TabIndex = 2
+        Me.ClaspsListBox.Location = New System.Drawing.Point(516, 14)
+        Me.ClaspsListBox.Name = "ClaspsListBox"
+        Me.ClaspsListBox.Size = New System.Drawing.Size(200, 222)
+        Me.ClaspsListBox.TabIndex = 2
         '
-        'ImageLogo
+        'ClaspsPictureBox
         '
-        Me.ImageLogo.Location = New System.Drawing.Point(726, 14)
-        Me.ImageLogo.Name = "ImageLogo"
-        Me.ImageLogo.Size = New System.Drawing.Size(100, 100)
-        Me.ImageLogo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.ImageLogo.TabIndex = 3
+        Me.ClaspsPictureBox.Location = New System.Drawing.Point(726, 14)
+        Me.ClaspsPictureBox.Name = "ClaspsPictureBox"
+        Me.ClaspsPictureBox.Size = New System.Drawing.Size(100, 100)
+        Me.ClaspsPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.ClaspsPictureBox.TabIndex = 3
         '
-        'CancelButton
+        'OptQuitButton
         '
-        Me.CancelButton.Location = New System.Drawing.Point(6, 246)
-        Me.CancelButton.Name = "CancelButton"
-        Me.CancelButton.Size = New System.Drawing.Size(70, 24)
-        Me.CancelButton.TabIndex = 4
-        Me.CancelButton.Text = "Quit"
+        Me.OptQuitButton.Location = New System.Drawing.Point(6, 246)
+        Me.OptQuitButton.Name = "OptQuitButton"
+        Me.OptQuitButton.Size = New System.Drawing.Size(70, 24)
+        Me.OptQuitButton.TabIndex = 4
+        Me.OptQuitButton.Text = "Quit"
         '
-        'RefreshButton
+        'SelBeadDirsButton
         '
-        Me.RefreshButton.Location = New System.Drawing.Point(6, 6)
-        Me.RefreshButton.Name = "RefreshButton"
-        Me.RefreshButton.Size = New System.Drawing.Size(110, 24)
-        Me.RefreshButton.TabIndex = 0
-        Me.RefreshButton.Text = "Beads Folder..."
+        Me.SelBeadDirsButton.Location = New System.Drawing.Point(6, 6)
+        Me.SelBeadDirsButton.Name = "SelBeadDirsButton"
+        Me.SelBeadDirsButton.Size = New System.Drawing.Size(110, 24)
+        Me.SelBeadDirsButton.TabIndex = 0
+        Me.SelBeadDirsButton.Text = "Beads Folder..."
         '
-        'StatusLabel2
+        'BeadDir2Label
         '
-        Me.StatusLabel2.AutoEllipsis = True
-        Me.StatusLabel2.Location = New System.Drawing.Point(122, 10)
-        Me.StatusLabel2.Name = "StatusLabel2"
-        Me.StatusLabel2.Size = New System.Drawing.Size(560, 16)
-        Me.StatusLabel2.TabIndex = 1
+        Me.BeadDir2Label.AutoEllipsis = True
+        Me.BeadDir2Label.Location = New System.Drawing.Point(122, 10)
+        Me.BeadDir2Label.Name = "BeadDir2Label"
+        Me.BeadDir2Label.Size = New System.Drawing.Size(560, 16)
+        Me.BeadDir2Label.TabIndex = 1
         '
-        'FolderList
+        'BeadDirListBox
         '
-        Me.FolderList.Location = New System.Drawing.Point(6, 36)
-        Me.FolderList.Name = "FolderList"
-        Me.FolderList.Size = New System.Drawing.Size(400, 300)
-        Me.FolderList.TabIndex = 2
+        Me.BeadDirListBox.Location = New System.Drawing.Point(6, 36)
+        Me.BeadDirListBox.Name = "BeadDirListBox"
+        Me.BeadDirListBox.Size = New System.Drawing.Size(400, 300)
+        Me.BeadDirListBox.TabIndex = 2
         '
-        'CountLabel
+        'BeadDir3Label
         '
-        Me.CountLabel.AutoEllipsis = True
-        Me.CountLabel.Location = New System.Drawing.Point(416, 36)
-        Me.CountLabel.Name = "CountLabel"
-        Me.CountLabel.Size = New System.Drawing.Size(400, 16)
-        Me.CountLabel.TabIndex = 3
+        Me.BeadDir3Label.AutoEllipsis = True
+        Me.BeadDir3Label.Location = New System.Drawing.Point(416, 36)
+        Me.BeadDir3Label.Name = "BeadDir3Label"
+        Me.BeadDir3Label.Size = New System.Drawing.Size(400, 16)
+        Me.BeadDir3Label.TabIndex = 3
         '
-        'ColumnList
+        'BeadsCurrentListBox
         '
-        Me.ColumnList.Location = New System.Drawing.Point(416, 56)
-        Me.ColumnList.Name = "ColumnList"
-        Me.ColumnList.Size = New System.Drawing.Size(250, 280)
-        Me.ColumnList.TabIndex = 4
+        Me.BeadsCurrentListBox.Location = New System.Drawing.Point(416, 56)
+        Me.BeadsCurrentListBox.Name = "BeadsCurrentListBox"
+        Me.BeadsCurrentListBox.Size = New System.Drawing.Size(250, 280)
+        Me.BeadsCurrentListBox.TabIndex = 4
         '
-        'ThumbnailImage
+        'BeadFoldersPictureBox
         '
-        Me.ThumbnailImage.Location = New System.Drawing.Point(676, 56)
-        Me.ThumbnailImage.Name = "ThumbnailImage"
-        Me.ThumbnailImage.Size = New System.Drawing.Size(120, 120)
-        Me.ThumbnailImage.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.ThumbnailImage.TabIndex = 5
+        Me.BeadFoldersPictureBox.Location = New System.Drawing.Point(676, 56)
+        Me.BeadFoldersPictureBox.Name = "BeadFoldersPictureBox"
+        Me.BeadFoldersPictureBox.Size = New System.Drawing.Size(120, 120)
+        Me.BeadFoldersPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.BeadFoldersPictureBox.TabIndex = 5
         '
-        'UpButton
+        'SelCurBeadDirButton
         '
-        Me.UpButton.Location = New System.Drawing.Point(6, 344)
-        Me.UpButton.Name = "UpButton"
-        Me.UpButton.Size = New System.Drawing.Size(100, 24)
-        Me.UpButton.TabIndex = 6
-        Me.UpButton.Text = "Use Folder"
+        Me.SelCurBeadDirButton.Location = New System.Drawing.Point(6, 344)
+        Me.SelCurBeadDirButton.Name = "SelCurBeadDirButton"
+        Me.SelCurBeadDirButton.Size = New System.Drawing.Size(100, 24)
+        Me.SelCurBeadDirButton.TabIndex = 6
+        Me.SelCurBeadDirButton.Text = "Use Folder"
         '
-        'DownButton
+        'SaveBeadDirsButton
         '
-        Me.DownButton.Location = New System.Drawing.Point(112, 344)
-        Me.DownButton.Name = "DownButton"
-        Me.DownButton.Size = New System.Drawing.Size(100, 24)
-        Me.DownButton.TabIndex = 7
-        Me.DownButton.Text = "Save Folders"
+        Me.SaveBeadDirsButton.Location = New System.Drawing.Point(112, 344)
+        Me.SaveBeadDirsButton.Name = "SaveBeadDirsButton"
+        Me.SaveBeadDirsButton.Size = New System.Drawing.Size(100, 24)
+        Me.SaveBeadDirsButton.TabIndex = 7
+        Me.SaveBeadDirsButton.Text = "Save Folders"
         '
-        'ResetButton
+        'BeadFoldersQuitButton
         '
-        Me.ResetButton.Location = New System.Drawing.Point(218, 344)
-        Me.ResetButton.Name = "ResetButton"
-        Me.ResetButton.Size = New System.Drawing.Size(70, 24)
-        Me.ResetButton.TabIndex = 8
-        Me.ResetButton.Text = "Quit"
+        Me.BeadFoldersQuitButton.Location = New System.Drawing.Point(218, 344)
+        Me.BeadFoldersQuitButton.Name = "BeadFoldersQuitButton"
+        Me.BeadFoldersQuitButton.Size = New System.Drawing.Size(70, 24)
+        Me.BeadFoldersQuitButton.TabIndex = 8
+        Me.BeadFoldersQuitButton.Text = "Quit"
         '
         'MainForm
         '
@@ -1756,44 +1756,44 @@ Partial Public NotInheritable Class MainForm
         Me.Name = "MainForm"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "ImageBrowser"
-        Me.GroupDetails.ResumeLayout(False)
-        Me.GroupDetails.PerformLayout()
-        Me.GroupOptions.ResumeLayout(False)
-        Me.GroupOptions.PerformLayout()
-        Me.PanelMain.ResumeLayout(False)
-        Me.PanelMain.PerformLayout()
-        Me.MainPanel.ResumeLayout(False)
-        Me.MainPanel.PerformLayout()
-        Me.ImagePanel.ResumeLayout(False)
-        Me.ImagePanel.PerformLayout()
-        Me.ControlPanel.ResumeLayout(False)
-        Me.ControlPanel.PerformLayout()
-        Me.ThumbnailPanel.ResumeLayout(False)
-        Me.ThumbnailPanel.PerformLayout()
-        Me.OptionsGroupBox.ResumeLayout(False)
-        Me.OptionsGroupBox.PerformLayout()
-        Me.PanelFooter.ResumeLayout(False)
-        Me.PanelFooter.PerformLayout()
-        Me.PanelSide.ResumeLayout(False)
-        Me.PanelSide.PerformLayout()
-        Me.PanelOptions.ResumeLayout(False)
-        Me.PanelOptions.PerformLayout()
-        Me.GroupSettings.ResumeLayout(False)
-        Me.GroupSettings.PerformLayout()
-        Me.OptionsGroupBox2.ResumeLayout(False)
-        Me.OptionsGroupBox2.PerformLayout()
-        Me.DetailsTab.ResumeLayout(False)
-        Me.DetailsTab.PerformLayout()
-        Me.TabAdvanced.ResumeLayout(False)
-        Me.TabAdvanced.PerformLayout()
-        Me.TabGeneral.ResumeLayout(False)
-        Me.TabGeneral.PerformLayout()
-        Me.SecondTabPage.ResumeLayout(False)
-        Me.SecondTabPage.PerformLayout()
-        Me.FirstTabPage.ResumeLayout(False)
-        Me.FirstTabPage.PerformLayout()
-        Me.TabOutput.ResumeLayout(False)
-        Me.TabOutput.PerformLayout()
+        Me.CrimpsGroupBox.ResumeLayout(False)
+        Me.CrimpsGroupBox.PerformLayout()
+        Me.BackgroundGroupBox.ResumeLayout(False)
+        Me.BackgroundGroupBox.PerformLayout()
+        Me.BookMarkPanel.ResumeLayout(False)
+        Me.BookMarkPanel.PerformLayout()
+        Me.LinearPanel.ResumeLayout(False)
+        Me.LinearPanel.PerformLayout()
+        Me.CircularPanel.ResumeLayout(False)
+        Me.CircularPanel.PerformLayout()
+        Me.BeadOrientationPanel.ResumeLayout(False)
+        Me.BeadOrientationPanel.PerformLayout()
+        Me.ChecksPanel.ResumeLayout(False)
+        Me.ChecksPanel.PerformLayout()
+        Me.AutoDesignGroupBox.ResumeLayout(False)
+        Me.AutoDesignGroupBox.PerformLayout()
+        Me.Pattern2AddSubPanel.ResumeLayout(False)
+        Me.Pattern2AddSubPanel.PerformLayout()
+        Me.RightAddSubPanel.ResumeLayout(False)
+        Me.RightAddSubPanel.PerformLayout()
+        Me.LeftAddSubPanel.ResumeLayout(False)
+        Me.LeftAddSubPanel.PerformLayout()
+        Me.PatternsUsedGroupBox.ResumeLayout(False)
+        Me.PatternsUsedGroupBox.PerformLayout()
+        Me.PatternNumberGroupBox.ResumeLayout(False)
+        Me.PatternNumberGroupBox.PerformLayout()
+        Me.BeadDirsTab.ResumeLayout(False)
+        Me.BeadDirsTab.PerformLayout()
+        Me.OptionsTab.ResumeLayout(False)
+        Me.OptionsTab.PerformLayout()
+        Me.BookMarksTab.ResumeLayout(False)
+        Me.BookMarksTab.PerformLayout()
+        Me.LinearTab.ResumeLayout(False)
+        Me.LinearTab.PerformLayout()
+        Me.CircularTab.ResumeLayout(False)
+        Me.CircularTab.PerformLayout()
+        Me.MainTab.ResumeLayout(False)
+        Me.MainTab.PerformLayout()
         Me.MainTabControl.ResumeLayout(False)
         Me.MainMenu.ResumeLayout(False)
         Me.MainMenu.PerformLayout()

@@ -36,7 +36,7 @@ Friend NotInheritable Class BeadWindow
 
     ''' <summary>Clicks bead n in the bead list, which makes it the current bead.</summary>
     Friend Sub Pick(bead As Integer)
-        Window.ItemListBox.SelectedItem = IO.Path.GetFileName(Files(bead))
+        Window.BeadsListBox.SelectedItem = IO.Path.GetFileName(Files(bead))
     End Sub
 
     ''' <summary>Picks the bead, then clicks the select button of the slot.</summary>
@@ -47,15 +47,15 @@ Friend NotInheritable Class BeadWindow
 
     Friend Function SlotBoxes() As PictureBox()
         With Window
-            Return {.EighthPictureBox, .SeventhPictureBox, .SixthPictureBox, .FifthPictureBox, .FourthPictureBox, .ThirdPictureBox,
-                    .ImagePictureBox5, .ImagePictureBox4, .ImagePictureBox3, .PreviewImage, .StatusImage, .LogoImage}
+            Return {.Bead01PictureBox, .Bead02PictureBox, .Bead03PictureBox, .Bead04PictureBox, .Bead05PictureBox, .Bead06PictureBox,
+                    .Bead07PictureBox, .Bead08PictureBox, .Bead09PictureBox, .Bead10PictureBox, .Bead11PictureBox, .Bead12PictureBox}
         End With
     End Function
 
     Friend Function SelectButtons() As Button()
         With Window
-            Return {.EleventhButton, .TenthButton, .NinthButton, .EighthButton, .SeventhButton, .SixthButton,
-                    .ActionButton15, .ActionButton14, .ActionButton11, .ApplyButton, .MoveDownButton, .RemoveButton}
+            Return {.Select01Button, .Select02Button, .Select03Button, .Select04Button, .Select05Button, .Select06Button,
+                    .Select07Button, .Select08Button, .Select09Button, .Select10Button, .Select11Button, .Select12Button}
         End With
     End Function
 

@@ -6,22 +6,22 @@ Public Class DesignTests
             Dim w = beads.Window
             beads.Place(0, 1)
             beads.Place(1, 2)
-            For Each plus As Button In {w.ButtonTen, w.ButtonTen, w.ButtonTen, w.ButtonFive}
+            For Each plus As Button In {w.AddLeftBeadsButton, w.AddLeftBeadsButton, w.AddLeftBeadsButton, w.AddPattern2BeadsButton}
                 plus.PerformClick()
             Next
-            w.ButtonNine.PerformClick()
-            w.ButtonSix.PerformClick()
-            w.ButtonSix.PerformClick()
-            Assert.Equal({"1", "-1"}, {w.LabelCount.Text, w.ColumnGapLabel.Text})
-            Assert.False(w.ButtonEight.Enabled)
-            w.BottomUpRadio.Checked = True
-            Assert.True(w.ButtonEight.Enabled)
-            w.ButtonEight.PerformClick()
-            w.ButtonSeven.PerformClick()
-            w.ButtonSeven.PerformClick()
-            Assert.Equal("-1", w.LabelFooter.Text)
-            w.SortByDateRadioButton.Checked = True
-            Assert.False(w.ButtonSeven.Enabled)
+            w.SubLeftBeadsButton.PerformClick()
+            w.SubPattern2BeadsButton.PerformClick()
+            w.SubPattern2BeadsButton.PerformClick()
+            Assert.Equal({"1", "-1"}, {w.AddSubLeftBeadsLabel.Text, w.AddSubPattern2Label.Text})
+            Assert.False(w.AddRightBeadsButton.Enabled)
+            w.MirrorRadio.Checked = True
+            Assert.True(w.AddRightBeadsButton.Enabled)
+            w.AddRightBeadsButton.PerformClick()
+            w.SubRightBeadsButton.PerformClick()
+            w.SubRightBeadsButton.PerformClick()
+            Assert.Equal("-1", w.AddSubRightBeadsLabel.Text)
+            w.LinearRadio.Checked = True
+            Assert.False(w.SubRightBeadsButton.Enabled)
         End Using
     End Sub
 
@@ -35,13 +35,13 @@ Public Class DesignTests
             Dim w = beads.Window
             beads.Place(0, 1)
             beads.Place(1, 2)
-            w.BottomUpRadio.Checked = mirror
-            w.LabelCount.Text = CStr(left)
-            w.LabelFooter.Text = CStr(right)
-            w.ActionButton8.PerformClick()
-            Assert.Equal("82", w.ColumnCountLabel.Text)
-            Assert.Equal(CStr(drawn), w.CountLabel2.Text)
-            Assert.NotNull(w.EleventhPictureBox.Image)
+            w.MirrorRadio.Checked = mirror
+            w.AddSubLeftBeadsLabel.Text = CStr(left)
+            w.AddSubRightBeadsLabel.Text = CStr(right)
+            w.OkButton.PerformClick()
+            Assert.Equal("82", w.CalcPatternsLabel.Text)
+            Assert.Equal(CStr(drawn), w.TotalBeadsLabel.Text)
+            Assert.NotNull(w.Linear1PictureBox.Image)
         End Using
     End Sub
 
@@ -50,14 +50,14 @@ Public Class DesignTests
         Using beads As New BeadWindow(New Size(30, 40))
             Dim w = beads.Window
             beads.Place(0, 1)
-            w.ActionButton4.PerformClick()
-            Dim larger As Image = w.FirstPictureBox.Image
-            Assert.Equal("105", w.AnswerTextBox1.Text)
-            w.ActionButton3.PerformClick()
-            w.ActionButton3.PerformClick()
-            Assert.Equal("95", w.AnswerTextBox1.Text)
-            Assert.NotSame(larger, w.FirstPictureBox.Image)
-            Assert.Equal(BeadWindow.Colors(0), BeadWindow.ColorAt(w.FirstPictureBox.Image, 10, 60))
+            w.MagnifyUpButton.PerformClick()
+            Dim larger As Image = w.LinearPictureBox.Image
+            Assert.Equal("105", w.MagnifyTextBox.Text)
+            w.MagnifyDownButton.PerformClick()
+            w.MagnifyDownButton.PerformClick()
+            Assert.Equal("95", w.MagnifyTextBox.Text)
+            Assert.NotSame(larger, w.LinearPictureBox.Image)
+            Assert.Equal(BeadWindow.Colors(0), BeadWindow.ColorAt(w.LinearPictureBox.Image, 10, 60))
         End Using
     End Sub
 
@@ -67,11 +67,11 @@ Public Class DesignTests
             Dim w = beads.Window
             beads.Place(0, 1)
             beads.Place(1, 2)
-            w.ActionButton9.PerformClick()
-            Assert.Equal("164", w.CountLabel2.Text)
-            Assert.Equal((82 * (30 + 36) / 300.0).ToString("0.00"), w.InfoLabel6.Text)
-            Assert.Equal(Color.White.ToArgb(), BeadWindow.ColorAt(w.HeaderPictureBox.Image, 1, 1).ToArgb())
-            Assert.NotNull(w.FooterPictureBox.Image)
+            w.CirPatternButton.PerformClick()
+            Assert.Equal("164", w.TotalBeadsLabel.Text)
+            Assert.Equal((82 * (30 + 36) / 300.0).ToString("0.00"), w.CalcLengthLabel.Text)
+            Assert.Equal(Color.White.ToArgb(), BeadWindow.ColorAt(w.NecklaceMainPictureBox.Image, 1, 1).ToArgb())
+            Assert.NotNull(w.NecklaceCirPictureBox.Image)
         End Using
     End Sub
 
@@ -79,9 +79,9 @@ Public Class DesignTests
     Public Sub TheSymmetricAutoDesignMirrorsItsBeads()
         Using beads As New BeadWindow(New Size(30, 40), New Size(36, 30), New Size(24, 48), New Size(30, 30))
             Dim w = beads.Window
-            w.AnswerTextBox3.Text = "4"
-            w.AnswerTextBox2.Text = "4"
-            w.ActionButton7.PerformClick()
+            w.MinBeadsTextBox.Text = "4"
+            w.MaxBeadsTextBox.Text = "4"
+            w.AutoMakeButton.PerformClick()
             Dim colors() As Color = beads.SlotColors()
             Assert.Equal(4, colors.Distinct().Count(Function(c) c <> Color.Empty))
             Assert.Equal({colors(0), colors(1), colors(2), colors(3), colors(2), colors(1), Color.Empty}, colors.Take(7))
@@ -91,8 +91,8 @@ Public Class DesignTests
     <Fact>
     Public Sub TheThisFolderOnlyBoxMakesANewDesignFromTheCurrentFolder()
         Using beads As New BeadWindow(New Size(30, 40), New Size(36, 30), New Size(24, 48))
-            beads.Window.AnswerTextBox2.Text = "3"
-            beads.Window.RecursiveCheckBox.Checked = True
+            beads.Window.MaxBeadsTextBox.Text = "3"
+            beads.Window.AutoPatternCheckBox.Checked = True
             Assert.Equal(4, beads.SlotColors().Count(Function(c) c <> Color.Empty))
         End Using
     End Sub
@@ -104,12 +104,12 @@ Public Class DesignTests
     Public Sub AutoDesignClampsMinimumAndMaximum(symmetric As Boolean, minimum As String, maximum As String, clampedMinimum As String, clampedMaximum As String)
         Using beads As New BeadWindow(Enumerable.Repeat(New Size(30, 30), 12).ToArray())
             Dim w = beads.Window
-            w.LargeSizeRadioButton.Checked = symmetric
-            w.SmallSizeRadioButton.Checked = Not symmetric
-            w.AnswerTextBox3.Text = minimum
-            w.AnswerTextBox2.Text = maximum
-            w.ActionButton7.PerformClick()
-            Assert.Equal({clampedMinimum, clampedMaximum}, {w.AnswerTextBox3.Text, w.AnswerTextBox2.Text})
+            w.AutoSymmetricRadio.Checked = symmetric
+            w.AutoRandomRadio.Checked = Not symmetric
+            w.MinBeadsTextBox.Text = minimum
+            w.MaxBeadsTextBox.Text = maximum
+            w.AutoMakeButton.PerformClick()
+            Assert.Equal({clampedMinimum, clampedMaximum}, {w.MinBeadsTextBox.Text, w.MaxBeadsTextBox.Text})
         End Using
     End Sub
 
@@ -117,13 +117,13 @@ Public Class DesignTests
     Public Sub TheRandomAutoDesignUsesBetweenMinimumAndMaximumBeads()
         Using beads As New BeadWindow(New Size(30, 40), New Size(36, 30), New Size(24, 48), New Size(30, 30))
             Dim w = beads.Window
-            w.SmallSizeRadioButton.Checked = True
-            w.AnswerTextBox3.Text = "2"
-            w.AnswerTextBox2.Text = "4"
-            w.ActionButton7.PerformClick()
+            w.AutoRandomRadio.Checked = True
+            w.MinBeadsTextBox.Text = "2"
+            w.MaxBeadsTextBox.Text = "4"
+            w.AutoMakeButton.PerformClick()
             Dim used As Integer = beads.SlotColors().Distinct().Count(Function(c) c <> Color.Empty)
             Assert.InRange(used, 2, 3)
-            Assert.Equal(CStr(beads.SlotColors().Count(Function(c) c <> Color.Empty)), w.InfoLabel4.Text)
+            Assert.Equal(CStr(beads.SlotColors().Count(Function(c) c <> Color.Empty)), w.NumInPatternLabel.Text)
         End Using
     End Sub
 
@@ -131,16 +131,16 @@ Public Class DesignTests
     Public Sub TheSlideShowMakesDesignsUntilStopped()
         Using beads As New BeadWindow(New Size(30, 40), New Size(36, 30), New Size(24, 48))
             Dim w = beads.Window
-            w.AnswerTextBox2.Text = "3"
-            w.RefreshTimer.Interval = 500
-            w.ActionButton6.PerformClick()
+            w.MaxBeadsTextBox.Text = "3"
+            w.SlideShowTimer.Interval = 500
+            w.SlideShowButton.PerformClick()
             Dim deadline As Date = Date.Now.AddSeconds(20)
-            Do While w.InfoLabel4.Text = "0" AndAlso Date.Now < deadline
+            Do While w.NumInPatternLabel.Text = "0" AndAlso Date.Now < deadline
                 Application.DoEvents()
             Loop
-            w.ActionButton5.PerformClick()
-            Assert.False(w.RefreshTimer.Enabled)
-            Assert.NotEqual("0", w.InfoLabel4.Text)
+            w.StopSlidesButton.PerformClick()
+            Assert.False(w.SlideShowTimer.Enabled)
+            Assert.NotEqual("0", w.NumInPatternLabel.Text)
         End Using
     End Sub
 
@@ -149,10 +149,10 @@ Public Class DesignTests
         Using beads As New BeadWindow(New Size(30, 40))
             Dim w = beads.Window
             beads.Place(0, 1)
-            w.AutoAdvanceCheckBox.Checked = True
-            Assert.Equal(Color.White.ToArgb(), BeadWindow.ColorAt(w.HeaderPictureBox.Image, 1, 1).ToArgb())
+            w.AutoRefreshCheckBox.Checked = True
+            Assert.Equal(Color.White.ToArgb(), BeadWindow.ColorAt(w.NecklaceMainPictureBox.Image, 1, 1).ToArgb())
             w.BackgroundBlackRadio.Checked = True
-            Assert.Equal(Color.Black.ToArgb(), BeadWindow.ColorAt(w.HeaderPictureBox.Image, 1, 1).ToArgb())
+            Assert.Equal(Color.Black.ToArgb(), BeadWindow.ColorAt(w.NecklaceMainPictureBox.Image, 1, 1).ToArgb())
         End Using
     End Sub
 
@@ -161,12 +161,12 @@ Public Class DesignTests
         Using beads As New BeadWindow(New Size(30, 40), New Size(36, 30))
             Dim w = beads.Window
             beads.Place(0, 1)
-            w.RadioOption3.PerformClick()
+            w.CurrentPattern2Radio.PerformClick()
             beads.Place(1, 1)
             w.ManualModeRadio.Checked = True
-            w.ActionButton8.PerformClick()
+            w.OkButton.PerformClick()
             ' 47 of pattern 1, then 39 of pattern 2 (18 inches hold 150 of its 36 pixels), then 47.
-            Assert.Equal("133", w.CountLabel2.Text)
+            Assert.Equal("133", w.TotalBeadsLabel.Text)
         End Using
     End Sub
 
@@ -175,12 +175,12 @@ Public Class DesignTests
         Using beads As New BeadWindow(New Size(30, 40), New Size(36, 30))
             Dim w = beads.Window
             w.ManualModeRadio.Checked = True
-            w.RadioOption3.PerformClick()
+            w.CurrentPattern2Radio.PerformClick()
             beads.Place(0, 1)
-            w.AutoAdvanceCheckBox.Checked = True
-            w.AutoAdvanceCheckBox.Checked = False
+            w.AutoRefreshCheckBox.Checked = True
+            w.AutoRefreshCheckBox.Checked = False
             beads.Place(1, 2)
-            Assert.Equal(BeadWindow.Colors(1), BeadWindow.ColorAt(w.NinthPictureBox.Image, 60, 32))
+            Assert.Equal(BeadWindow.Colors(1), BeadWindow.ColorAt(w.Preview2PictureBox.Image, 60, 32))
         End Using
     End Sub
 
@@ -188,11 +188,11 @@ Public Class DesignTests
     Public Sub ALayoutLongerThanTheWorkArraysIsLeftUndrawn()
         Using beads As New BeadWindow(New Size(10, 40))
             Dim w = beads.Window
-            w.AnswerTextBox4.Text = "36"
+            w.NeckLengthTextBox.Text = "36"
             beads.Place(0, 1)
-            w.AutoAdvanceCheckBox.Checked = True
-            Assert.Equal("1082", w.ColumnCountLabel.Text)
-            Assert.Null(w.HeaderPictureBox.Image)
+            w.AutoRefreshCheckBox.Checked = True
+            Assert.Equal("1082", w.CalcPatternsLabel.Text)
+            Assert.Null(w.NecklaceMainPictureBox.Image)
         End Using
     End Sub
 
@@ -203,11 +203,11 @@ Public Class DesignTests
             beads.Place(0, 1)
             beads.Place(1, 2)
             IO.File.Delete(beads.Files(0))
-            w.MainTabControl.SelectedTab = w.DetailsTab
-            w.DownButton.PerformClick()
-            w.MainTabControl.SelectedTab = w.TabOutput
-            w.ActionButton8.PerformClick()
-            Assert.Equal("82", w.CountLabel2.Text)
+            w.MainTabControl.SelectedTab = w.BeadDirsTab
+            w.SaveBeadDirsButton.PerformClick()
+            w.MainTabControl.SelectedTab = w.MainTab
+            w.OkButton.PerformClick()
+            Assert.Equal("82", w.TotalBeadsLabel.Text)
         End Using
     End Sub
 

@@ -5,9 +5,9 @@ Public Class StartTests
     <Fact>
     Public Sub StartListsTheFolderAndItsBeadsAndWritesTheLog()
         Using beads As New BeadWindow(New Size(30, 40), New Size(36, 30), New Size(24, 48))
-            Assert.Equal({BeadWindow.Folder}, beads.Window.FolderList.Items.Cast(Of String))
+            Assert.Equal({BeadWindow.Folder}, beads.Window.BeadDirListBox.Items.Cast(Of String))
             Assert.Equal(beads.Files.Select(AddressOf IO.Path.GetFileName).OrderBy(Function(name) name),
-                         beads.Window.ItemListBox.Items.Cast(Of String).OrderBy(Function(name) name))
+                         beads.Window.BeadsListBox.Items.Cast(Of String).OrderBy(Function(name) name))
             Assert.True(IO.File.Exists(IO.Path.Combine(BeadWindow.Folder, "ImageBrowser.log")))
         End Using
     End Sub
@@ -20,15 +20,15 @@ Public Class StartTests
             Using beads As New BeadWindow(New Size(30, 40))
                 Dim w = beads.Window
                 IO.File.Copy(beads.Files(0), IO.Path.Combine(subfolder, "extra.png"))
-                w.MainTabControl.SelectedTab = w.DetailsTab
-                w.DownButton.PerformClick()
-                Assert.Equal({BeadWindow.Folder, subfolder}, w.FolderList.Items.Cast(Of String))
+                w.MainTabControl.SelectedTab = w.BeadDirsTab
+                w.SaveBeadDirsButton.PerformClick()
+                Assert.Equal({BeadWindow.Folder, subfolder}, w.BeadDirListBox.Items.Cast(Of String))
                 Assert.True(IO.File.Exists(IO.Path.Combine(BeadWindow.Folder, "ImageBrowser.ini")))
-                w.FolderList.SelectedItem = subfolder
-                Assert.Equal({"extra.png"}, w.ColumnList.Items.Cast(Of String))
-                Assert.Equal(subfolder, w.CountLabel.Text)
-                w.UpButton.PerformClick()
-                Assert.Equal({"extra.png"}, w.ItemListBox.Items.Cast(Of String))
+                w.BeadDirListBox.SelectedItem = subfolder
+                Assert.Equal({"extra.png"}, w.BeadsCurrentListBox.Items.Cast(Of String))
+                Assert.Equal(subfolder, w.BeadDir3Label.Text)
+                w.SelCurBeadDirButton.PerformClick()
+                Assert.Equal({"extra.png"}, w.BeadsListBox.Items.Cast(Of String))
             End Using
         Finally
             IO.Directory.Delete(subfolder, True)
@@ -38,7 +38,7 @@ Public Class StartTests
     <Fact>
     Public Sub SaveSettingsWritesTheFoldersToTheSettingsFile()
         Using beads As New BeadWindow(New Size(30, 40))
-            beads.Window.ExitMenuItem.PerformClick()
+            beads.Window.SaveIniMenuItem.PerformClick()
             Dim lines() As String = IO.File.ReadAllLines(IO.Path.Combine(BeadWindow.Folder, "ImageBrowser.ini"))
             Assert.Equal(27, lines.Length)
             Assert.Equal(BeadWindow.Folder, lines(8))
@@ -49,9 +49,9 @@ Public Class StartTests
     Public Sub TheToolTipsBoxTurnsEveryTipOffAndOn()
         Using beads As New BeadWindow(New Size(30, 40))
             Dim w = beads.Window
-            w.ShowHiddenCheckBox.Checked = False
+            w.ToolTipsCheckBox.Checked = False
             Assert.False(w.HintTooltip.Active)
-            w.ShowHiddenCheckBox.Checked = True
+            w.ToolTipsCheckBox.Checked = True
             Assert.True(w.HintTooltip.Active)
         End Using
     End Sub
@@ -68,7 +68,7 @@ Public Class StartTests
     <Fact>
     Public Sub AboutShowsTheProgramsTitleAndVersion()
         Using beads As New BeadWindow(New Size(30, 40))
-            beads.Window.SaveSettingsMenuItem.PerformClick()
+            beads.Window.AboutMenuItem.PerformClick()
             Using about As AboutForm = Application.OpenForms.OfType(Of AboutForm)().Single()
                 Console.WriteLine(about.Text & "|" & about.VersionLabel.Text & "|" & about.ProductNameLabel.Text & "|" & about.CopyrightLabel.Text)
                 Assert.Equal("About ImageBrowser", about.Text)
