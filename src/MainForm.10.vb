@@ -76,11 +76,11 @@ Partial Public NotInheritable Class MainForm
 
     End Function
 
-    Private Sub OnOpenClick(ByVal sender As Object, ByVal e As EventArgs) Handles OpenBeadFileMenuItem.Click
+    Private Sub OnOpenBeadFileMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles OpenBeadFileMenuItem.Click
         ChooseAndLoadFile()
     End Sub
 
-    Private Sub OnLoadButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles OpenBeadFileButton.Click
+    Private Sub OnOpenBeadFileButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles OpenBeadFileButton.Click
         ChooseAndLoadFile()
     End Sub
 

@@ -191,10 +191,10 @@ Partial Public NotInheritable Class MainForm
         End If
         framePen.Dispose()
     End Sub
-    Private Sub OnRenderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DrawPreviewButton.Click
+    Private Sub OnDrawPreviewClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DrawPreviewButton.Click
         RenderPreviews()
     End Sub
-    Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles QuitMenuItem.Click
+    Private Sub OnQuitMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles QuitMenuItem.Click
         ConfirmExit()
     End Sub
     Private Function FindImageIndex(ByVal fileName As String) As Integer
@@ -213,7 +213,7 @@ Partial Public NotInheritable Class MainForm
             Next
         End If
     End Function
-    Private Sub OnGenerateClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReorderButton.Click
+    Private Sub OnReorderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReorderButton.Click
         SaveSnapshotCommand()
         Dim sourceIndex As Integer
         Dim nextIndex As Integer
@@ -408,16 +408,16 @@ Partial Public NotInheritable Class MainForm
         elapsedText = elapsedSpan.ToString("ddd\ hh\:mm")
         Return elapsedText
     End Function
-    Private Sub OnCloseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptQuitButton.Click
+    Private Sub OnOptionsQuitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptQuitButton.Click
         ConfirmExit()
     End Sub
     ''' <summary>
     ''' Runs only when PreviewTextBox.AcceptsTab changes.
     ''' </summary>
-    Private Sub OnViewResize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MagnifyTextBox.AcceptsTabChanged
+    Private Sub OnMagnifyAcceptsTabChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MagnifyTextBox.AcceptsTabChanged
         ComposePreview(LinearPictureBox.Width, LinearPictureBox.Height, 0)
     End Sub
-    Private Sub OnSelectClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelDeselectButton.Click
+    Private Sub OnSelDeselectClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelDeselectButton.Click
         'turn on lockpattern (showing) so that parts (thumbs) can be moved around
         Select Case SelectionMode 'turned off
             Case 0
@@ -495,7 +495,7 @@ Partial Public NotInheritable Class MainForm
             SetPictureTooltip(slot, ImagePaths(CurrentRow, slot))
         Next
     End Sub
-    Private Sub OnMoveDownClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShiftRightButton.Click
+    Private Sub OnShiftRightClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShiftRightButton.Click
         'up takes values and puts in temp arrays moves up 1 in arrays puts temp back, recalls
         SaveSnapshotCommand()
         ShiftRightButton.Enabled = False
@@ -562,7 +562,7 @@ Partial Public NotInheritable Class MainForm
             RefreshSlotLabels()
         End If
     End Sub
-    Private Sub OnMoveUpClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShiftLeftButton.Click
+    Private Sub OnShiftLeftClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShiftLeftButton.Click
         'down takes values and puts in temp arrays moves down 1 in arrays puts temp back, recalls
         SaveSnapshotCommand()
         ShiftLeftButton.Enabled = False

@@ -6,7 +6,7 @@ Partial Public Class MainForm
 
 #Region "Events to implement selection from listboxes, changes in combo box or listbox selction etc"
 
-    Private Sub OnBrowseClicked(ByVal sender As Object, ByVal e As EventArgs) Handles SelBeadDirsButton.Click
+    Private Sub OnSelBeadDirsClick(ByVal sender As Object, ByVal e As EventArgs) Handles SelBeadDirsButton.Click
         Dim AllFileNames As New ArrayList
         FolderPicker.SelectedPath = BaseDirectory
         FolderPicker.Description = StringPool.DecodeString(28827)
@@ -48,7 +48,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnRefreshClicked(ByVal sender As Object, ByVal e As EventArgs) Handles LinQuitButton.Click
+    Private Sub OnLinearQuitClick(ByVal sender As Object, ByVal e As EventArgs) Handles LinQuitButton.Click
         ConfirmExit()
     End Sub
 
@@ -135,7 +135,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnPathTextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles SelCurBeadDirButton.Click
+    Private Sub OnSelCurBeadDirClick(ByVal sender As Object, ByVal e As EventArgs) Handles SelCurBeadDirButton.Click
         ' PreviousFolder takes the label text even when that path does not exist. Only the folder
         ' refresh is skipped.
         PreviousFolder = BeadDir3Label.Text
@@ -171,7 +171,7 @@ Partial Public Class MainForm
 
 #Region "All Display Image Related Functions"
 
-    Private Sub OnReloadClicked(ByVal sender As Object, ByVal e As EventArgs) Handles SaveBeadDirsButton.Click
+    Private Sub OnSaveBeadDirsClick(ByVal sender As Object, ByVal e As EventArgs) Handles SaveBeadDirsButton.Click
         PreviousFolder = BeadDir3Label.Text
         ' The folder is recorded before reloading so that SaveSettings runs last and stores the
         ' folder that was just reloaded.
@@ -181,20 +181,20 @@ Partial Public Class MainForm
         SaveSettings()
     End Sub
 
-    Private Sub OnColorDialogClicked(ByVal sender As Object, ByVal e As EventArgs) Handles RegistrationMenuItem.Click
+    Private Sub OnRegistrationMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles RegistrationMenuItem.Click
         My.Forms.RegistrationForm.RegStatusLabel.ForeColor = Color.Black
         Dim result As DialogResult = My.Forms.RegistrationForm.ShowDialog()
     End Sub
 
-    Private Sub OnShowHelpClicked(ByVal sender As Object, ByVal e As EventArgs) Handles AboutMenuItem.Click
+    Private Sub OnAboutMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles AboutMenuItem.Click
         My.Forms.AboutForm.Show()
     End Sub
 
-    Private Sub OnRefreshPanelClicked(ByVal sender As Object, ByVal e As EventArgs) Handles SaveIniMenuItem.Click
+    Private Sub OnSaveIniMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles SaveIniMenuItem.Click
         SaveSettings()
     End Sub
 
-    Private Sub OnLayoutOneChecked(ByVal sender As Object, ByVal e As EventArgs) Handles CurrentPattern1Radio.Click
+    Private Sub OnCurrentPattern1Click(ByVal sender As Object, ByVal e As EventArgs) Handles CurrentPattern1Radio.Click
         ' CurrentRow is set before LoadAllPictures and the slot labels are refreshed. The preview
         ' is redrawn only in auto-advance mode.
         CurrentRow = 1
@@ -206,7 +206,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnLayoutTwoChecked(ByVal sender As Object, ByVal e As EventArgs) Handles CurrentPattern2Radio.Click
+    Private Sub OnCurrentPattern2Click(ByVal sender As Object, ByVal e As EventArgs) Handles CurrentPattern2Radio.Click
         CurrentRow = 2
         LoadAllPictures(2)
         CurrentPattern2Radio.Checked = True
@@ -216,13 +216,13 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnCoordinatesCleared(ByVal sender As Object, ByVal e As EventArgs) _
+    Private Sub OnPreview1MouseLeave(ByVal sender As Object, ByVal e As EventArgs) _
         Handles Preview1PictureBox.MouseLeave
         MainXLabel.Text = ""
         MainYLabel.Text = ""
     End Sub
 
-    Private Sub OnMouseCoordinatesChanged(ByVal sender As Object, ByVal e As MouseEventArgs) _
+    Private Sub OnPreview1MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) _
         Handles Preview1PictureBox.MouseMove
         ' X goes into MainXLabel and Y into MainYLabel. PlaceBeads reads X back from
         ' MainXLabel, so a click relies on a MouseMove having filled it first.
@@ -231,32 +231,32 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub OnPlaceOneClicked(ByVal sender As Object, ByVal e As EventArgs) _
+    Private Sub OnPreview1Click(ByVal sender As Object, ByVal e As EventArgs) _
         Handles Preview1PictureBox.Click
         PlaceBeads(1, StringPool.DecodeString(7549))
     End Sub
 
-    Private Sub OnPreviewCleared(ByVal sender As Object, ByVal e As EventArgs) _
+    Private Sub OnPreview2MouseLeave(ByVal sender As Object, ByVal e As EventArgs) _
         Handles Preview2PictureBox.MouseLeave
         MainXLabel.Text = ""
         MainYLabel.Text = ""
     End Sub
 
-    Private Sub OnPreviewMouseMoved(ByVal sender As Object, ByVal e As MouseEventArgs) _
+    Private Sub OnPreview2MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) _
         Handles Preview2PictureBox.MouseMove
         MainXLabel.Text = CStr(e.X)
         MainYLabel.Text = CStr(e.Y)
     End Sub
 
 
-    Private Sub OnPlaceTwoClicked(ByVal sender As Object, ByVal e As EventArgs) _
+    Private Sub OnPreview2Click(ByVal sender As Object, ByVal e As EventArgs) _
         Handles Preview2PictureBox.Click
         PlaceBeads(2, StringPool.DecodeString(7549))
     End Sub
 
     ''' <summary>
     ''' Width selects the row of _gridLimits and _gridStates. Clicks on Preview1PictureBox pass 1 and
-    ''' clicks on PreviewPictureBox pass 2.
+    ''' clicks on Preview2PictureBox pass 2.
     ''' </summary>
     Private Sub PlaceBeads(Width As Integer, direction As String)
         Dim shiftedvalue As Integer = 0
@@ -385,7 +385,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnBorderOptionChanged(sender As Object, e As EventArgs) Handles MaterialsListCheckBox.CheckedChanged
+    Private Sub OnMaterialsListChanged(sender As Object, e As EventArgs) Handles MaterialsListCheckBox.CheckedChanged
         If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
@@ -394,7 +394,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Checking auto-advance redraws at once. Unchecking it does not redraw.
     ''' </summary>
-    Private Sub OnSpacingOptionChanged(sender As Object, e As EventArgs) Handles AutoRefreshCheckBox.CheckedChanged
+    Private Sub OnAutoRefreshChanged(sender As Object, e As EventArgs) Handles AutoRefreshCheckBox.CheckedChanged
         If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
@@ -415,7 +415,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnResetClicked(sender As Object, e As EventArgs) Handles DuplicatePatternMenuItem.Click
+    Private Sub OnDuplicatePatternMenuClick(sender As Object, e As EventArgs) Handles DuplicatePatternMenuItem.Click
         ' The snapshot is saved before the pattern file is generated.
         SaveSnapshotCommand()
         GeneratePatternFile(1, 2)
@@ -438,49 +438,49 @@ Partial Public Class MainForm
         RenderPreviews()
     End Sub
 
-    Private Sub OnOffsetOptionChanged(sender As Object, e As EventArgs) Handles BackgroundWhiteRadio.CheckedChanged
+    Private Sub OnWhiteBackgroundChanged(sender As Object, e As EventArgs) Handles BackgroundWhiteRadio.CheckedChanged
         If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnRadiusOptionChanged(sender As Object, e As EventArgs) Handles BackgroundBlackRadio.CheckedChanged
+    Private Sub OnBlackBackgroundChanged(sender As Object, e As EventArgs) Handles BackgroundBlackRadio.CheckedChanged
         If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnCountOptionChanged(sender As Object, e As EventArgs) Handles BackgroundLightBlueRadio.CheckedChanged
+    Private Sub OnLightBlueBackgroundChanged(sender As Object, e As EventArgs) Handles BackgroundLightBlueRadio.CheckedChanged
         If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnAngleOptionChanged(sender As Object, e As EventArgs) Handles BackgroundLightGreenRadio.CheckedChanged
+    Private Sub OnLightGreenBackgroundChanged(sender As Object, e As EventArgs) Handles BackgroundLightGreenRadio.CheckedChanged
         If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnColorOptionChanged(sender As Object, e As EventArgs) Handles Crimp0Radio.CheckedChanged
+    Private Sub OnCrimp0Changed(sender As Object, e As EventArgs) Handles Crimp0Radio.CheckedChanged
         If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnSizeOptionChanged(sender As Object, e As EventArgs) Handles Crimp1Radio.CheckedChanged
+    Private Sub OnCrimp1Changed(sender As Object, e As EventArgs) Handles Crimp1Radio.CheckedChanged
         If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnShapeOptionChanged(sender As Object, e As EventArgs) Handles Crimp2Radio.CheckedChanged
+    Private Sub OnCrimp2Changed(sender As Object, e As EventArgs) Handles Crimp2Radio.CheckedChanged
         If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If
     End Sub
 
-    Private Sub OnStyleOptionChanged(sender As Object, e As EventArgs) Handles ClaspCheckBox.CheckedChanged
+    Private Sub OnClaspChanged(sender As Object, e As EventArgs) Handles ClaspCheckBox.CheckedChanged
         If AutoRefreshCheckBox.Checked Then
             RefreshPreview()
         End If

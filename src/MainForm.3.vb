@@ -44,7 +44,7 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
 
-    Private Sub OnFormLoad2(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim foundCount As Integer
         Dim counter As Integer
         Dim settingsResult As Integer

@@ -26,11 +26,11 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub SaveButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveBeadFileMenuItem.Click
+    Private Sub OnSaveBeadFileMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveBeadFileMenuItem.Click
         Dim saveResult As Integer = SaveListToFile()
     End Sub
 
-    Private Sub OnResetClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BeadFoldersQuitButton.Click
+    Private Sub OnBeadFoldersQuitClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BeadFoldersQuitButton.Click
         ConfirmExit()
     End Sub
 
@@ -66,7 +66,7 @@ Partial Public NotInheritable Class MainForm
         Return saved
     End Function
 
-    Private Sub OnOptionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoPatternCheckBox.CheckedChanged
+    Private Sub OnAutoPatternChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoPatternCheckBox.CheckedChanged
         ReloadPreservingCheck()
     End Sub
 
@@ -83,7 +83,7 @@ Partial Public NotInheritable Class MainForm
         Return found
     End Function
 
-    Private Sub OnFilterToggled(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoMakeButton.Click
+    Private Sub OnAutoMakeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoMakeButton.Click
         ReloadPreservingCheck()
     End Sub
 
@@ -480,11 +480,11 @@ Partial Public NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub OnSortChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SlideShowTimer.Tick
+    Private Sub OnSlideShowTimerTick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SlideShowTimer.Tick
         ReloadPreservingCheck()
     End Sub
 
-    Private Sub OnRandomizeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CirQuitButton.Click
+    Private Sub OnCircularQuitClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CirQuitButton.Click
         ConfirmExit()
     End Sub
 
@@ -508,7 +508,7 @@ Partial Public NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub OnLevelOneClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select01Button.Click
+    Private Sub OnSelect01Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select01Button.Click
 
 
         Dim level As Integer = 1
@@ -522,7 +522,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnLevelTwoClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select02Button.Click
+    Private Sub OnSelect02Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select02Button.Click
 
 
         Dim level As Integer = 2
@@ -534,7 +534,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnLevelThreeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select03Button.Click
+    Private Sub OnSelect03Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select03Button.Click
 
 
         Dim level As Integer = 3
@@ -546,7 +546,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnLevelFourClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select04Button.Click
+    Private Sub OnSelect04Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select04Button.Click
 
 
         Dim level As Integer = 4
@@ -558,7 +558,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnLevelFiveClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select05Button.Click
+    Private Sub OnSelect05Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select05Button.Click
 
 
         Dim level As Integer = 5
@@ -570,7 +570,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnLevelSixClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select06Button.Click
+    Private Sub OnSelect06Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select06Button.Click
 
 
         Dim level As Integer = 6

@@ -11,7 +11,7 @@ Partial Public NotInheritable Class MainForm
 
 #Region " Funções / Sub-rotinas (Versão 2) "
 
-    Private Sub OnSlot7Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select07Button.Click
+    Private Sub OnSelect07Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select07Button.Click
         ' The snapshot is taken before the slot changes, so it records the grid as it was before
         ' this click.
         SaveSnapshotCommand()
@@ -19,19 +19,19 @@ Partial Public NotInheritable Class MainForm
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnSlot8Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select08Button.Click
+    Private Sub OnSelect08Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select08Button.Click
         SaveSnapshotCommand()
         LoadSlot(8)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnSlot9Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select09Button.Click
+    Private Sub OnSelect09Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select09Button.Click
         SaveSnapshotCommand()
         LoadSlot(9)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnSlot10Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select10Button.Click
+    Private Sub OnSelect10Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select10Button.Click
         SaveSnapshotCommand()
         ' MaxMagnifyLevel is passed for its value 10. Changing that constant also moves this
         ' button to a different slot.
@@ -39,13 +39,13 @@ Partial Public NotInheritable Class MainForm
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnSlot11Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select11Button.Click
+    Private Sub OnSelect11Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select11Button.Click
         SaveSnapshotCommand()
         LoadSlot(11)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnSlot12Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select12Button.Click
+    Private Sub OnSelect12Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select12Button.Click
         SaveSnapshotCommand()
         ' DefaultBeadCount is passed for its value 12, which is also the highest slot LoadSlot
         ' accepts.
@@ -92,73 +92,73 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnPage1Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem01Button.Click
+    Private Sub OnRem01Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem01Button.Click
         SaveSnapshotCommand()
         RemovePicture(1)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage2Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem02Button.Click
+    Private Sub OnRem02Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem02Button.Click
         SaveSnapshotCommand()
         RemovePicture(2)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage3Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem03Button.Click
+    Private Sub OnRem03Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem03Button.Click
         SaveSnapshotCommand()
         RemovePicture(3)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage4Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem04Button.Click
+    Private Sub OnRem04Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem04Button.Click
         SaveSnapshotCommand()
         RemovePicture(4)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage5Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem05Button.Click
+    Private Sub OnRem05Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem05Button.Click
         SaveSnapshotCommand()
         RemovePicture(5)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage6Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem06Button.Click
+    Private Sub OnRem06Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem06Button.Click
         SaveSnapshotCommand()
         RemovePicture(6)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage7Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem07Button.Click
+    Private Sub OnRem07Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem07Button.Click
         SaveSnapshotCommand()
         RemovePicture(7)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage8Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem08Button.Click
+    Private Sub OnRem08Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem08Button.Click
         SaveSnapshotCommand()
         RemovePicture(8)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage9Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem09Button.Click
+    Private Sub OnRem09Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem09Button.Click
         SaveSnapshotCommand()
         RemovePicture(9)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage10Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem10Button.Click
+    Private Sub OnRem10Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem10Button.Click
         SaveSnapshotCommand()
         RemovePicture(MaxMagnifyLevel)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage11Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem11Button.Click
+    Private Sub OnRem11Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem11Button.Click
         SaveSnapshotCommand()
         RemovePicture(11)
         ClearSelection()
         RefreshCounts()
     End Sub
-    Private Sub OnPage12Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem12Button.Click
+    Private Sub OnRem12Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem12Button.Click
         SaveSnapshotCommand()
         RemovePicture(DefaultBeadCount)
         ClearSelection()
@@ -212,7 +212,7 @@ Partial Public NotInheritable Class MainForm
         ComposePreview(Linear1PictureBox.Width, Linear1PictureBox.Height, 1)
 
     End Sub
-    Private Sub OnFileListSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ClaspsListBox.SelectedIndexChanged
+    Private Sub OnClaspsListSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ClaspsListBox.SelectedIndexChanged
         If ClaspsListBox.SelectedItems.Count > 0 Then
             Dim selectedName As String
             ' Only the first selected name is used when several are selected.
@@ -231,7 +231,7 @@ Partial Public NotInheritable Class MainForm
             End If
         End If
     End Sub
-    Private Sub OnFieldListSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CrimpsListBox.SelectedIndexChanged
+    Private Sub OnCrimpsListSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CrimpsListBox.SelectedIndexChanged
         If CrimpsListBox.SelectedItems.Count > 0 Then
             SecondaryImagePath = SecondaryImagesFolder & StringPool.DecodeString(22479) & CrimpsListBox.SelectedItems(0)
             If System.IO.File.Exists(SecondaryImagePath) Then
@@ -299,7 +299,7 @@ Partial Public NotInheritable Class MainForm
     ''' Runs on RenderButton clicks. The header collage is always drawn. The footer collage is drawn
     ''' only when NumInPatternLabel differs from the pooled string.
     ''' </summary>
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles CirPatternButton.Click
+    Private Sub OnCirPatternClick(ByVal sender As Object, ByVal e As EventArgs) Handles CirPatternButton.Click
         RenderCollage(NecklaceMainPictureBox.Width, NecklaceMainPictureBox.Height, 0.0, 215, 0)
         If NumInPatternLabel.Text <> StringPool.DecodeString(12210) Then
             RenderCollage(NecklaceCirPictureBox.Width, NecklaceCirPictureBox.Height, 0.0, 215, 2)

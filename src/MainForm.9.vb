@@ -83,7 +83,7 @@ Partial Public NotInheritable Class MainForm
         Return Result
     End Function
 
-    Private Sub OnPreviewLoad(ByVal sender As Object, ByVal e As EventArgs) Handles OkButton.Click
+    Private Sub OnOkClick(ByVal sender As Object, ByVal e As EventArgs) Handles OkButton.Click
         ' Each preview is composed from the size of its own box. Index 0 fills LinearPictureBox and
         ' index 1 fills Linear1PictureBox.
         ComposePreview(LinearPictureBox.Width, LinearPictureBox.Height, 0)
@@ -485,7 +485,7 @@ Partial Public NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub SaveReport(ByVal sender As Object, ByVal e As EventArgs) Handles BookMarkButton.Click
+    Private Sub OnBookMarkClick(ByVal sender As Object, ByVal e As EventArgs) Handles BookMarkButton.Click
         Dim ReportPath As String
         Dim ReportName As String
         Dim NamePrefix As String = ""
