@@ -8,26 +8,26 @@ Partial Public NotInheritable Class MainForm
         Dim i As Integer
 
         ' ReadSaveFile rejects any file whose first line is not this signature.
-        _bead1Names(0) = StringPool.DecodeString(27679) 'first item will always be this signature
-        _bead1Names(1) = DirectoryLabel.Text
+        _patternLines(0) = StringPool.DecodeString(27679) 'first item will always be this signature
+        _patternLines(1) = DirectoryLabel.Text
         ' Indices 1 and 2 are not read back by ApplyLoadedData.
-        _bead1Names(2) = BeadsListBox.SelectedIndex
+        _patternLines(2) = BeadsListBox.SelectedIndex
 
         ' Each slot always takes exactly three entries (path, width, height), blank or not.
         ' ApplyLoadedData steps x by 3 and relies on this fixed stride.
         i = 3
         For x As Integer = 1 To 2
             For Y As Integer = 1 To DefaultBeadCount
-                _bead1Names(i) = ImagePaths(x, Y)
+                _patternLines(i) = ImagePaths(x, Y)
                 i = i + 1
                 If ImagePaths(x, Y) <> "" Then
-                    _bead1Names(i) = ImageWidths(x, Y)
+                    _patternLines(i) = ImageWidths(x, Y)
                     i = i + 1
-                    _bead1Names(i) = ImageHeights(x, Y)
+                    _patternLines(i) = ImageHeights(x, Y)
                 Else
-                    _bead1Names(i) = StringPool.DecodeString(12210)
+                    _patternLines(i) = StringPool.DecodeString(12210)
                     i = i + 1
-                    _bead1Names(i) = StringPool.DecodeString(12210)
+                    _patternLines(i) = StringPool.DecodeString(12210)
                 End If
                 i = i + 1
             Next Y
@@ -35,39 +35,39 @@ Partial Public NotInheritable Class MainForm
 
 
         'save other values not in selected row
-        _bead1Names(i) = PrimaryImagePath
-        _bead1Names(i + 1) = SecondaryImagePath
-        _bead1Names(i + 2) = NeckLengthTextBox.Text
-        _bead1Names(i + 3) = MagnifyTextBox.Text
-        _bead1Names(i + 4) = MinBeadsTextBox.Text
-        _bead1Names(i + 5) = MaxBeadsTextBox.Text
-        _bead1Names(i + 6) = CurrentPattern1Radio.Checked
-        _bead1Names(i + 7) = CurrentPattern2Radio.Checked
-        _bead1Names(i + 8) = OnePatternRadio.Checked
-        _bead1Names(i + 9) = ManualModeRadio.Checked
-        _bead1Names(i + MaxMagnifyLevel) = ""
-        _bead1Names(i + 11) = ""
-        _bead1Names(i + DefaultBeadCount) = ""
-        _bead1Names(i + 13) = ""
-        _bead1Names(i + 14) = LinearRadio.Checked
-        _bead1Names(i + 15) = MirrorRadio.Checked
-        _bead1Names(i + 16) = MaterialsListCheckBox.Checked
-        _bead1Names(i + 17) = AddSubLeftBeadsLabel.Text
-        _bead1Names(i + 18) = AddSubRightBeadsLabel.Text
-        _bead1Names(i + 19) = AddSubPattern2Label.Text
-        _bead1Names(i + GridSpacing) = Crimp0Radio.Checked
-        _bead1Names(i + 21) = Crimp1Radio.Checked
-        _bead1Names(i + 22) = Crimp2Radio.Checked
-        _bead1Names(i + 23) = BackgroundWhiteRadio.Checked
-        _bead1Names(i + 24) = BackgroundBlackRadio.Checked
-        _bead1Names(i + 25) = BackgroundLightGreenRadio.Checked
-        _bead1Names(i + 26) = BackgroundLightBlueRadio.Checked
-        _bead1Names(i + 27) = AutoSymmetricRadio.Checked
-        _bead1Names(i + 28) = AutoRandomRadio.Checked
-        _bead1Names(i + 29) = ClaspCheckBox.Checked
+        _patternLines(i) = ClaspImagePath
+        _patternLines(i + 1) = CrimpImagePath
+        _patternLines(i + 2) = NeckLengthTextBox.Text
+        _patternLines(i + 3) = MagnifyTextBox.Text
+        _patternLines(i + 4) = MinBeadsTextBox.Text
+        _patternLines(i + 5) = MaxBeadsTextBox.Text
+        _patternLines(i + 6) = CurrentPattern1Radio.Checked
+        _patternLines(i + 7) = CurrentPattern2Radio.Checked
+        _patternLines(i + 8) = OnePatternRadio.Checked
+        _patternLines(i + 9) = ManualModeRadio.Checked
+        _patternLines(i + MaxMagnifyLevel) = ""
+        _patternLines(i + 11) = ""
+        _patternLines(i + DefaultBeadCount) = ""
+        _patternLines(i + 13) = ""
+        _patternLines(i + 14) = LinearRadio.Checked
+        _patternLines(i + 15) = MirrorRadio.Checked
+        _patternLines(i + 16) = MaterialsListCheckBox.Checked
+        _patternLines(i + 17) = AddSubLeftBeadsLabel.Text
+        _patternLines(i + 18) = AddSubRightBeadsLabel.Text
+        _patternLines(i + 19) = AddSubPattern2Label.Text
+        _patternLines(i + GridSpacing) = Crimp0Radio.Checked
+        _patternLines(i + 21) = Crimp1Radio.Checked
+        _patternLines(i + 22) = Crimp2Radio.Checked
+        _patternLines(i + 23) = BackgroundWhiteRadio.Checked
+        _patternLines(i + 24) = BackgroundBlackRadio.Checked
+        _patternLines(i + 25) = BackgroundLightGreenRadio.Checked
+        _patternLines(i + 26) = BackgroundLightBlueRadio.Checked
+        _patternLines(i + 27) = AutoSymmetricRadio.Checked
+        _patternLines(i + 28) = AutoRandomRadio.Checked
+        _patternLines(i + 29) = ClaspCheckBox.Checked
         ' The end marker closes the data, and ApplyLoadedData searches for it only at indices 0 to
         ' 110. The settings offsets here must stay in step with the k - n reads there.
-        _bead1Names(i + 30) = StringPool.DecodeString(27738)
+        _patternLines(i + 30) = StringPool.DecodeString(27738)
 
         ' This is the index of the last entry, not a count, so entries 0 through this value
         ' inclusive make up the file.
@@ -125,11 +125,11 @@ Partial Public NotInheritable Class MainForm
 
         s = DataFile.ReadLine()
         ' The signature line itself is stored at index 0, so the saved layout's indices are kept.
-        ' The file must not have more lines than _bead1Names holds.
+        ' The file must not have more lines than _patternLines holds.
         If s = StringPool.DecodeString(27679) Then '1st inserted line to identify
             i = 0
             Do While Not s Is Nothing
-                _bead1Names(i) = s
+                _patternLines(i) = s
                 s = DataFile.ReadLine()
                 i = i + 1
             Loop
@@ -185,7 +185,7 @@ Partial Public NotInheritable Class MainForm
         ' stays 0. Setting C to 0 ends the loop after the first match.
         For C = 110 To 0 Step -1
             'if the data matches this last item then get image linecount
-            If _bead1Names(C) = StringPool.DecodeString(27738) Then
+            If _patternLines(C) = StringPool.DecodeString(27738) Then
                 j = C
                 C = 0
             End If
@@ -193,13 +193,13 @@ Partial Public NotInheritable Class MainForm
         x = 3
         ' The row count per column follows the first-line signature. It sets how far x advances,
         ' and with it where the settings block is read.
-        If _bead1Names(0) = StringPool.DecodeString(27847) Then Part_Length = 9
-        If _bead1Names(0) = StringPool.DecodeString(27906) Then Part_Length = MaxMagnifyLevel
+        If _patternLines(0) = StringPool.DecodeString(27847) Then Part_Length = 9
+        If _patternLines(0) = StringPool.DecodeString(27906) Then Part_Length = MaxMagnifyLevel
 
         C = 0
         For n = 0 To j
             parts(n) = 0
-            filename_part = _bead1Names(n)
+            filename_part = _patternLines(n)
 
             k = InStr(filename_part, StringPool.DecodeString(27965))
             parts(n) = k
@@ -212,15 +212,15 @@ Partial Public NotInheritable Class MainForm
             For y = 1 To Part_Length
                 ' A blank path leaves the slot as ClearSlotData left it, but x still advances by
                 ' 3.
-                If _bead1Names(x) <> "" Then
+                If _patternLines(x) <> "" Then
                     ' Only the file name is kept and its directory is looked up again. A slot
                     ' whose file is missing is emptied rather than keeping the saved size.
-                    filename_part = System.IO.Path.GetFileName(_bead1Names(x))
+                    filename_part = System.IO.Path.GetFileName(_patternLines(x))
                     filepath = FindFileDirectory(filename_part)
                     If System.IO.File.Exists(filepath) Then
                         ImagePaths(CheckColumn, y) = filepath
-                        ImageWidths(CheckColumn, y) = Convert.ToInt32(_bead1Names(x + 1))
-                        ImageHeights(CheckColumn, y) = Convert.ToInt32(_bead1Names(x + 2))
+                        ImageWidths(CheckColumn, y) = Convert.ToInt32(_patternLines(x + 1))
+                        ImageHeights(CheckColumn, y) = Convert.ToInt32(_patternLines(x + 2))
                     Else
                         ImagePaths(CheckColumn, y) = ""
                         ImageWidths(CheckColumn, y) = 0
@@ -249,42 +249,42 @@ Partial Public NotInheritable Class MainForm
 
         ' begin reading remaining values
         k = x + 30 ' after the last x index of the data we are starting for the settings
-        ' The saved directory is dropped and the file is looked for under _folderPath. If it is
-        ' missing, PrimaryImagePath keeps its previous value.
-        filepath = _folderPath & StringPool.DecodeString(22479) & System.IO.Path.GetFileName(_bead1Names(k - 30))
+        ' The saved directory is dropped and the file is looked for under ClaspsFolder. If it is
+        ' missing, ClaspImagePath keeps its previous value.
+        filepath = ClaspsFolder & StringPool.DecodeString(22479) & System.IO.Path.GetFileName(_patternLines(k - 30))
         If System.IO.File.Exists(filepath) Then
-            PrimaryImagePath = filepath
+            ClaspImagePath = filepath
         End If
-        filepath = SecondaryImagesFolder & StringPool.DecodeString(22479) & System.IO.Path.GetFileName(_bead1Names(k - 29))
+        filepath = CrimpsFolder & StringPool.DecodeString(22479) & System.IO.Path.GetFileName(_patternLines(k - 29))
         If System.IO.File.Exists(filepath) Then
-            SecondaryImagePath = filepath
+            CrimpImagePath = filepath
             ' Image.FromFile keeps the file locked until the image is disposed.
             If CrimpPictureBox.Image IsNot Nothing Then CrimpPictureBox.Image.Dispose()
-            CrimpPictureBox.Image = Image.FromFile(SecondaryImagePath)
-            HintTooltip.SetToolTip(CrimpPictureBox, System.IO.Path.GetFileName(SecondaryImagePath))
+            CrimpPictureBox.Image = Image.FromFile(CrimpImagePath)
+            HintTooltip.SetToolTip(CrimpPictureBox, System.IO.Path.GetFileName(CrimpImagePath))
         End If
 
         ' TryParse guards the Convert calls. A non-numeric or non-positive value leaves the box's
         ' current text unchanged.
-        Select Case Int32.TryParse(_bead1Names(k - 28), m)
+        Select Case Int32.TryParse(_patternLines(k - 28), m)
             Case True
-                If Convert.ToInt32(_bead1Names(k - 28)) > 0 Then NeckLengthTextBox.Text = _bead1Names(k - 28)
+                If Convert.ToInt32(_patternLines(k - 28)) > 0 Then NeckLengthTextBox.Text = _patternLines(k - 28)
         End Select
-        Select Case Int32.TryParse(_bead1Names(k - 27), m)
+        Select Case Int32.TryParse(_patternLines(k - 27), m)
             Case True
-                If Convert.ToInt32(_bead1Names(k - 27)) > MaxMagnifyLevel Then MagnifyTextBox.Text = _bead1Names(k - 27)
+                If Convert.ToInt32(_patternLines(k - 27)) > MaxMagnifyLevel Then MagnifyTextBox.Text = _patternLines(k - 27)
         End Select
-        Select Case Int32.TryParse(_bead1Names(k - 26), m)
+        Select Case Int32.TryParse(_patternLines(k - 26), m)
             Case True
-                If Convert.ToInt32(_bead1Names(k - 26)) > 0 Then MinBeadsTextBox.Text = _bead1Names(k - 26)
+                If Convert.ToInt32(_patternLines(k - 26)) > 0 Then MinBeadsTextBox.Text = _patternLines(k - 26)
         End Select
         ' This must run after MinBeadsTextBox is set. For example, a saved 3 when MinBeadsTextBox is
         ' 5 gives 5.
-        Select Case Int32.TryParse(_bead1Names(k - 25), m)
+        Select Case Int32.TryParse(_patternLines(k - 25), m)
             Case True
                 ' Non-numeric text in MinBeadsTextBox counts as 0.
-                If Convert.ToInt32(_bead1Names(k - 25)) >= Val(MinBeadsTextBox.Text) Then
-                    MaxBeadsTextBox.Text = _bead1Names(k - 25)
+                If Convert.ToInt32(_patternLines(k - 25)) >= Val(MinBeadsTextBox.Text) Then
+                    MaxBeadsTextBox.Text = _patternLines(k - 25)
                 Else
                     'y can't be < x else y = x
                     MaxBeadsTextBox.Text = MinBeadsTextBox.Text
@@ -312,28 +312,28 @@ Partial Public NotInheritable Class MainForm
         ClaspCheckBox.Checked = False
 
         ' The blank entries saved at i + 11 and i + 13 are never read here.
-        Call SelectLayoutOption(StringPool.DecodeString(13514), _bead1Names(k - 24))
-        Call SelectLayoutOption(StringPool.DecodeString(13493), _bead1Names(k - 23))
-        Call SelectLayoutOption(StringPool.DecodeString(13129), _bead1Names(k - 22))
-        Call SelectLayoutOption(StringPool.DecodeString(13020), _bead1Names(k - 21))
-        Call SelectLayoutOption(StringPool.DecodeString(8341), _bead1Names(k - 16))
-        Call SelectLayoutOption(StringPool.DecodeString(8186), _bead1Names(k - 15))
-        Call SelectLayoutOption(StringPool.DecodeString(7977), _bead1Names(k - 14))
-        Call SelectLayoutOption(StringPool.DecodeString(7323), _bead1Names(k - MaxMagnifyLevel))
-        Call SelectLayoutOption(StringPool.DecodeString(7176), _bead1Names(k - 9))
-        Call SelectLayoutOption(StringPool.DecodeString(7025), _bead1Names(k - 8))
-        Call SelectLayoutOption(StringPool.DecodeString(6813), _bead1Names(k - 7))
-        Call SelectLayoutOption(StringPool.DecodeString(6686), _bead1Names(k - 6))
-        Call SelectLayoutOption(StringPool.DecodeString(6529), _bead1Names(k - 5))
-        Call SelectLayoutOption(StringPool.DecodeString(6386), _bead1Names(k - 4))
-        Call SelectLayoutOption(StringPool.DecodeString(8954), _bead1Names(k - 3))
-        Call SelectLayoutOption(StringPool.DecodeString(8767), _bead1Names(k - 2))
-        Call SelectLayoutOption(StringPool.DecodeString(20817), _bead1Names(k - 1))
+        Call SelectLayoutOption(StringPool.DecodeString(13514), _patternLines(k - 24))
+        Call SelectLayoutOption(StringPool.DecodeString(13493), _patternLines(k - 23))
+        Call SelectLayoutOption(StringPool.DecodeString(13129), _patternLines(k - 22))
+        Call SelectLayoutOption(StringPool.DecodeString(13020), _patternLines(k - 21))
+        Call SelectLayoutOption(StringPool.DecodeString(8341), _patternLines(k - 16))
+        Call SelectLayoutOption(StringPool.DecodeString(8186), _patternLines(k - 15))
+        Call SelectLayoutOption(StringPool.DecodeString(7977), _patternLines(k - 14))
+        Call SelectLayoutOption(StringPool.DecodeString(7323), _patternLines(k - MaxMagnifyLevel))
+        Call SelectLayoutOption(StringPool.DecodeString(7176), _patternLines(k - 9))
+        Call SelectLayoutOption(StringPool.DecodeString(7025), _patternLines(k - 8))
+        Call SelectLayoutOption(StringPool.DecodeString(6813), _patternLines(k - 7))
+        Call SelectLayoutOption(StringPool.DecodeString(6686), _patternLines(k - 6))
+        Call SelectLayoutOption(StringPool.DecodeString(6529), _patternLines(k - 5))
+        Call SelectLayoutOption(StringPool.DecodeString(6386), _patternLines(k - 4))
+        Call SelectLayoutOption(StringPool.DecodeString(8954), _patternLines(k - 3))
+        Call SelectLayoutOption(StringPool.DecodeString(8767), _patternLines(k - 2))
+        Call SelectLayoutOption(StringPool.DecodeString(20817), _patternLines(k - 1))
 
-        AddSubLeftBeadsLabel.Text = _bead1Names(k - 13)
-        AddSubRightBeadsLabel.Text = _bead1Names(k - DefaultBeadCount)
-        AddSubPattern2Label.Text = _bead1Names(k - 11)
-        ShowImage(PrimaryImagePath)
+        AddSubLeftBeadsLabel.Text = _patternLines(k - 13)
+        AddSubRightBeadsLabel.Text = _patternLines(k - DefaultBeadCount)
+        AddSubPattern2Label.Text = _patternLines(k - 11)
+        ShowImage(ClaspImagePath)
 
     End Sub
 

@@ -77,7 +77,7 @@ Partial Public NotInheritable Class MainForm
                         ' Reset on each pass so a slot that is empty or whose file is missing
                         ' keeps -1, not an x position from an earlier render.
                         For slot = 1 To DefaultBeadCount
-                            _gridLimits(rowIndex, slot) = -1
+                            _slotEdges(rowIndex, slot) = -1
                         Next
                         ' The scale is the smaller of the width per part and the height per unit
                         ' of the largest value. A 600 x 100 area with 4 parts and a max of 200
@@ -153,7 +153,7 @@ Partial Public NotInheritable Class MainForm
                                     xPos = xPos + _extraSpacing
                                     widthAdjust = _extraSpacing * -1
                                     'used so can get index by clicking on image on screen ...0 -1 = not there...
-                                    _gridLimits(rowIndex, slot) = xPos
+                                    _slotEdges(rowIndex, slot) = xPos
                                     Using partImage As Image = Image.FromFile(imagePath)
                                         previewGraphics.DrawImage(partImage, xPos, yPos, drawWidth, drawHeight)
                                     End Using
@@ -202,13 +202,13 @@ Partial Public NotInheritable Class MainForm
         Dim storedName As String
         FindImageIndex = -1
         If fileName <> "" Then
-            ' Searches 0 to _fileCount inclusive. Setting index to _fileCount ends the loop, so
+            ' Searches 0 to _lastBeadFileIndex inclusive. Setting index to _lastBeadFileIndex ends the loop, so
             ' the first match wins. An empty name or no match gives -1.
-            For index = 0 To _fileCount
-                storedName = _imagePaths(index)
+            For index = 0 To _lastBeadFileIndex
+                storedName = _beadFilePaths(index)
                 If storedName = fileName Then
                     FindImageIndex = index
-                    index = _fileCount
+                    index = _lastBeadFileIndex
                 End If
             Next
         End If
@@ -337,7 +337,7 @@ Partial Public NotInheritable Class MainForm
         rowIndex = CurrentRow
         thumbBitmap = New Bitmap(thumbSize, thumbSize, Imaging.PixelFormat.Format32bppArgb) 'array for the image
         thumbGraphics = Graphics.FromImage(thumbBitmap)
-        imagePath = _imagePaths(fileIndex)
+        imagePath = _beadFilePaths(fileIndex)
         ' A missing file leaves the row unchanged.
         If File.Exists(imagePath) = True Then 'write image only if file with that name exists
             SetSlotImage(slot, imagePath)
@@ -434,7 +434,7 @@ Partial Public NotInheritable Class MainForm
         Dim slotNames(13) As String
         Dim slotWidths(13) As Integer
         Dim slotHeights(13) As Integer
-        Dim slotStates(13) As Integer
+        Dim slotBeadIndexes(13) As Integer
         Dim movingHeight As Integer
         Dim movingState As Integer
         Dim movingWidth As Integer
@@ -447,7 +447,7 @@ Partial Public NotInheritable Class MainForm
                 slotNames(slot) = ImagePaths(rowIndex, slot)
                 slotWidths(slot) = ImageWidths(rowIndex, slot)
                 slotHeights(slot) = ImageHeights(rowIndex, slot)
-                slotStates(slot) = _gridStates(rowIndex, slot)
+                slotBeadIndexes(slot) = _slotBeadIndexes(rowIndex, slot)
             Next
             ' Walks down from 11 so a block of selected parts moves intact. With 5 and 6 selected,
             ' 6 goes to 7 before 5 goes to 6. Walking upward, 5 would land on 6, be picked up
@@ -460,17 +460,17 @@ Partial Public NotInheritable Class MainForm
                     movingName = slotNames(slot)
                     movingWidth = slotWidths(slot)
                     movingHeight = slotHeights(slot)
-                    movingState = slotStates(slot)
+                    movingState = slotBeadIndexes(slot)
                     slotNames(slot + 1) = movingName
                     slotWidths(slot + 1) = movingWidth
                     slotHeights(slot + 1) = movingHeight
-                    slotStates(slot + 1) = movingState
+                    slotBeadIndexes(slot + 1) = movingState
                     SelectedFlags(slot + 1) = 1
                     'wipe out originally
                     slotNames(slot) = ""
                     slotWidths(slot) = 0
                     slotHeights(slot) = 0
-                    slotStates(slot) = 0
+                    slotBeadIndexes(slot) = 0
                     SelectedFlags(slot) = 0
                     'deselect image that has moved
                     MarkSlotSkyBlue(slot)
@@ -482,7 +482,7 @@ Partial Public NotInheritable Class MainForm
                 ImagePaths(rowIndex, slot) = slotNames(slot)
                 ImageWidths(rowIndex, slot) = slotWidths(slot)
                 ImageHeights(rowIndex, slot) = slotHeights(slot)
-                _gridStates(rowIndex, slot) = slotStates(slot)
+                _slotBeadIndexes(rowIndex, slot) = slotBeadIndexes(slot)
             Next
             'this will put each part back into its right column
             LoadAllPictures(rowIndex)
@@ -509,7 +509,7 @@ Partial Public NotInheritable Class MainForm
         Dim slotNames(13) As String
         Dim slotWidths(13) As Integer
         Dim slotHeights(13) As Integer
-        Dim slotStates(13) As Integer
+        Dim slotBeadIndexes(13) As Integer
         Dim movingHeight As Integer
         Dim movingState As Integer
         Dim movingWidth As Integer
@@ -521,7 +521,7 @@ Partial Public NotInheritable Class MainForm
                 slotNames(slot) = ImagePaths(rowIndex, slot)
                 slotWidths(slot) = ImageWidths(rowIndex, slot)
                 slotHeights(slot) = ImageHeights(rowIndex, slot)
-                slotStates(slot) = _gridStates(rowIndex, slot)
+                slotBeadIndexes(slot) = _slotBeadIndexes(rowIndex, slot)
             Next
             ' Walks up from 2 so slot - 1 never goes below 1 and a selected block moves intact.
             ' With 5 and 6 selected, 5 goes to 4 before 6 goes to 5. A part in slot 1 never moves,
@@ -533,17 +533,17 @@ Partial Public NotInheritable Class MainForm
                     movingName = slotNames(slot)
                     movingWidth = slotWidths(slot)
                     movingHeight = slotHeights(slot)
-                    movingState = slotStates(slot)
+                    movingState = slotBeadIndexes(slot)
                     slotNames(slot - 1) = movingName
                     slotWidths(slot - 1) = movingWidth
                     slotHeights(slot - 1) = movingHeight
-                    slotStates(slot - 1) = movingState
+                    slotBeadIndexes(slot - 1) = movingState
                     SelectedFlags(slot - 1) = 1
                     'wipe out originally
                     slotNames(slot) = ""
                     slotWidths(slot) = 0
                     slotHeights(slot) = 0
-                    slotStates(slot) = 0
+                    slotBeadIndexes(slot) = 0
                     SelectedFlags(slot) = 0
                     'deselect image that has moved
                     MarkSlotSkyBlue(slot)
@@ -555,7 +555,7 @@ Partial Public NotInheritable Class MainForm
                 ImagePaths(rowIndex, slot) = slotNames(slot)
                 ImageWidths(rowIndex, slot) = slotWidths(slot)
                 ImageHeights(rowIndex, slot) = slotHeights(slot)
-                _gridStates(rowIndex, slot) = slotStates(slot)
+                _slotBeadIndexes(rowIndex, slot) = slotBeadIndexes(slot)
             Next
             'this will put each part back into its right column
             LoadAllPictures(rowIndex)

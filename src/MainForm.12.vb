@@ -12,38 +12,38 @@ Partial Public Class MainForm
         FolderPicker.Description = StringPool.DecodeString(28827)
         If FolderPicker.ShowDialog() = DialogResult.OK Then
 
-            PicturesFolder = FolderPicker.SelectedPath
-            BeadDir2Label.Text = PicturesFolder
+            BeadsFolder = FolderPicker.SelectedPath
+            BeadDir2Label.Text = BeadsFolder
 
-            CollectSubdirectories(PicturesFolder, AllFileNames)
-            DisplayFolders = DirectCast(AllFileNames.ToArray(GetType(String)), String())
-            ' The first collected folder becomes the initial selection, and SavedPreviousFolder
+            CollectSubdirectories(BeadsFolder, AllFileNames)
+            BeadFolders = DirectCast(AllFileNames.ToArray(GetType(String)), String())
+            ' The first collected folder becomes the initial selection, and SavedBeadFolder
             ' keeps a copy of it.
-            PreviousFolder = DisplayFolders(0)
+            CurrentBeadFolder = BeadFolders(0)
 
-            SavedPreviousFolder = PreviousFolder
-            Dim cnt As Integer = DisplayFolders.Length
-            DisplayedFolderCount = DisplayFolders.Length
+            SavedBeadFolder = CurrentBeadFolder
+            Dim cnt As Integer = BeadFolders.Length
+            BeadFolderCount = BeadFolders.Length
 
             BeadDirListBox.Items.Clear()
             ' The list is cleared before BeginUpdate, and repainting is held off until EndUpdate
             ' so the adds do not redraw one by one.
             BeadDirListBox.BeginUpdate()
             For index As Integer = 0 To cnt - 1
-                Dim returnvalue As Integer = BeadDirListBox.Items.Add(DisplayFolders(index))
+                Dim returnvalue As Integer = BeadDirListBox.Items.Add(BeadFolders(index))
             Next
             BeadDirListBox.EndUpdate()
 
-            BeadDir3Label.Text = PreviousFolder
+            BeadDir3Label.Text = CurrentBeadFolder
 
-            If (Directory.Exists(PreviousFolder)) Then
-                SelectFolder(PreviousFolder)
+            If (Directory.Exists(CurrentBeadFolder)) Then
+                SelectFolder(CurrentBeadFolder)
             End If
             LoadImageList()
 
             ' SelectFolder is called again without the Exists check. It changes nothing when the
-            ' folder is not among DisplayFolders.
-            SelectFolder(PreviousFolder)
+            ' folder is not among BeadFolders.
+            SelectFolder(CurrentBeadFolder)
 
         End If
     End Sub
@@ -69,10 +69,10 @@ Partial Public Class MainForm
                 Dim indexFound As Integer = FindFolderIndex(SelectedImageFilePath)
 
                 If indexFound >= 0 Then
-                    ' Folder i owns the range from _beadCounts(i) to _beadCounts(i + 1), so
-                    ' _beadCounts needs one more entry than there are folders.
-                    RefreshSecondFileListBox(_beadCounts(indexFound), _
-                                             _beadCounts(indexFound + 1))
+                    ' Folder i owns the range from _folderStarts(i) to _folderStarts(i + 1), so
+                    ' _folderStarts needs one more entry than there are folders.
+                    RefreshSecondFileListBox(_folderStarts(indexFound), _
+                                             _folderStarts(indexFound + 1))
                     BeadDir3Label.Text = SelectedImageFilePath
                 End If
             End If
@@ -85,12 +85,12 @@ Partial Public Class MainForm
 
         Dim returnvalue As Integer = -1
         Dim index As Integer = 0
-        ' Setting index to DisplayedFolderCount ends the loop, so the first matching folder wins.
+        ' Setting index to BeadFolderCount ends the loop, so the first matching folder wins.
         ' The function returns -1 when nothing matches.
-        For index = 0 To DisplayedFolderCount - 1
-            If (ImageFileFullPath = DisplayFolders(index)) Then
+        For index = 0 To BeadFolderCount - 1
+            If (ImageFileFullPath = BeadFolders(index)) Then
                 returnvalue = index
-                index = DisplayedFolderCount
+                index = BeadFolderCount
             End If
         Next
 
@@ -127,20 +127,20 @@ Partial Public Class MainForm
         slocation = FindFolderIndex(directoryName)
 
         If (slocation >= 0) Then
-            RefreshFileListBox(_beadCounts(slocation), _beadCounts(slocation + 1))
-            RefreshSecondFileListBox(_beadCounts(slocation), _beadCounts(slocation + 1))
+            RefreshFileListBox(_folderStarts(slocation), _folderStarts(slocation + 1))
+            RefreshSecondFileListBox(_folderStarts(slocation), _folderStarts(slocation + 1))
             ' The preview counter follows the pattern count of the selected folder.
-            _previewCounter = _patternCounts(slocation)
+            _currentFolderFileCount = _folderFileCounts(slocation)
         End If
 
     End Sub
 
     Private Sub OnSelCurBeadDirClick(ByVal sender As Object, ByVal e As EventArgs) Handles SelCurBeadDirButton.Click
-        ' PreviousFolder takes the label text even when that path does not exist. Only the folder
+        ' CurrentBeadFolder takes the label text even when that path does not exist. Only the folder
         ' refresh is skipped.
-        PreviousFolder = BeadDir3Label.Text
-        If Directory.Exists(PreviousFolder) Then
-            SelectFolder(PreviousFolder)
+        CurrentBeadFolder = BeadDir3Label.Text
+        If Directory.Exists(CurrentBeadFolder) Then
+            SelectFolder(CurrentBeadFolder)
         End If
     End Sub
 
@@ -149,14 +149,14 @@ Partial Public Class MainForm
         Dim returnvalue As String = ""
         Dim currentFileName As String
         Dim directoryName As String = ""
-        ' The bound is inclusive, so _imagePaths must hold at least _fileCount + 1 entries. The
+        ' The bound is inclusive, so _beadFilePaths must hold at least _lastBeadFileIndex + 1 entries. The
         ' first entry with a matching file name wins, and an empty string is returned when none
         ' matches.
-        For index As Integer = 0 To _fileCount
-            currentFileName = System.IO.Path.GetFileName(_imagePaths(index))
+        For index As Integer = 0 To _lastBeadFileIndex
+            currentFileName = System.IO.Path.GetFileName(_beadFilePaths(index))
             If (fileName = currentFileName) Then
-                directoryName = System.IO.Path.GetDirectoryName(_imagePaths(index))
-                index = _fileCount
+                directoryName = System.IO.Path.GetDirectoryName(_beadFilePaths(index))
+                index = _lastBeadFileIndex
             End If
         Next
 
@@ -172,10 +172,10 @@ Partial Public Class MainForm
 #Region "All Display Image Related Functions"
 
     Private Sub OnSaveBeadDirsClick(ByVal sender As Object, ByVal e As EventArgs) Handles SaveBeadDirsButton.Click
-        PreviousFolder = BeadDir3Label.Text
+        CurrentBeadFolder = BeadDir3Label.Text
         ' The folder is recorded before reloading so that SaveSettings runs last and stores the
         ' folder that was just reloaded.
-        SavedPreviousFolder = PreviousFolder
+        SavedBeadFolder = CurrentBeadFolder
         LoadFolderList()
         LoadImageList()
         SaveSettings()
@@ -255,10 +255,10 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Width selects the row of _gridLimits and _gridStates. Clicks on Preview1PictureBox pass 1 and
+    ''' row selects the row of _slotEdges and _slotBeadIndexes. Clicks on Preview1PictureBox pass 1 and
     ''' clicks on Preview2PictureBox pass 2.
     ''' </summary>
-    Private Sub PlaceBeads(Width As Integer, direction As String)
+    Private Sub PlaceBeads(row As Integer, direction As String)
         Dim shiftedvalue As Integer = 0
         Dim RightVisibleEnd, LeftVisibleEnd As Integer
 
@@ -266,7 +266,7 @@ Partial Public Class MainForm
         Dim XLocationClicked As Integer = CInt(Me.MainXLabel.Text)
 
         ' Nothing is placed unless CountFilledPages reports at least one filled page for this row.
-        shiftedvalue = CountFilledPages(Width)
+        shiftedvalue = CountFilledPages(row)
 
         If (shiftedvalue > 0) Then
 
@@ -275,8 +275,8 @@ Partial Public Class MainForm
             For index As Integer = 1 To DefaultBeadCount
                 ' Slot index spans from limit(index) to limit(index + 1), so the second dimension
                 ' must reach DefaultBeadCount + 1.
-                LeftVisibleEnd = _gridLimits(Width, index)
-                RightVisibleEnd = _gridLimits(Width, index + 1)
+                LeftVisibleEnd = _slotEdges(row, index)
+                RightVisibleEnd = _slotEdges(row, index + 1)
 
                 ' A right limit of zero or less means the slot runs to the width of the
                 ' Preview1PictureBox image, whichever row is used.
@@ -295,9 +295,9 @@ Partial Public Class MainForm
                     'Image is on the left of the cursor size and RightVisibleEnd has been passed
                     If RightOfCursorToRightEnd > 0 And RightOfCursorToLeftEnd < 0 Then
 
-                        valueofindex = _gridStates(Width, index)
+                        valueofindex = _slotBeadIndexes(row, index)
                         If valueofindex >= 0 And valueofindex <= MaxImageCount Then
-                            Dim pathtofilename As String = _imagePaths(valueofindex)
+                            Dim pathtofilename As String = _beadFilePaths(valueofindex)
                             If (File.Exists(pathtofilename)) Then
                                 If Bead00PictureBox.Image IsNot Nothing Then Bead00PictureBox.Image.Dispose()
                                 Bead00PictureBox.Image = Nothing
@@ -306,14 +306,13 @@ Partial Public Class MainForm
 
                                 ' Row 0, column 0 of the grids holds the picture picked by the
                                 ' last click.
-                                Dim valueZeroBased As Integer = 0
-                                _gridStates(valueZeroBased, 0) = valueofindex
-                                ImagePaths(valueZeroBased, 0) = pathtofilename
+                                _slotBeadIndexes(0, 0) = valueofindex
+                                ImagePaths(0, 0) = pathtofilename
                                 ' The bitmap is opened only to read its size, and it is disposed
                                 ' right after.
                                 Dim bt As System.Drawing.Bitmap = New Bitmap(pathtofilename)
-                                ImageWidths(valueZeroBased, 0) = bt.Width
-                                ImageHeights(valueZeroBased, 0) = bt.Height
+                                ImageWidths(0, 0) = bt.Width
+                                ImageHeights(0, 0) = bt.Height
                                 bt.Dispose()
 
                             End If
@@ -429,7 +428,7 @@ Partial Public Class MainForm
             ImagePaths(targetRow, slot) = ImagePaths(sourceRow, slot)
             ImageWidths(targetRow, slot) = ImageWidths(sourceRow, slot)
             ImageHeights(targetRow, slot) = ImageHeights(sourceRow, slot)
-            _gridStates(targetRow, slot) = _gridStates(sourceRow, slot)
+            _slotBeadIndexes(targetRow, slot) = _slotBeadIndexes(sourceRow, slot)
         Next
         If CurrentRow = targetRow Then
             LoadAllPictures(targetRow)

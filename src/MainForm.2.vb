@@ -99,26 +99,26 @@ Partial Public NotInheritable Class MainForm
 
         ' The loop runs to MaxImageCount inclusive, so each array needs MaxImageCount + 1 slots.
         For index = 0 To MaxImageCount
-            _imagePaths(index) = ""
-            _imageWidths(index) = 0
-            _imageHeights(index) = 0
+            _beadFilePaths(index) = ""
+            _beadFileWidths(index) = 0
+            _beadFileHeights(index) = 0
         Next
 
         For index = 0 To 9
-            _beadCounts(index) = 0
+            _folderStarts(index) = 0
         Next
 
-        If DisplayedFolderCount > 0 Then
+        If BeadFolderCount > 0 Then
             startIndex = 0
             index = 0
             folderCounter = 0
 
-            For folderIndex = 0 To DisplayedFolderCount - 1
-                folder = DisplayFolders(folderIndex)
-                ' _beadCounts(i) is the first list index of folder i. After the loop,
-                ' _beadCounts(n) is the total. For folders with 3 and 5 images this gives 0, 3, 8,
-                ' so folder i covers _beadCounts(i) to _beadCounts(i + 1) - 1.
-                _beadCounts(folderIndex) = startIndex
+            For folderIndex = 0 To BeadFolderCount - 1
+                folder = BeadFolders(folderIndex)
+                ' _folderStarts(i) is the first list index of folder i. After the loop,
+                ' _folderStarts(n) is the total. For folders with 3 and 5 images this gives 0, 3, 8,
+                ' so folder i covers _folderStarts(i) to _folderStarts(i + 1) - 1.
+                _folderStarts(folderIndex) = startIndex
 
                 Dim folderInfo As IO.DirectoryInfo
                 Dim files As IO.FileInfo()
@@ -137,12 +137,12 @@ Partial Public NotInheritable Class MainForm
                         ' Files beyond MaxImageCount are skipped without a log entry. fileCount
                         ' counts only the files that were stored.
                         If index < MaxImageCount Then
-                            _imagePaths(index) = imageFile.FullName
+                            _beadFilePaths(index) = imageFile.FullName
                             ' The image is opened only to read its size. If a file fails to load,
                             ' the rest of that folder is skipped.
-                            picture = Image.FromFile(_imagePaths(index))
-                            _imageWidths(index) = picture.Width
-                            _imageHeights(index) = picture.Height
+                            picture = Image.FromFile(_beadFilePaths(index))
+                            _beadFileWidths(index) = picture.Width
+                            _beadFileHeights(index) = picture.Height
                             picture.Dispose()
                             index = index + 1
                             fileCount = fileCount + 1
@@ -154,37 +154,37 @@ Partial Public NotInheritable Class MainForm
                 End Try
 
 
-                _patternCounts(folderIndex) = fileCount
+                _folderFileCounts(folderIndex) = fileCount
                 startIndex = index
                 ' This is the last filled index, or -1 when no image was found.
-                _fileCount = index - 1
+                _lastBeadFileIndex = index - 1
                 folderCounter = folderCounter + 1
 
             Next
 
-            _beadCounts(folderCounter) = startIndex
+            _folderStarts(folderCounter) = startIndex
 
-            If SavedPreviousFolder = "" Then
-                PreviousFolder = DisplayFolders(0)
+            If SavedBeadFolder = "" Then
+                CurrentBeadFolder = BeadFolders(0)
                 ' This is the start of the second folder, which equals the number of images in the
                 ' first folder.
-                _previewCounter = _beadCounts(1)
+                _currentFolderFileCount = _folderStarts(1)
             Else
                 Dim savedCount As Integer
-                savedCount = CountImageFiles(SavedPreviousFolder, "Join Folder path")
+                savedCount = CountImageFiles(SavedBeadFolder, "Join Folder path")
                 ' The saved folder is reused only if it still holds at least one PNG. Otherwise
                 ' the first folder is used.
                 If savedCount > 0 Then
-                    PreviousFolder = SavedPreviousFolder
+                    CurrentBeadFolder = SavedBeadFolder
                 Else
-                    PreviousFolder = DisplayFolders(0)
-                    _previewCounter = _beadCounts(1)
+                    CurrentBeadFolder = BeadFolders(0)
+                    _currentFolderFileCount = _folderStarts(1)
                 End If
             End If
 
-            Call SelectFolder(PreviousFolder)
+            Call SelectFolder(CurrentBeadFolder)
 
-            Me.BeadDir3Label.Text = PreviousFolder
+            Me.BeadDir3Label.Text = CurrentBeadFolder
 
         End If
 
@@ -196,9 +196,9 @@ Partial Public NotInheritable Class MainForm
         Dim fileName As String
         Dim index As Integer
 
-        ' endIndex is exclusive, which matches the _beadCounts ranges.
+        ' endIndex is exclusive, which matches the _folderStarts ranges.
         For index = startIndex To endIndex - 1
-            fileName = System.IO.Path.GetFileName(_imagePaths(index))
+            fileName = System.IO.Path.GetFileName(_beadFilePaths(index))
             BeadsListBox.Items.Add(fileName)
         Next
 
@@ -213,7 +213,7 @@ Partial Public NotInheritable Class MainForm
         Dim index As Integer
 
         For index = startIndex To endIndex - 1
-            fileName = System.IO.Path.GetFileName(_imagePaths(index))
+            fileName = System.IO.Path.GetFileName(_beadFilePaths(index))
             Me.BeadsCurrentListBox.Items.Add(fileName)
         Next
 
@@ -250,7 +250,7 @@ Partial Public NotInheritable Class MainForm
         Dim line As String
         Dim valueLength As Integer
         Dim lines(30) As String
-        IsFirstRun = 0
+        StoredSettingCount = 0
 
         If System.IO.File.Exists(SettingsFilePath) Then
 
@@ -287,9 +287,9 @@ Partial Public NotInheritable Class MainForm
                     ' A name on the last kept line has no value line. Len gives 0 for it and
                     ' ApplySetting ignores it.
                     valueLength = Len(lines(lineIndex + 1))
-                    ' IsFirstRun ends up as the number of settings with a non-empty value, so 0
+                    ' StoredSettingCount ends up as the number of settings with a non-empty value, so 0
                     ' means none were set.
-                    If valueLength > 0 Then IsFirstRun += 1
+                    If valueLength > 0 Then StoredSettingCount += 1
                     ApplySetting(settingName, lines(lineIndex + 1))
                 End If
 
@@ -301,8 +301,8 @@ Partial Public NotInheritable Class MainForm
     End Function
 
     Private Sub ApplySetting(ByVal settingName As String, ByVal settingValue As String)
-        Dim primaryPath As String
-        Dim secondaryPath As String
+        Dim claspPath As String
+        Dim crimpPath As String
 
         ' Empty values leave the current setting unchanged. Names that don't match a case are
         ' ignored.
@@ -324,24 +324,24 @@ Partial Public NotInheritable Class MainForm
 
                 Case "My Photos"
 
-                    PicturesFolder = settingValue
+                    BeadsFolder = settingValue
 
                 Case "Append File"
 
-                    PreviousFolder = settingValue
-                    SelectFolder(PreviousFolder)
+                    CurrentBeadFolder = settingValue
+                    SelectFolder(CurrentBeadFolder)
 
                 Case "Wip"
 
-                    _folderPath = settingValue
+                    ClaspsFolder = settingValue
 
                 Case "Handmade"
 
-                    SecondaryImagesFolder = settingValue
+                    CrimpsFolder = settingValue
 
                 Case "Text File"
 
-                    LogsFolder = settingValue
+                    BookMarksFolder = settingValue
 
                 Case "Backup"
 
@@ -353,24 +353,24 @@ Partial Public NotInheritable Class MainForm
 
                 Case "Wip background photo"
 
-                    ' Only the file name is kept and is placed under _folderPath. The "Wip" line
+                    ' Only the file name is kept and is placed under ClaspsFolder. The "Wip" line
                     ' must therefore come earlier in the file.
-                    primaryPath = _folderPath & "\" & System.IO.Path.GetFileName(settingValue)
+                    claspPath = ClaspsFolder & "\" & System.IO.Path.GetFileName(settingValue)
 
-                    If System.IO.File.Exists(primaryPath) Then
-                        PrimaryImagePath = primaryPath
+                    If System.IO.File.Exists(claspPath) Then
+                        ClaspImagePath = claspPath
                     End If
 
                 Case "Wip photo"
 
-                    ' Placed under SecondaryImagesFolder, so the "Handmade" line must come first.
+                    ' Placed under CrimpsFolder, so the "Handmade" line must come first.
                     ' The image is shown only if the file exists.
-                    secondaryPath = SecondaryImagesFolder & "\" & System.IO.Path.GetFileName(settingValue)
+                    crimpPath = CrimpsFolder & "\" & System.IO.Path.GetFileName(settingValue)
 
-                    If System.IO.File.Exists(secondaryPath) Then
-                        SecondaryImagePath = secondaryPath
-                        CrimpPictureBox.Image = Image.FromFile(SecondaryImagePath)
-                        HintTooltip.SetToolTip(CrimpPictureBox, System.IO.Path.GetFileName(SecondaryImagePath))
+                    If System.IO.File.Exists(crimpPath) Then
+                        CrimpImagePath = crimpPath
+                        CrimpPictureBox.Image = Image.FromFile(CrimpImagePath)
+                        HintTooltip.SetToolTip(CrimpPictureBox, System.IO.Path.GetFileName(CrimpImagePath))
                     End If
 
             End Select

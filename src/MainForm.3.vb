@@ -22,18 +22,18 @@ Partial Public NotInheritable Class MainForm
     ''' existence afterwards.
     ''' </summary>
     Private Sub EnsureDirectories()
-        If System.IO.Directory.Exists(PicturesFolder) = False Then
-            PicturesFolder = BaseDirectory & StringPool.DecodeString(22496)
-            PreviousFolder = BaseDirectory & StringPool.DecodeString(22496)
+        If System.IO.Directory.Exists(BeadsFolder) = False Then
+            BeadsFolder = BaseDirectory & StringPool.DecodeString(22496)
+            CurrentBeadFolder = BaseDirectory & StringPool.DecodeString(22496)
         End If
-        If System.IO.Directory.Exists(_folderPath) = False Then
-            _folderPath = BaseDirectory & StringPool.DecodeString(22509)
+        If System.IO.Directory.Exists(ClaspsFolder) = False Then
+            ClaspsFolder = BaseDirectory & StringPool.DecodeString(22509)
         End If
-        If System.IO.Directory.Exists(SecondaryImagesFolder) = False Then
-            SecondaryImagesFolder = BaseDirectory & StringPool.DecodeString(22524)
+        If System.IO.Directory.Exists(CrimpsFolder) = False Then
+            CrimpsFolder = BaseDirectory & StringPool.DecodeString(22524)
         End If
-        If System.IO.Directory.Exists(LogsFolder) = False Then
-            LogsFolder = BaseDirectory & StringPool.DecodeString(22539)
+        If System.IO.Directory.Exists(BookMarksFolder) = False Then
+            BookMarksFolder = BaseDirectory & StringPool.DecodeString(22539)
         End If
         If System.IO.Directory.Exists(BackupFolder) = False Then
             BackupFolder = BaseDirectory & StringPool.DecodeString(22560)
@@ -53,7 +53,7 @@ Partial Public NotInheritable Class MainForm
         LastRunDate = System.DateTime.Today
         todayText = Format(Date.Now, StringPool.DecodeString(22610))
         settingsResult = LoadSettings()
-        SavedPreviousFolder = PreviousFolder  'save incase it gets overwritten
+        SavedBeadFolder = CurrentBeadFolder  'save incase it gets overwritten
         ' The licence check runs before the folders are verified, and a valid key rewrites the
         ' settings file during load.
         licenseResult = ValidateLicense(LicenseKeyPart1, LicenseKeyPart2, LicenseKeyPart3)
@@ -75,31 +75,31 @@ Partial Public NotInheritable Class MainForm
         LastLoadTime = System.DateTime.Now
 
         WriteLog(StringPool.DecodeString(22643))
-        BeadDir2Label.Text = PicturesFolder 'display seat folder Name
+        BeadDir2Label.Text = BeadsFolder 'display seat folder Name
         'add files to listboxes dont recurse 
         EnsureDirectories() ' test for existence of imagesource directories
 
         LoadFolderList()
 
-        PreviousFolder = SavedPreviousFolder  'restore Template name value
+        CurrentBeadFolder = SavedBeadFolder  'restore Template name value
 
         'test if required default folders/directories exist
 
         foundCount = 0
-        PicturesFolderFound = 0 'default to seatFolder n/exist
-        PrimaryImagesFolderFound = 0 'default to buttonLiveDir .. n/exist
-        SecondaryImagesFolderFound = 0 'inderector n/exist
-        If System.IO.Directory.Exists(PicturesFolder) Then 'Does SeatFolder Exist
+        BeadsFolderFound = 0 'default to seatFolder n/exist
+        ClaspsFolderFound = 0 'default to buttonLiveDir .. n/exist
+        CrimpsFolderFound = 0 'inderector n/exist
+        If System.IO.Directory.Exists(BeadsFolder) Then 'Does SeatFolder Exist
             foundCount = 1
-            PicturesFolderFound = 1
+            BeadsFolderFound = 1
         End If
-        If (System.IO.Directory.Exists(_folderPath)) Then 'Does button LiveDir Exist 
+        If (System.IO.Directory.Exists(ClaspsFolder)) Then 'Does button LiveDir Exist 
             foundCount = foundCount + 1
-            PrimaryImagesFolderFound = 1
+            ClaspsFolderFound = 1
         End If
-        If (System.IO.Directory.Exists(SecondaryImagesFolder)) Then 'Does InderectorDir Exist 
+        If (System.IO.Directory.Exists(CrimpsFolder)) Then 'Does InderectorDir Exist 
             foundCount = foundCount + 1
-            SecondaryImagesFolderFound = 1 ' Does InderectorDir Exist 
+            CrimpsFolderFound = 1 ' Does InderectorDir Exist 
 
         End If
         DirectoryLabel.Text = BaseDirectory
@@ -108,64 +108,64 @@ Partial Public NotInheritable Class MainForm
         If foundCount = 3 Then
             LoadImageList()
 
-            Dim primaryFiles As IO.FileInfo()
+            Dim claspFiles As IO.FileInfo()
 
-            Dim primaryDir As IO.DirectoryInfo
+            Dim claspsDir As IO.DirectoryInfo
 
-            Dim primaryFile As IO.FileInfo
-            primaryDir = New IO.DirectoryInfo(_folderPath)
-            primaryFiles = primaryDir.GetFiles(StringPool.DecodeString(22674))
+            Dim claspFile As IO.FileInfo
+            claspsDir = New IO.DirectoryInfo(ClaspsFolder)
+            claspFiles = claspsDir.GetFiles(StringPool.DecodeString(22674))
 
             counter = 0
-            For Each primaryFile In primaryFiles
+            For Each claspFile In claspFiles
                 ' counter keeps counting past 25 but only the first 25 names are stored, so
-                ' PrimaryFileNames needs at least 25 slots.
+                ' ClaspFileNames needs at least 25 slots.
                 If counter < 25 Then 'store max files = 25
-                    Dim itemIndex = ClaspsListBox.Items.Add(primaryFile.Name)
-                    PrimaryFileNames(counter) = primaryFile.Name
+                    Dim itemIndex = ClaspsListBox.Items.Add(claspFile.Name)
+                    ClaspFileNames(counter) = claspFile.Name
                 End If
 
                 counter = counter + 1
             Next
 
-            ' With no matching files nothing is written to PrimaryFileNames, so the fallback
+            ' With no matching files nothing is written to ClaspFileNames, so the fallback
             ' takes whatever entry 0 already holds.
-            If System.IO.File.Exists(PrimaryImagePath) = False Then 'test for previous image display setting
-                PrimaryImagePath = _folderPath & StringPool.DecodeString(22479) & PrimaryFileNames(0)  'set image filename for main menu screen display
+            If System.IO.File.Exists(ClaspImagePath) = False Then 'test for previous image display setting
+                ClaspImagePath = ClaspsFolder & StringPool.DecodeString(22479) & ClaspFileNames(0)  'set image filename for main menu screen display
 
             End If
-            If System.IO.File.Exists(PrimaryImagePath) Then
+            If System.IO.File.Exists(ClaspImagePath) Then
                 ' Image.FromFile keeps the file open until the image is disposed, so a shown
                 ' picture cannot be replaced or deleted meanwhile.
-                ClaspsPictureBox.Image = Image.FromFile(PrimaryImagePath) 'display on main screen main menu
-                ClaspPictureBox.Image = Image.FromFile(PrimaryImagePath) 'display on main screen main menu
-                HintTooltip.SetToolTip(ClaspPictureBox, System.IO.Path.GetFileName(PrimaryImagePath))
-                HintTooltip.SetToolTip(ClaspsPictureBox, System.IO.Path.GetFileName(PrimaryImagePath))
+                ClaspsPictureBox.Image = Image.FromFile(ClaspImagePath) 'display on main screen main menu
+                ClaspPictureBox.Image = Image.FromFile(ClaspImagePath) 'display on main screen main menu
+                HintTooltip.SetToolTip(ClaspPictureBox, System.IO.Path.GetFileName(ClaspImagePath))
+                HintTooltip.SetToolTip(ClaspsPictureBox, System.IO.Path.GetFileName(ClaspImagePath))
             End If
-            Dim secondaryDir As IO.DirectoryInfo
-            Dim secondaryFiles As IO.FileInfo()
+            Dim crimpsDir As IO.DirectoryInfo
+            Dim crimpFiles As IO.FileInfo()
 
-            secondaryDir = New IO.DirectoryInfo(SecondaryImagesFolder)
-            secondaryFiles = secondaryDir.GetFiles(StringPool.DecodeString(21883))
-            Dim secondaryFile As IO.FileInfo
+            crimpsDir = New IO.DirectoryInfo(CrimpsFolder)
+            crimpFiles = crimpsDir.GetFiles(StringPool.DecodeString(21883))
+            Dim crimpFile As IO.FileInfo
 
             counter = 0
-            For Each secondaryFile In secondaryFiles
+            For Each crimpFile In crimpFiles
                 If counter < 25 Then 'store max files = 25
 
-                    Dim itemIndex = CrimpsListBox.Items.Add(secondaryFile.Name)
-                    SecondaryFileNames(counter) = secondaryFile.Name
+                    Dim itemIndex = CrimpsListBox.Items.Add(crimpFile.Name)
+                    CrimpFileNames(counter) = crimpFile.Name
                 End If
 
                 counter = counter + 1
             Next
-            If System.IO.File.Exists(SecondaryImagePath) = False Then 'test for previous template setting
-                SecondaryImagePath = SecondaryImagesFolder & StringPool.DecodeString(22479) & SecondaryFileNames(0)  'set image filename for templates screen display
+            If System.IO.File.Exists(CrimpImagePath) = False Then 'test for previous template setting
+                CrimpImagePath = CrimpsFolder & StringPool.DecodeString(22479) & CrimpFileNames(0)  'set image filename for templates screen display
 
             End If
-            If System.IO.File.Exists(SecondaryImagePath) Then
-                CrimpPictureBox.Image = Image.FromFile(SecondaryImagePath) 'display on main screen main menu
-                HintTooltip.SetToolTip(CrimpPictureBox, System.IO.Path.GetFileName(SecondaryImagePath))
+            If System.IO.File.Exists(CrimpImagePath) Then
+                CrimpPictureBox.Image = Image.FromFile(CrimpImagePath) 'display on main screen main menu
+                HintTooltip.SetToolTip(CrimpPictureBox, System.IO.Path.GetFileName(CrimpImagePath))
 
             End If
 
@@ -193,11 +193,11 @@ Partial Public NotInheritable Class MainForm
 
             SplashForm.Close()
             Me.Show()
-            ' Settings are saved only when IsFirstRun is 0.
-            If IsFirstRun = 0 Then 'test if loading from start script
+            ' Settings are saved only when StoredSettingCount is 0.
+            If StoredSettingCount = 0 Then 'test if loading from start script
                 SaveSettings() ' record file pathsAndNamesToCurrentlyUsed folders
             End If
-            If System.IO.Directory.Exists(LogsFolder) Then
+            If System.IO.Directory.Exists(BookMarksFolder) Then
                 LoadFileList() ' Load template Dirs
 
             End If
@@ -206,18 +206,18 @@ Partial Public NotInheritable Class MainForm
             RenderPreviews()
 
         Else
-            If System.IO.Directory.Exists(PicturesFolder) = False Then
-                WriteLog(StringPool.DecodeString(22695) & PicturesFolder & StringPool.DecodeString(22738))
+            If System.IO.Directory.Exists(BeadsFolder) = False Then
+                WriteLog(StringPool.DecodeString(22695) & BeadsFolder & StringPool.DecodeString(22738))
             End If
-            If System.IO.Directory.Exists(_folderPath) = False Then
-                WriteLog(StringPool.DecodeString(22759) & _folderPath & StringPool.DecodeString(22738))
-            End If
-
-            If System.IO.Directory.Exists(SecondaryImagesFolder) = False Then
-                WriteLog(StringPool.DecodeString(22804) & SecondaryImagesFolder & StringPool.DecodeString(22738))
+            If System.IO.Directory.Exists(ClaspsFolder) = False Then
+                WriteLog(StringPool.DecodeString(22759) & ClaspsFolder & StringPool.DecodeString(22738))
             End If
 
-            Dim answer As DialogResult = MessageBox.Show(PicturesFolder & StringPool.DecodeString(22849), StringPool.DecodeString(22987))
+            If System.IO.Directory.Exists(CrimpsFolder) = False Then
+                WriteLog(StringPool.DecodeString(22804) & CrimpsFolder & StringPool.DecodeString(22738))
+            End If
+
+            Dim answer As DialogResult = MessageBox.Show(BeadsFolder & StringPool.DecodeString(22849), StringPool.DecodeString(22987))
         End If
     End Sub
     Private Sub LoadFolderList()
@@ -225,34 +225,34 @@ Partial Public NotInheritable Class MainForm
 
         Dim folders As New ArrayList()
 
-        If System.IO.Directory.Exists(PicturesFolder) Then  'seatFolder
+        If System.IO.Directory.Exists(BeadsFolder) Then  'seatFolder
             'the resources folder has been found build the listbox
 
-            CollectSubdirectories(PicturesFolder, folders)
+            CollectSubdirectories(BeadsFolder, folders)
 
             ' Direct subfolders come first, then deeper ones depth-first: a root holding A and
             ' B, with A1 inside A, gives A, B, A\A1.
             AllFolders = DirectCast(folders.ToArray(GetType(String)), String())
 
             Dim folderTotal As Integer = AllFolders.Length
-            DisplayedFolderCount = 0
+            BeadFolderCount = 0
             Dim slot As Integer
             If folderTotal > 0 Then
                 slot = 0
-                imageCount = CountImageFiles(PicturesFolder, StringPool.DecodeString(23030))
+                imageCount = CountImageFiles(BeadsFolder, StringPool.DecodeString(23030))
                 ' The root folder takes slot 0 only if it holds matching images. With 15
                 ' subfolders that gives the root plus the first 9, or the first 10 without it.
                 If imageCount > 0 Then
-                    DisplayFolders(0) = PicturesFolder
+                    BeadFolders(0) = BeadsFolder
                     slot = 1
                 End If
-                DisplayedFolderCount = slot
+                BeadFolderCount = slot
                 For index As Integer = 0 To folderTotal - 1
                     ' slot keeps advancing past the limit, but only the first MaxMagnifyLevel
-                    ' entries are stored, so DisplayFolders needs at least that many slots.
+                    ' entries are stored, so BeadFolders needs at least that many slots.
                     If slot < MaxMagnifyLevel Then
-                        DisplayFolders(slot) = AllFolders(index)
-                        DisplayedFolderCount = DisplayedFolderCount + 1
+                        BeadFolders(slot) = AllFolders(index)
+                        BeadFolderCount = BeadFolderCount + 1
                     End If
                     slot = slot + 1
                 Next
@@ -260,22 +260,22 @@ Partial Public NotInheritable Class MainForm
             Else
 
                 ' With no subfolders the root is always listed, even if it holds no images.
-                DisplayFolders(0) = PicturesFolder
-                DisplayedFolderCount = 1
+                BeadFolders(0) = BeadsFolder
+                BeadFolderCount = 1
 
             End If
 
             ' BeginUpdate holds off repainting until EndUpdate while the list is refilled.
             BeadDirListBox.BeginUpdate()
             BeadDirListBox.Items.Clear()
-            For listIndex As Integer = 0 To DisplayedFolderCount - 1
-                Dim itemIndex = BeadDirListBox.Items.Add(DisplayFolders(listIndex))
+            For listIndex As Integer = 0 To BeadFolderCount - 1
+                Dim itemIndex = BeadDirListBox.Items.Add(BeadFolders(listIndex))
             Next
             BeadDirListBox.EndUpdate()
 
         Else
-            WriteLog(StringPool.DecodeString(23065) & PicturesFolder & StringPool.DecodeString(22738))
-            Dim answer As DialogResult = MessageBox.Show(PicturesFolder & StringPool.DecodeString(22849), StringPool.DecodeString(22987))
+            WriteLog(StringPool.DecodeString(23065) & BeadsFolder & StringPool.DecodeString(22738))
+            Dim answer As DialogResult = MessageBox.Show(BeadsFolder & StringPool.DecodeString(22849), StringPool.DecodeString(22987))
         End If
     End Sub
     ''' <summary>
@@ -314,19 +314,19 @@ Partial Public NotInheritable Class MainForm
 
 
         writer.WriteLine(StringPool.DecodeString(23328))
-        writer.WriteLine(PicturesFolder)
+        writer.WriteLine(BeadsFolder)
 
         writer.WriteLine(StringPool.DecodeString(23355))
-        writer.WriteLine(PreviousFolder)
+        writer.WriteLine(CurrentBeadFolder)
 
         writer.WriteLine(StringPool.DecodeString(23398))
-        writer.WriteLine(_folderPath)
+        writer.WriteLine(ClaspsFolder)
 
         writer.WriteLine(StringPool.DecodeString(23427))
-        writer.WriteLine(SecondaryImagesFolder)
+        writer.WriteLine(CrimpsFolder)
 
         writer.WriteLine(StringPool.DecodeString(23456))
-        writer.WriteLine(LogsFolder)
+        writer.WriteLine(BookMarksFolder)
 
         writer.WriteLine(StringPool.DecodeString(23493))
         writer.WriteLine(BackupFolder)
@@ -336,10 +336,10 @@ Partial Public NotInheritable Class MainForm
         writer.WriteLine(CacheFolder)
 
         writer.WriteLine(StringPool.DecodeString(23575))
-        writer.WriteLine(PrimaryImagePath)
+        writer.WriteLine(ClaspImagePath)
 
         writer.WriteLine(StringPool.DecodeString(23590))
-        writer.WriteLine(SecondaryImagePath)
+        writer.WriteLine(CrimpImagePath)
 
         writer.WriteLine(StringPool.DecodeString(23605))
         writer.WriteLine("")

@@ -39,8 +39,8 @@ Partial Class MainForm
             ImagePaths(rowIndex, slotIndex) = ""
             ImageWidths(rowIndex, slotIndex) = 0
             ImageHeights(rowIndex, slotIndex) = 0
-            _gridStates(rowIndex, slotIndex) = 0
-            _gridLimits(rowIndex, slotIndex) = -1
+            _slotBeadIndexes(rowIndex, slotIndex) = 0
+            _slotEdges(rowIndex, slotIndex) = -1
 
             slotIndex = slotIndex + 1
         Loop
@@ -146,7 +146,7 @@ Partial Class MainForm
                     ImageHeights(0, 0) = nheight
 
                     Dim fileIndex As Integer = FindFileIndex(imagePath)
-                    _gridStates(currentRowIndex, slotIndex) = fileIndex
+                    _slotBeadIndexes(currentRowIndex, slotIndex) = fileIndex
 
                     ' Runs after the sizes are stored so the totals include them. Slots are
                     ' counted by width, so a slot with width 0 is not counted.
@@ -269,7 +269,7 @@ Partial Class MainForm
 #Region " When repeat click the Pattern - remove image and turn off the flag "
     ''' <summary>
     ''' Empties one slot of CurrentRow: box, tooltip, path and sizes. Unlike ClearSlotData,
-    ''' _gridStates and _gridLimits keep their values.
+    ''' _slotBeadIndexes and _slotEdges keep their values.
     ''' </summary>
     Private Sub RemovePicture(ByVal slotIndex As Integer)
         ClearSlotImage(slotIndex)

@@ -55,7 +55,7 @@ Partial Public NotInheritable Class MainForm
             ' StreamWriter replaces an existing file with this name.
             Dim myFile As New StreamWriter(FileSaveDialog.FileName)
             For index As Integer = 0 To lastIndex
-                myFile.WriteLine(_bead1Names(index))
+                myFile.WriteLine(_patternLines(index))
             Next
             myFile.Close()
             myFile.Dispose()
@@ -75,7 +75,7 @@ Partial Public NotInheritable Class MainForm
         ' The bound is inclusive. Empty entries are skipped, so an empty target never matches; the
         ' first match wins on duplicates, and -1 means not found.
         For index As Integer = 0 To MaxImageCount
-            Dim entry As String = _imagePaths(index)
+            Dim entry As String = _beadFilePaths(index)
             If entry <> "" Then
                 If entry = target Then found = index : Exit For
             End If
@@ -145,23 +145,23 @@ Partial Public NotInheritable Class MainForm
         Dim position As Integer = 0
         Dim pickIndex As Integer
         Dim slotPath As String
-        Dim lastIndex As Integer = _fileCount + 1
+        Dim lastIndex As Integer = _lastBeadFileIndex + 1
         If AutoPatternCheckBox.Checked Then
-            ' In recursive mode only this folder's block is used, from _beadCounts(i) up to
-            ' _beadCounts(i + 1) - 1. An unknown folder keeps the full range.
-            Dim folderIndex As Integer = FindFolderIndex(PreviousFolder)
+            ' In recursive mode only this folder's block is used, from _folderStarts(i) up to
+            ' _folderStarts(i + 1) - 1. An unknown folder keeps the full range.
+            Dim folderIndex As Integer = FindFolderIndex(CurrentBeadFolder)
             If folderIndex >= 0 Then
-                firstIndex = _beadCounts(folderIndex)
-                lastIndex = _beadCounts(folderIndex + 1)
+                firstIndex = _folderStarts(folderIndex)
+                lastIndex = _folderStarts(folderIndex + 1)
             End If
         End If
 
 
         Dim targetIndex As Integer = 0
         For index As Integer = firstIndex To lastIndex - 1
-            fileName = _imagePaths(index)
+            fileName = _beadFilePaths(index)
             If fileName <> "" Then
-                candidates(targetIndex) = _imagePaths(index)
+                candidates(targetIndex) = _beadFilePaths(index)
                 candidateCount += 1
                 targetIndex += 1
             End If
@@ -363,12 +363,12 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     Private Sub CopyListToBackup()
-        ' BuildSaveData fills _bead1Names and returns its last index, inclusive. _clasp2Names
+        ' BuildSaveData fills _patternLines and returns its last index, inclusive. _backupLines
         ' keeps the copy that RestoreFromBackup puts back.
         Dim lastIndex As Integer = BuildSaveData()
         For index As Integer = 0 To lastIndex
-            _bead2Names(index) = _bead1Names(index)
-            _clasp2Names(index) = _bead1Names(index)
+            _snapshotLines(index) = _patternLines(index)
+            _backupLines(index) = _patternLines(index)
         Next
         _cursorY = 1
     End Sub
@@ -383,7 +383,7 @@ Partial Public NotInheritable Class MainForm
     Private Sub RestoreFromBackup()
         Dim lastIndex As Integer = BuildSaveData()
         For index As Integer = 0 To lastIndex
-            _bead2Names(index) = _clasp2Names(index)
+            _snapshotLines(index) = _backupLines(index)
         Next
         _cursorY = 1
     End Sub
@@ -492,7 +492,7 @@ Partial Public NotInheritable Class MainForm
     Private Sub OnImageSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BeadsListBox.SelectedIndexChanged
         If BeadsListBox.SelectedItems.Count > 0 Then
             Dim itemName As String = BeadsListBox.SelectedItems(0)
-            Dim fullPath As String = PreviousFolder & IO.Path.DirectorySeparatorChar & itemName
+            Dim fullPath As String = CurrentBeadFolder & IO.Path.DirectorySeparatorChar & itemName
             If IO.File.Exists(fullPath) = True Then
                 Bead00PictureBox.Image = Nothing
                 Bead00PictureBox.Image = System.Drawing.Image.FromFile(fullPath)

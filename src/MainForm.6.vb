@@ -73,9 +73,9 @@ Partial Public NotInheritable Class MainForm
                 ImagePaths(row, slot) = path
                 ImageWidths(row, slot) = ImageWidths(0, 0)
                 ImageHeights(row, slot) = ImageHeights(0, 0)
-                ' Stores -1 in the grid state when the path is not in _imagePaths.
+                ' Stores -1 in the grid state when the path is not in _beadFilePaths.
                 fileIndex = FindFileIndex(path)
-                _gridStates(row, slot) = fileIndex
+                _slotBeadIndexes(row, slot) = fileIndex
                 SetSlotImage(slot, path)
 
                 SetPictureTooltip(slot, path)
@@ -218,11 +218,11 @@ Partial Public NotInheritable Class MainForm
             ' Only the first selected name is used when several are selected.
             selectedName = ClaspsListBox.SelectedItems(0)
             ' The full path is the folder, then a pooled string, then the file name.
-            PrimaryImagePath = _folderPath & StringPool.DecodeString(22479) & selectedName
+            ClaspImagePath = ClaspsFolder & StringPool.DecodeString(22479) & selectedName
 
-            If System.IO.File.Exists(PrimaryImagePath) Then
+            If System.IO.File.Exists(ClaspImagePath) Then
 
-                ShowImage(PrimaryImagePath)
+                ShowImage(ClaspImagePath)
 
                 If AutoRefreshCheckBox.Checked Then
                     RefreshPreview()
@@ -233,9 +233,9 @@ Partial Public NotInheritable Class MainForm
     End Sub
     Private Sub OnCrimpsListSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CrimpsListBox.SelectedIndexChanged
         If CrimpsListBox.SelectedItems.Count > 0 Then
-            SecondaryImagePath = SecondaryImagesFolder & StringPool.DecodeString(22479) & CrimpsListBox.SelectedItems(0)
-            If System.IO.File.Exists(SecondaryImagePath) Then
-                ShowPreviewImage(SecondaryImagePath)
+            CrimpImagePath = CrimpsFolder & StringPool.DecodeString(22479) & CrimpsListBox.SelectedItems(0)
+            If System.IO.File.Exists(CrimpImagePath) Then
+                ShowPreviewImage(CrimpImagePath)
                 If AutoRefreshCheckBox.Checked Then RefreshPreview()
             End If
         End If
@@ -263,14 +263,14 @@ Partial Public NotInheritable Class MainForm
     Private Function FindFileIndex(ByVal fileName As String) As Integer
         Dim index As Integer = -1
         Dim target As String = fileName
-        Dim current As String = _imagePaths(0)
-        ' The bound is inclusive, so _fileCount must be a valid index of _imagePaths. Setting i to
-        ' _fileCount ends the loop after the first match, so the lowest matching index wins.
-        For i As Integer = 0 To _fileCount
-            current = _imagePaths(i)
+        Dim current As String = _beadFilePaths(0)
+        ' The bound is inclusive, so _lastBeadFileIndex must be a valid index of _beadFilePaths. Setting i to
+        ' _lastBeadFileIndex ends the loop after the first match, so the lowest matching index wins.
+        For i As Integer = 0 To _lastBeadFileIndex
+            current = _beadFilePaths(i)
             If current = target Then
                 index = i
-                i = _fileCount
+                i = _lastBeadFileIndex
             End If
         Next i
         Return index

@@ -110,7 +110,7 @@ Partial Public NotInheritable Class MainForm
                     If beadName <> "" Then
                         beadIndex = FindFileIndex(beadName)
                     End If
-                    _gridStates(row, col) = beadIndex
+                    _slotBeadIndexes(row, col) = beadIndex
                 Next
             Next
 
@@ -268,7 +268,7 @@ Partial Public NotInheritable Class MainForm
                                         beadName = ImagePaths(1, card)
                                         If beadName <> "" Then
                                             If position < topLimit AndAlso position > skipCount Then
-                                                beadIndex = _gridStates(1, card)
+                                                beadIndex = _slotBeadIndexes(1, card)
                                                 _imageOrder(outIndex) = beadIndex
                                                 outIndex = outIndex + 1
                                             End If
@@ -296,7 +296,7 @@ Partial Public NotInheritable Class MainForm
                                         beadName = ImagePaths(2, card)
                                         If beadName <> "" Then
                                             If position < limit AndAlso position > skipCount Then
-                                                beadIndex = _gridStates(2, card)
+                                                beadIndex = _slotBeadIndexes(2, card)
                                                 _imageOrder(outIndex) = beadIndex
                                                 outIndex = outIndex + 1
                                             End If
@@ -331,7 +331,7 @@ Partial Public NotInheritable Class MainForm
                                         beadName = ImagePaths(1, card)
                                         If beadName <> "" Then
                                             If position < limit AndAlso position > skipCount Then
-                                                beadIndex = _gridStates(1, card)
+                                                beadIndex = _slotBeadIndexes(1, card)
                                                 _imageOrder(outIndex) = beadIndex
                                                 outIndex = outIndex + 1
                                             End If

@@ -117,10 +117,10 @@ Partial Public NotInheritable Class MainForm
         primaryHeight = 0
         ' Only the size is kept. Disposing at once releases the file, which GDI+ holds open while
         ' a Bitmap loaded from it is alive.
-        If File.Exists(PrimaryImagePath) Then
+        If File.Exists(ClaspImagePath) Then
             '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
             'there is an place holding image
-            primaryImage = New Bitmap(PrimaryImagePath)
+            primaryImage = New Bitmap(ClaspImagePath)
             primaryHeight = primaryImage.Height
             primaryWidth = primaryImage.Width
             primaryImage.Dispose()
@@ -135,7 +135,7 @@ Partial Public NotInheritable Class MainForm
             If imageIndex >= 0 Then
                 '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
                 'ring exists
-                imagePath = _imagePaths(imageIndex)
+                imagePath = _beadFilePaths(imageIndex)
                 If File.Exists(imagePath) Then
                     '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
                     'file exists so density may be selected
@@ -167,13 +167,13 @@ Partial Public NotInheritable Class MainForm
         holderCount = GetSizeMode()
 
         'Read holder dimensions
-        If File.Exists(SecondaryImagePath) Then
-            holderImage = New Bitmap(SecondaryImagePath)
+        If File.Exists(CrimpImagePath) Then
+            holderImage = New Bitmap(CrimpImagePath)
             holderWidth = holderImage.Width
             holderHeight = holderImage.Height
             holderImage.Dispose()
         Else
-            WriteLog("Holder image file " & SecondaryImagePath & " not Found")
+            WriteLog("Holder image file " & CrimpImagePath & " not Found")
         End If
         '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         'Calculate circumference or number of beads around the wheel
@@ -282,8 +282,8 @@ Partial Public NotInheritable Class MainForm
         '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         'position the place holding image
         If holderCount > 0 Then
-            If File.Exists(SecondaryImagePath) Then
-                holderImage = New Bitmap(SecondaryImagePath)
+            If File.Exists(CrimpImagePath) Then
+                holderImage = New Bitmap(CrimpImagePath)
                 For holderIndex = 1 To holderCount
                     'for each place holder
                     halfImageAngle = CSng(holderWidth / 2.0 / beadCount * 360.0)
@@ -305,7 +305,7 @@ Partial Public NotInheritable Class MainForm
                 Next holderIndex
                 holderImage.Dispose()
             Else
-                WriteLog("Place holder image file " & SecondaryImagePath & " not Found")
+                WriteLog("Place holder image file " & CrimpImagePath & " not Found")
             End If
 
         End If
@@ -318,7 +318,7 @@ Partial Public NotInheritable Class MainForm
             imageIndex = _imageOrder(imageSlot)
             If imageIndex >= 0 Then
                 'ring exists
-                imagePath = _imagePaths(imageIndex)
+                imagePath = _beadFilePaths(imageIndex)
             Else
                 imagePath = ""
                 WriteLog("Get bead file: " & CStr(imageIndex))
@@ -327,8 +327,8 @@ Partial Public NotInheritable Class MainForm
                 If drawnCount < selectedCount Then
                     'ring exists
                     'capture image dimensions
-                    imageWidth = _imageWidths(imageIndex)
-                    imageHeight = _imageHeights(imageIndex)
+                    imageWidth = _beadFileWidths(imageIndex)
+                    imageHeight = _beadFileHeights(imageIndex)
                     If imageHeight > maxHeight Then
                         maxHeight = imageHeight
                     End If
@@ -411,8 +411,8 @@ Partial Public NotInheritable Class MainForm
         '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         'position place holding image
         If holderCount > 0 Then
-            If File.Exists(SecondaryImagePath) Then
-                holderImage = New Bitmap(SecondaryImagePath)
+            If File.Exists(CrimpImagePath) Then
+                holderImage = New Bitmap(CrimpImagePath)
                 ' The trailing holders continue from where the last ring ended, matching the
                 ' holderCount * 2 in beadCount.
                 For trailingHolderIndex = 1 To holderCount
@@ -430,24 +430,24 @@ Partial Public NotInheritable Class MainForm
                 Next trailingHolderIndex
                 holderImage.Dispose()
             Else
-                WriteLog("Place holder image file " & SecondaryImagePath & " not Found")
+                WriteLog("Place holder image file " & CrimpImagePath & " not Found")
             End If
         End If
 
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         'Display the centre place holding image
         If ClaspCheckBox.Checked = True Then
-            If File.Exists(PrimaryImagePath) Then
+            If File.Exists(ClaspImagePath) Then
                 ' The centre image is drawn unrotated over the top of the wheel, centred on x and
                 ' nudged 2 pixels down, in the arc left free by the start angle.
                 posX = CSng((centreX - primaryWidth / 2.0) * drawScale)
                 posY = CSng((centreY - halfRadius - primaryHeight / 2.0) * drawScale + 2.0)
-                primaryImage = New Bitmap(PrimaryImagePath)
+                primaryImage = New Bitmap(ClaspImagePath)
                 canvasGraphics.DrawImage(primaryImage, posX, posY, Convert.ToSingle(primaryWidth * drawScale), Convert.ToSingle(primaryHeight * drawScale))
                 primaryImage.Dispose()
                 canvasGraphics.ResetTransform()
             Else
-                WriteLog("Minder image file " & PrimaryImagePath & Chr(13) & "not Found")
+                WriteLog("Minder image file " & ClaspImagePath & Chr(13) & "not Found")
             End If
         End If
 
@@ -566,7 +566,7 @@ Partial Public NotInheritable Class MainForm
             imageIndex = _imageOrder(ringIndex)
             If imageIndex > -1 Then
                 'ring exists
-                ringName = System.IO.Path.GetFileName(_imagePaths(imageIndex))
+                ringName = System.IO.Path.GetFileName(_beadFilePaths(imageIndex))
                 ' A ring's name is its file name up to the first underscore, e.g. "Rose_2.png"
                 ' gives "Rose". Without an underscore the whole name, extension included, is used.
                 charPosition = InStr(ringName, "_")
@@ -591,7 +591,7 @@ Partial Public NotInheritable Class MainForm
             imageIndex = _imageOrder(countIndex)
             If imageIndex > -1 Then
                 'ring exists
-                ringName = System.IO.Path.GetFileName(_imagePaths(imageIndex))
+                ringName = System.IO.Path.GetFileName(_beadFilePaths(imageIndex))
                 charPosition = InStr(ringName, "_")
                 If charPosition > 0 Then
                     ringName = (Strings.Left(ringName, charPosition - 1))
@@ -637,7 +637,7 @@ Partial Public NotInheritable Class MainForm
         'Add the centre place holding image name
         If ClaspCheckBox.Checked = True Then
             'Get file name of place holding image
-            holderName = System.IO.Path.GetFileName(PrimaryImagePath)
+            holderName = System.IO.Path.GetFileName(ClaspImagePath)
             ' Cut at the first dot, so "a.b.png" gives "a".
             charPosition = InStr(holderName, ".")
             If charPosition > 0 Then

@@ -168,10 +168,10 @@ Partial Public NotInheritable Class MainForm
             ' Empty slots are logged and add no width.
             If CurrCell >= 0 Then
                 ' Get the file name associated with the bead index
-                FileName = _imagePaths(CurrCell)
+                FileName = _beadFilePaths(CurrCell)
                 If File.Exists(FileName) Then
-                    BeadWidth = _imageWidths(CurrCell)
-                    BeadSize = _imageHeights(CurrCell)
+                    BeadWidth = _beadFileWidths(CurrCell)
+                    BeadSize = _beadFileHeights(CurrCell)
                     Spacing = LoadImageSettings(FileName, BeadWidth, BeadSizeTemp)
                     ' Use the width from the settings of the bead
                     If BeadWidth <> _currentWidth Then
@@ -196,16 +196,16 @@ Partial Public NotInheritable Class MainForm
         ' Define the top and bottom image file names and determine their sizes
         TempString = ""
         BottomBead = ""
-        If File.Exists(PrimaryImagePath) = True Then
-            pp = PrimaryImagePath
+        If File.Exists(ClaspImagePath) = True Then
+            pp = ClaspImagePath
             ' Parse the file base from the path
             ReadFileName = Path.GetFileName(pp)
             ' The top and bottom image names are built from the primary image name up to the
-            ' marker, in _folderPath. When an image can't be read, its width and height stay 0.
+            ' marker, in ClaspsFolder. When an image can't be read, its width and height stay 0.
             PosTemp = InStr(ReadFileName, StringPool.DecodeString(25780))
-            TempString = _folderPath + _
+            TempString = ClaspsFolder + _
                 StringPool.DecodeString(22479) + Strings.Left(ReadFileName, PosTemp - 1) + StringPool.DecodeString(26143)
-            BottomBead = _folderPath + _
+            BottomBead = ClaspsFolder + _
                 StringPool.DecodeString(22479) + Strings.Left(ReadFileName, PosTemp - 1) + StringPool.DecodeString(26162)
             Try
                 ' Determine the size of the top image
@@ -234,15 +234,15 @@ Partial Public NotInheritable Class MainForm
         BodyBeadCount = GetSizeMode()
         ' GetSizeMode gives the number of body beads drawn on each side of the strand.
         If BodyBeadCount > 0 Then
-            If File.Exists(SecondaryImagePath) Then
+            If File.Exists(CrimpImagePath) Then
                 ' Determine the size of the body bead
-                TextbrushBitmap = New Bitmap(SecondaryImagePath)
+                TextbrushBitmap = New Bitmap(CrimpImagePath)
                 BodyBeadWidth = TextbrushBitmap.Width
                 BodyBeadHeight = TextbrushBitmap.Height
                 TextbrushBitmap.Dispose()
             Else
                 ' Body bead file does not exist
-                WriteLog(StringPool.DecodeString(26351) + SecondaryImagePath + _
+                WriteLog(StringPool.DecodeString(26351) + CrimpImagePath + _
                     StringPool.DecodeString(22032))
             End If
         End If
@@ -307,7 +307,7 @@ Partial Public NotInheritable Class MainForm
                     End Using
                     CurrHorizPos += TopRowWidth
                 Else
-                    WriteLog(StringPool.DecodeString(26430) + PrimaryImagePath + StringPool.DecodeString(25150))
+                    WriteLog(StringPool.DecodeString(26430) + ClaspImagePath + StringPool.DecodeString(25150))
                     WriteLog(StringPool.DecodeString(26495) + TempString + _
                         StringPool.DecodeString(22032))
                 End If
@@ -317,16 +317,16 @@ Partial Public NotInheritable Class MainForm
             DrawnCount = 0
             ' Draw the body beads before the strand
             If BodyBeadCount > 0 Then
-                If File.Exists(SecondaryImagePath) Then
+                If File.Exists(CrimpImagePath) Then
                     BeadMidHeight = CInt(PicY - BodyBeadHeight / 2)
-                    Using BodyImage As Image = Image.FromFile(SecondaryImagePath)
+                    Using BodyImage As Image = Image.FromFile(CrimpImagePath)
                         For j = 1 To BodyBeadCount
                             TextGraphics.DrawImage(BodyImage, CurrHorizPos, BeadMidHeight, BodyBeadWidth, BodyBeadHeight)
                             CurrHorizPos = CurrHorizPos + BodyBeadWidth
                         Next j
                     End Using
                 Else
-                    WriteLog(StringPool.DecodeString(26564) + SecondaryImagePath + StringPool.DecodeString(22032))
+                    WriteLog(StringPool.DecodeString(26564) + CrimpImagePath + StringPool.DecodeString(22032))
                 End If
             End If
             ' Draw each bead of the strand
@@ -334,7 +334,7 @@ Partial Public NotInheritable Class MainForm
             For k = 0 To NumBeads - 1
                 CurrCell = _imageOrder(k)
                 FileName = ""
-                If CurrCell >= 0 Then FileName = _imagePaths(CurrCell)
+                If CurrCell >= 0 Then FileName = _beadFilePaths(CurrCell)
                 If File.Exists(FileName) AndAlso DrawnCount < NumBeads Then
                     Try
                         BeadBitmap = New Bitmap(FileName)
@@ -387,16 +387,16 @@ Partial Public NotInheritable Class MainForm
                 TotalBeadsLabel.Text = CStr(DrawnCount)
                 ' Draw the body beads after the strand
                 If BodyBeadCount > 0 Then
-                    If File.Exists(SecondaryImagePath) Then
+                    If File.Exists(CrimpImagePath) Then
                         BeadMidHeight = CInt(PicY - BodyBeadHeight / 2)
-                        Using BodyImage As Image = Image.FromFile(SecondaryImagePath)
+                        Using BodyImage As Image = Image.FromFile(CrimpImagePath)
                             For m = 1 To BodyBeadCount
                                 TextGraphics.DrawImage(BodyImage, CurrHorizPos, BeadMidHeight, BodyBeadWidth, BodyBeadHeight)
                                 CurrHorizPos = CurrHorizPos + BodyBeadWidth
                             Next m
                         End Using
                     Else
-                        WriteLog(StringPool.DecodeString(26771) + SecondaryImagePath + StringPool.DecodeString(22032))
+                        WriteLog(StringPool.DecodeString(26771) + CrimpImagePath + StringPool.DecodeString(22032))
                     End If
                 End If
                 ' Draw the bottom image if it is used
@@ -409,7 +409,7 @@ Partial Public NotInheritable Class MainForm
                             TextGraphics.DrawImage(BottomImage, CurrHorizPos, BeadMidHeight, BotRowWidth, BotRowHeight)
                         End Using
                     Else
-                        WriteLog(StringPool.DecodeString(26430) + PrimaryImagePath + StringPool.DecodeString(25150))
+                        WriteLog(StringPool.DecodeString(26430) + ClaspImagePath + StringPool.DecodeString(25150))
                         WriteLog(StringPool.DecodeString(26870) + BottomBead + _
                             StringPool.DecodeString(22032))
                     End If
@@ -468,9 +468,9 @@ Partial Public NotInheritable Class MainForm
     Private Sub LoadFileList()
         Dim Files() As FileInfo
         Dim FileItem As FileInfo
-        Dim Folder As New DirectoryInfo(LogsFolder)
+        Dim Folder As New DirectoryInfo(BookMarksFolder)
         ' The label shows the folder even when listing it fails.
-        BookMarkDirLabel.Text = LogsFolder
+        BookMarkDirLabel.Text = BookMarksFolder
         Try
             Files = Folder.GetFiles(StringPool.DecodeString(27030))
             BookMarksListBox.BeginUpdate()
@@ -481,7 +481,7 @@ Partial Public NotInheritable Class MainForm
             Next
             BookMarksListBox.EndUpdate()
         Catch
-            WriteLog(StringPool.DecodeString(27041) + LogsFolder + StringPool.DecodeString(22032))
+            WriteLog(StringPool.DecodeString(27041) + BookMarksFolder + StringPool.DecodeString(22032))
         End Try
     End Sub
 
@@ -514,19 +514,19 @@ Partial Public NotInheritable Class MainForm
         Dim Writer As StreamWriter
         Dim LineIndex As Integer
         ReportName = NamePrefix + StringPool.DecodeString(25780) + InfoText + StringPool.DecodeString(25780) + TimeStamp + StringPool.DecodeString(25904)
-        ReportPath = LogsFolder + StringPool.DecodeString(22479) + ReportName
-        If Directory.Exists(LogsFolder) Then
+        ReportPath = BookMarksFolder + StringPool.DecodeString(22479) + ReportName
+        If Directory.Exists(BookMarksFolder) Then
             ' An existing report with the same name is overwritten.
             Writer = New StreamWriter(ReportPath)
             For LineIndex = 0 To LastIndex
-                Writer.WriteLine(_bead1Names(LineIndex))
+                Writer.WriteLine(_patternLines(LineIndex))
             Next LineIndex
             Writer.Close()
             Writer.Dispose()
         Else
             ' When the folder is missing, nothing is written and the message is both logged and
             ' shown.
-            Message = StringPool.DecodeString(27224) + LogsFolder + StringPool.DecodeString(22032)
+            Message = StringPool.DecodeString(27224) + BookMarksFolder + StringPool.DecodeString(22032)
             WriteLog(Message)
             MessageBox.Show(Message, StringPool.DecodeString(27335))
         End If

@@ -9,12 +9,12 @@ Partial Public NotInheritable Class MainForm
         LogFilePath = System.IO.Path.Combine(BaseDirectory, "ImageBrowser.log")
         CurrentRow = 1
         _capacity = 1000
-        ReDim _imagePaths(MaxImageCount), _imageWidths(MaxImageCount), _imageHeights(MaxImageCount)
-        ReDim DisplayFolders(MaxMagnifyLevel), _beadCounts(MaxMagnifyLevel), _patternCounts(MaxMagnifyLevel)
+        ReDim _beadFilePaths(MaxImageCount), _beadFileWidths(MaxImageCount), _beadFileHeights(MaxImageCount)
+        ReDim BeadFolders(MaxMagnifyLevel), _folderStarts(MaxMagnifyLevel), _folderFileCounts(MaxMagnifyLevel)
         ReDim ImagePaths(7, DefaultBeadCount), ImageWidths(7, DefaultBeadCount), ImageHeights(7, DefaultBeadCount)
-        ReDim _gridStates(7, DefaultBeadCount + 1), _gridLimits(7, DefaultBeadCount + 1), _rowTotals(7)
+        ReDim _slotBeadIndexes(7, DefaultBeadCount + 1), _slotEdges(7, DefaultBeadCount + 1), _rowTotals(7)
         ReDim SelectedFlags(13), _beadPositions(13), _groupNames(13), _groupCodes(13), _beadOrder(2), _imageOrder(1001)
-        ReDim _bead1Names(120), _bead2Names(120), _clasp2Names(120), PrimaryFileNames(24), SecondaryFileNames(24)
+        ReDim _patternLines(120), _snapshotLines(120), _backupLines(120), ClaspFileNames(24), CrimpFileNames(24)
     End Sub
 
     'Form overrides dispose to clean up the component list.
@@ -1813,16 +1813,16 @@ Partial Public NotInheritable Class MainForm
     ''' element before then throws NullReferenceException.
     ''' </summary>
     Dim AllFolders() As String   'Changed to () so contents and duplicated
-    Dim DisplayFolders() As String   'Sharing files so need 2 bead directories
-    Dim _beadCounts() As Integer
-    Dim _patternCounts() As Integer
+    Dim BeadFolders() As String   'Sharing files so need 2 bead directories
+    Dim _folderStarts() As Integer
+    Dim _folderFileCounts() As Integer
 
-    Dim DisplayedFolderCount As Integer
+    Dim BeadFolderCount As Integer
     Dim SettingsFilePath As String
     ''' <summary>
     ''' Integer fields start at 0, so code that tests these flags sees 0 until a value is assigned.
     ''' </summary>
-    Dim IsFirstRun As Integer
+    Dim StoredSettingCount As Integer
 
     Dim LogFilePath As String
     Dim _defaultDirectory As String
@@ -1830,19 +1830,19 @@ Partial Public NotInheritable Class MainForm
     Dim LicenseKeyPart2 As String
     Dim LicenseKeyPart3 As String
     Dim ActivationStatus As String
-    Dim PicturesFolder As String
-    Dim PreviousFolder As String
-    Dim SavedPreviousFolder As String
-    Dim _previewCounter As Integer
-    Dim _folderPath As String
-    Dim SecondaryImagesFolder As String
-    Dim LogsFolder As String
+    Dim BeadsFolder As String
+    Dim CurrentBeadFolder As String
+    Dim SavedBeadFolder As String
+    Dim _currentFolderFileCount As Integer
+    Dim ClaspsFolder As String
+    Dim CrimpsFolder As String
+    Dim BookMarksFolder As String
     Dim BackupFolder As String
     Dim CacheFolder As String
     Dim _patternText As String
     Dim _displayColumns As Integer
-    Dim PrimaryImagePath As String
-    Dim SecondaryImagePath As String
+    Dim ClaspImagePath As String
+    Dim CrimpImagePath As String
     Dim _captionText As String
     Dim _maxLabelLength As Integer
     Dim _beadSelectionText As String
@@ -1857,15 +1857,15 @@ Partial Public NotInheritable Class MainForm
     ''' <summary>
     ''' Found flags are Integer, not Boolean. They read as 0 before any folder check has run.
     ''' </summary>
-    Dim PicturesFolderFound As Integer
-    Dim PrimaryImagesFolderFound As Integer
-    Dim SecondaryImagesFolderFound As Integer
+    Dim BeadsFolderFound As Integer
+    Dim ClaspsFolderFound As Integer
+    Dim CrimpsFolderFound As Integer
 
     'Declare module-level dynamic arrays:
-    Dim _bead1Names() As String
-    Dim _bead2Names() As String
+    Dim _patternLines() As String
+    Dim _snapshotLines() As String
     Dim _clasp1Names() As String
-    Dim _clasp2Names() As String
+    Dim _backupLines() As String
     Dim _beadPositions() As Integer
     Dim _positionCount As Integer
     Dim _beadOrder() As Integer
@@ -1875,9 +1875,9 @@ Partial Public NotInheritable Class MainForm
     ''' Differs from ImagePaths(,) only by the leading underscore and by rank. VB ignores case but
     ''' not underscores, so the two are separate fields.
     ''' </summary>
-    Dim _imagePaths() As String
-    Dim _imageWidths() As Integer
-    Dim _imageHeights() As Integer
+    Dim _beadFilePaths() As String
+    Dim _beadFileWidths() As Integer
+    Dim _beadFileHeights() As Integer
     Dim LastRunDate As Date
     Dim CurrentRow As Integer
     Dim _cursorY As Integer
@@ -1890,17 +1890,17 @@ Partial Public NotInheritable Class MainForm
     Dim ImageHeights(,) As Integer
     Dim _rowTotals() As Integer
     ''' <summary>
-    ''' _gridStates and _gridLimits are two-dimensional like ImagePaths, so the same rule applies:
+    ''' _slotBeadIndexes and _slotEdges are two-dimensional like ImagePaths, so the same rule applies:
     ''' Preserve can resize only the last dimension.
     ''' </summary>
-    Dim _gridStates(,) As Integer
-    Dim _gridLimits(,) As Integer
+    Dim _slotBeadIndexes(,) As Integer
+    Dim _slotEdges(,) As Integer
     Dim _capacity As Integer
     Dim _imageOrder() As Integer
-    Dim _fileCount As Integer
+    Dim _lastBeadFileIndex As Integer
 
-    Dim PrimaryFileNames() As String
-    Dim SecondaryFileNames() As String
+    Dim ClaspFileNames() As String
+    Dim CrimpFileNames() As String
     Dim HashSalt As String
     Dim _currentWidth As Integer
     Dim _extraSpacing As Integer
