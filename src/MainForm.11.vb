@@ -412,7 +412,7 @@ Partial Public NotInheritable Class MainForm
         ConfirmExit()
     End Sub
     ''' <summary>
-    ''' Runs only when PreviewTextBox.AcceptsTab changes.
+    ''' Runs only when MagnifyTextBox.AcceptsTab changes.
     ''' </summary>
     Private Sub OnMagnifyAcceptsTabChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MagnifyTextBox.AcceptsTabChanged
         ComposePreview(LinearPictureBox.Width, LinearPictureBox.Height, 0)

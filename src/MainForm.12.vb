@@ -196,7 +196,7 @@ Partial Public Class MainForm
 
     Private Sub OnCurrentPattern1Click(ByVal sender As Object, ByVal e As EventArgs) Handles CurrentPattern1Radio.Click
         ' CurrentRow is set before LoadAllPictures and the slot labels are refreshed. The preview
-        ' is redrawn only in auto-advance mode.
+        ' is redrawn only in auto refresh mode.
         CurrentRow = 1
         LoadAllPictures(1)
         CurrentPattern1Radio.Checked = True
@@ -375,7 +375,7 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Each layout option redraws the preview only while auto-advance is checked.
+    ''' Each layout option redraws the preview only while auto refresh is checked.
     ''' </summary>
     Private Sub OnGridOptionChanged(sender As Object, e As EventArgs) Handles GridCheckBox.CheckedChanged
         If AutoRefreshCheckBox.Checked Then
@@ -391,7 +391,7 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Checking auto-advance redraws at once. Unchecking it does not redraw.
+    ''' Checking auto refresh redraws at once. Unchecking it does not redraw.
     ''' </summary>
     Private Sub OnAutoRefreshChanged(sender As Object, e As EventArgs) Handles AutoRefreshCheckBox.CheckedChanged
         If AutoRefreshCheckBox.Checked Then

@@ -75,31 +75,31 @@ Partial Public NotInheritable Class MainForm
         LastLoadTime = System.DateTime.Now
 
         WriteLog(StringPool.DecodeString(22643))
-        BeadDir2Label.Text = BeadsFolder 'display seat folder Name
+        BeadDir2Label.Text = BeadsFolder 'display beads folder Name
         'add files to listboxes dont recurse 
         EnsureDirectories() ' test for existence of imagesource directories
 
         LoadFolderList()
 
-        CurrentBeadFolder = SavedBeadFolder  'restore Template name value
+        CurrentBeadFolder = SavedBeadFolder  'restore bead folder value
 
         'test if required default folders/directories exist
 
         foundCount = 0
-        BeadsFolderFound = 0 'default to seatFolder n/exist
-        ClaspsFolderFound = 0 'default to buttonLiveDir .. n/exist
-        CrimpsFolderFound = 0 'inderector n/exist
-        If System.IO.Directory.Exists(BeadsFolder) Then 'Does SeatFolder Exist
+        BeadsFolderFound = 0 'default to beads folder n/exist
+        ClaspsFolderFound = 0 'default to clasps folder n/exist
+        CrimpsFolderFound = 0 'crimps folder n/exist
+        If System.IO.Directory.Exists(BeadsFolder) Then 'Does beads folder Exist
             foundCount = 1
             BeadsFolderFound = 1
         End If
-        If (System.IO.Directory.Exists(ClaspsFolder)) Then 'Does button LiveDir Exist 
+        If (System.IO.Directory.Exists(ClaspsFolder)) Then 'Does clasps folder Exist
             foundCount = foundCount + 1
             ClaspsFolderFound = 1
         End If
-        If (System.IO.Directory.Exists(CrimpsFolder)) Then 'Does InderectorDir Exist 
+        If (System.IO.Directory.Exists(CrimpsFolder)) Then 'Does crimps folder Exist
             foundCount = foundCount + 1
-            CrimpsFolderFound = 1 ' Does InderectorDir Exist 
+            CrimpsFolderFound = 1 ' Does crimps folder Exist
 
         End If
         DirectoryLabel.Text = BaseDirectory
@@ -159,8 +159,8 @@ Partial Public NotInheritable Class MainForm
 
                 counter = counter + 1
             Next
-            If System.IO.File.Exists(CrimpImagePath) = False Then 'test for previous template setting
-                CrimpImagePath = CrimpsFolder & StringPool.DecodeString(22479) & CrimpFileNames(0)  'set image filename for templates screen display
+            If System.IO.File.Exists(CrimpImagePath) = False Then 'test for previous crimp setting
+                CrimpImagePath = CrimpsFolder & StringPool.DecodeString(22479) & CrimpFileNames(0)  'set image filename for crimps screen display
 
             End If
             If System.IO.File.Exists(CrimpImagePath) Then
@@ -198,7 +198,7 @@ Partial Public NotInheritable Class MainForm
                 SaveSettings() ' record file pathsAndNamesToCurrentlyUsed folders
             End If
             If System.IO.Directory.Exists(BookMarksFolder) Then
-                LoadFileList() ' Load template Dirs
+                LoadFileList() ' Load bookmark Dirs
 
             End If
             UpdateDisplay()
@@ -225,7 +225,7 @@ Partial Public NotInheritable Class MainForm
 
         Dim folders As New ArrayList()
 
-        If System.IO.Directory.Exists(BeadsFolder) Then  'seatFolder
+        If System.IO.Directory.Exists(BeadsFolder) Then  'beads folder
             'the resources folder has been found build the listbox
 
             CollectSubdirectories(BeadsFolder, folders)

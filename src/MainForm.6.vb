@@ -296,8 +296,8 @@ Partial Public NotInheritable Class MainForm
         Return mode
     End Function
     ''' <summary>
-    ''' Runs on RenderButton clicks. The header collage is always drawn. The footer collage is drawn
-    ''' only when NumInPatternLabel differs from the pooled string.
+    ''' The main tab's necklace is always drawn. The Circular tab's necklace is drawn only when
+    ''' NumInPatternLabel differs from the pooled string.
     ''' </summary>
     Private Sub OnCirPatternClick(ByVal sender As Object, ByVal e As EventArgs) Handles CirPatternButton.Click
         RenderCollage(NecklaceMainPictureBox.Width, NecklaceMainPictureBox.Height, 0.0, 215, 0)

@@ -1802,16 +1802,8 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    ''' <summary>
-    ''' Holds Nothing until assigned. String operations on it before that throw
-    ''' NullReferenceException.
-    ''' </summary>
     Private BaseDirectory As String     'new 1.0.6.0
 
-    ''' <summary>
-    ''' Arrays declared with empty parentheses are Nothing until ReDim runs. Reading Length or an
-    ''' element before then throws NullReferenceException.
-    ''' </summary>
     Dim AllFolders() As String   'Changed to () so contents and duplicated
     Dim BeadFolders() As String   'Sharing files so need 2 bead directories
     Dim _folderStarts() As Integer
@@ -1819,9 +1811,6 @@ Partial Public NotInheritable Class MainForm
 
     Dim BeadFolderCount As Integer
     Dim SettingsFilePath As String
-    ''' <summary>
-    ''' Integer fields start at 0, so code that tests these flags sees 0 until a value is assigned.
-    ''' </summary>
     Dim StoredSettingCount As Integer
 
     Dim LogFilePath As String
@@ -1848,15 +1837,8 @@ Partial Public NotInheritable Class MainForm
     Dim _beadSelectionText As String
     Dim _activeBeadIndex As Integer
     Dim _fontSize As Integer
-    ''' <summary>
-    ''' Date fields start at Date.MinValue. Any elapsed-time calculation from an unset date yields a
-    ''' very large span rather than failing.
-    ''' </summary>
     Dim InstallDate As Date
 
-    ''' <summary>
-    ''' Found flags are Integer, not Boolean. They read as 0 before any folder check has run.
-    ''' </summary>
     Dim BeadsFolderFound As Integer
     Dim ClaspsFolderFound As Integer
     Dim CrimpsFolderFound As Integer
@@ -1871,28 +1853,16 @@ Partial Public NotInheritable Class MainForm
     Dim _beadOrder() As Integer
     Dim _groupNames() As String
     Dim _groupCodes() As Integer
-    ''' <summary>
-    ''' Differs from ImagePaths(,) only by the leading underscore and by rank. VB ignores case but
-    ''' not underscores, so the two are separate fields.
-    ''' </summary>
     Dim _beadFilePaths() As String
     Dim _beadFileWidths() As Integer
     Dim _beadFileHeights() As Integer
     Dim LastRunDate As Date
     Dim CurrentRow As Integer
     Dim _cursorY As Integer
-    ''' <summary>
-    ''' ReDim Preserve on a two-dimensional array can change only the last dimension. Changing the
-    ''' first dimension requires ReDim without Preserve, which clears the data.
-    ''' </summary>
     Dim ImagePaths(,) As String
     Dim ImageWidths(,) As Integer
     Dim ImageHeights(,) As Integer
     Dim _rowTotals() As Integer
-    ''' <summary>
-    ''' _slotBeadIndexes and _slotEdges are two-dimensional like ImagePaths, so the same rule applies:
-    ''' Preserve can resize only the last dimension.
-    ''' </summary>
     Dim _slotBeadIndexes(,) As Integer
     Dim _slotEdges(,) As Integer
     Dim _capacity As Integer
@@ -1909,16 +1879,8 @@ Partial Public NotInheritable Class MainForm
     Dim LastSelectedIndex As Integer
     Dim LastLoadTime As Date
     Dim _lastClickTime As Date
-    ''' <summary>
-    ''' Point is a structure, so this field starts at (0, 0) rather than Nothing, and assigning it
-    ''' copies the coordinates.
-    ''' </summary>
     Dim _mouseLocation As Point
 
-    ''' <summary>
-    ''' These are compile-time constants. The compiler substitutes their values wherever they are
-    ''' used, so changing one affects every such use in the project.
-    ''' </summary>
     Const DefaultStepCount = 5   '# of patterns to read from ini file
     Const MinBeadCount = 25   'Default min num bds in pattern
     Const ScrollStepPixels = 25
