@@ -45,9 +45,9 @@ Partial Public NotInheritable Class MainForm
         _patternLines(i + 7) = CurrentPattern2Radio.Checked
         _patternLines(i + 8) = OnePatternRadio.Checked
         _patternLines(i + 9) = ManualModeRadio.Checked
-        _patternLines(i + MaxMagnifyLevel) = ""
+        _patternLines(i + 10) = ""
         _patternLines(i + 11) = ""
-        _patternLines(i + DefaultBeadCount) = ""
+        _patternLines(i + 12) = ""
         _patternLines(i + 13) = ""
         _patternLines(i + 14) = LinearRadio.Checked
         _patternLines(i + 15) = MirrorRadio.Checked
@@ -179,7 +179,7 @@ Partial Public NotInheritable Class MainForm
 
         uboundParts = 120
         ReDim parts(uboundParts)
-        Part_Length = DefaultBeadCount
+        Part_Length = 12
         j = 0
         ' Scan down from 110 for the end marker, so the marker must sit at index 110 or lower or j
         ' stays 0. Setting C to 0 ends the loop after the first match.
@@ -194,7 +194,7 @@ Partial Public NotInheritable Class MainForm
         ' The row count per column follows the first-line signature. It sets how far x advances,
         ' and with it where the settings block is read.
         If _patternLines(0) = StringPool.DecodeString(27847) Then Part_Length = 9
-        If _patternLines(0) = StringPool.DecodeString(27906) Then Part_Length = MaxMagnifyLevel
+        If _patternLines(0) = StringPool.DecodeString(27906) Then Part_Length = 10
 
         C = 0
         For n = 0 To j
@@ -319,7 +319,7 @@ Partial Public NotInheritable Class MainForm
         Call SelectLayoutOption(StringPool.DecodeString(8341), _patternLines(k - 16))
         Call SelectLayoutOption(StringPool.DecodeString(8186), _patternLines(k - 15))
         Call SelectLayoutOption(StringPool.DecodeString(7977), _patternLines(k - 14))
-        Call SelectLayoutOption(StringPool.DecodeString(7323), _patternLines(k - MaxMagnifyLevel))
+        Call SelectLayoutOption(StringPool.DecodeString(7323), _patternLines(k - 10))
         Call SelectLayoutOption(StringPool.DecodeString(7176), _patternLines(k - 9))
         Call SelectLayoutOption(StringPool.DecodeString(7025), _patternLines(k - 8))
         Call SelectLayoutOption(StringPool.DecodeString(6813), _patternLines(k - 7))
@@ -331,7 +331,7 @@ Partial Public NotInheritable Class MainForm
         Call SelectLayoutOption(StringPool.DecodeString(20817), _patternLines(k - 1))
 
         AddSubLeftBeadsLabel.Text = _patternLines(k - 13)
-        AddSubRightBeadsLabel.Text = _patternLines(k - DefaultBeadCount)
+        AddSubRightBeadsLabel.Text = _patternLines(k - 12)
         AddSubPattern2Label.Text = _patternLines(k - 11)
         ShowImage(ClaspImagePath)
 

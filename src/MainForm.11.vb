@@ -273,12 +273,12 @@ Partial Public NotInheritable Class MainForm
                 RemovePicture(8)
             Case slot = 9
                 RemovePicture(9)
-            Case slot = MaxMagnifyLevel
-                RemovePicture(MaxMagnifyLevel)
+            Case slot = 10
+                RemovePicture(10)
             Case slot = 11
                 RemovePicture(11)
-            Case slot = DefaultBeadCount
-                RemovePicture(DefaultBeadCount)
+            Case slot = 12
+                RemovePicture(12)
         End Select
         ' Position 1 gets the target's file, and each later position gets the file of the filled
         ' slot one place earlier in filledSlots, up to position targetCount + 1.
@@ -309,12 +309,12 @@ Partial Public NotInheritable Class MainForm
                         LoadImageIntoSlot(sourceIndex, 2, 8)
                     Case position = 9
                         LoadImageIntoSlot(sourceIndex, 2, 9)
-                    Case position = MaxMagnifyLevel
-                        LoadImageIntoSlot(sourceIndex, 2, MaxMagnifyLevel)
+                    Case position = 10
+                        LoadImageIntoSlot(sourceIndex, 2, 10)
                     Case position = 11
                         LoadImageIntoSlot(sourceIndex, 2, 11)
-                    Case position = DefaultBeadCount
-                        LoadImageIntoSlot(sourceIndex, 2, DefaultBeadCount)
+                    Case position = 12
+                        LoadImageIntoSlot(sourceIndex, 2, 12)
                 End Select
             End If
             sourceIndex = nextIndex

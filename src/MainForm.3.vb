@@ -248,9 +248,9 @@ Partial Public NotInheritable Class MainForm
                 End If
                 BeadFolderCount = slot
                 For index As Integer = 0 To folderTotal - 1
-                    ' slot keeps advancing past the limit, but only the first MaxMagnifyLevel
+                    ' slot keeps advancing past the limit, but only the first 10
                     ' entries are stored, so BeadFolders needs at least that many slots.
-                    If slot < MaxMagnifyLevel Then
+                    If slot < 10 Then
                         BeadFolders(slot) = AllFolders(index)
                         BeadFolderCount = BeadFolderCount + 1
                     End If

@@ -97,11 +97,9 @@ Partial Class MainForm
             LoadPictureIntoSlot(7, rowIndex)
             LoadPictureIntoSlot(8, rowIndex)
             LoadPictureIntoSlot(9, rowIndex)
-            ' LoadPictureIntoSlot ignores any slot number above DefaultBeadCount, so these
-            ' constants only load when they are within it.
-            LoadPictureIntoSlot(MaxMagnifyLevel, rowIndex)
+            LoadPictureIntoSlot(10, rowIndex)
             LoadPictureIntoSlot(11, rowIndex)
-            LoadPictureIntoSlot(DefaultBeadCount, rowIndex)
+            LoadPictureIntoSlot(12, rowIndex)
         End If
 
     End Sub

@@ -210,8 +210,8 @@ Partial Public NotInheritable Class MainForm
         If AutoSymmetricRadio.Enabled Then
             fixedLayout = 0
             Select Case strandCount
-                Case 7 : slotCount = DefaultBeadCount
-                Case 6 : slotCount = MaxMagnifyLevel
+                Case 7 : slotCount = 12
+                Case 6 : slotCount = 10
                 Case 5 : slotCount = 8
                 Case 4 : slotCount = 6
                 Case 3 : slotCount = 4
@@ -323,9 +323,9 @@ Partial Public NotInheritable Class MainForm
         LoadImageSlot(slotNames(7), 7)
         LoadImageSlot(slotNames(8), 8)
         LoadImageSlot(slotNames(9), 9)
-        LoadImageSlot(slotNames(MaxMagnifyLevel), MaxMagnifyLevel)
+        LoadImageSlot(slotNames(10), 10)
         LoadImageSlot(slotNames(11), 11)
-        LoadImageSlot(slotNames(DefaultBeadCount), DefaultBeadCount)
+        LoadImageSlot(slotNames(12), 12)
 
         Dim row As Integer = CurrentRow
         For column As Integer = 1 To DefaultBeadCount
@@ -410,9 +410,9 @@ Partial Public NotInheritable Class MainForm
                 Case 3 : peak = 3 : span = 4
                 Case 4 : peak = 4 : span = 6
                 Case 5 : peak = 5 : span = 8
-                Case 6 : peak = 6 : span = MaxMagnifyLevel
-                Case 7 : peak = 7 : span = DefaultBeadCount
-                Case Else : peak = 8 : span = DefaultBeadCount
+                Case 6 : peak = 6 : span = 10
+                Case 7 : peak = 7 : span = 12
+                Case Else : peak = 8 : span = 12
             End Select
             For index As Integer = 1 To strandCount
                 _beadPositions(index) = index

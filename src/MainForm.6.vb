@@ -33,9 +33,7 @@ Partial Public NotInheritable Class MainForm
     End Sub
     Private Sub OnSelect10Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select10Button.Click
         SaveSnapshotCommand()
-        ' MaxMagnifyLevel is passed for its value 10. Changing that constant also moves this
-        ' button to a different slot.
-        LoadSlot(MaxMagnifyLevel)
+        LoadSlot(10)
         ClearSelection()
         RefreshCounts()
     End Sub
@@ -47,9 +45,7 @@ Partial Public NotInheritable Class MainForm
     End Sub
     Private Sub OnSelect12Click(ByVal sender As Object, ByVal e As EventArgs) Handles Select12Button.Click
         SaveSnapshotCommand()
-        ' DefaultBeadCount is passed for its value 12, which is also the highest slot LoadSlot
-        ' accepts.
-        LoadSlot(DefaultBeadCount)
+        LoadSlot(12)
         ClearSelection()
         RefreshCounts()
     End Sub
@@ -148,7 +144,7 @@ Partial Public NotInheritable Class MainForm
     End Sub
     Private Sub OnRem10Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem10Button.Click
         SaveSnapshotCommand()
-        RemovePicture(MaxMagnifyLevel)
+        RemovePicture(10)
         ClearSelection()
         RefreshCounts()
     End Sub
@@ -160,7 +156,7 @@ Partial Public NotInheritable Class MainForm
     End Sub
     Private Sub OnRem12Click(ByVal sender As Object, ByVal e As EventArgs) Handles Rem12Button.Click
         SaveSnapshotCommand()
-        RemovePicture(DefaultBeadCount)
+        RemovePicture(12)
         ClearSelection()
         RefreshCounts()
     End Sub

@@ -10,7 +10,7 @@ Partial Public NotInheritable Class MainForm
         CurrentRow = 1
         _capacity = 1000
         ReDim _beadFilePaths(MaxImageCount), _beadFileWidths(MaxImageCount), _beadFileHeights(MaxImageCount)
-        ReDim BeadFolders(MaxMagnifyLevel), _folderStarts(MaxMagnifyLevel), _folderFileCounts(MaxMagnifyLevel)
+        ReDim BeadFolders(10), _folderStarts(10), _folderFileCounts(10)
         ReDim ImagePaths(7, DefaultBeadCount), ImageWidths(7, DefaultBeadCount), ImageHeights(7, DefaultBeadCount)
         ReDim _slotBeadIndexes(7, DefaultBeadCount + 1), _slotEdges(7, DefaultBeadCount + 1), _rowTotals(7)
         ReDim SelectedFlags(13), _beadPositions(13), _groupNames(13), _groupCodes(13), _beadOrder(2), _imageOrder(1001)
