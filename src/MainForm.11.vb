@@ -67,9 +67,9 @@ Partial Public NotInheritable Class MainForm
             Preview1PictureBox.Image = Nothing
             Preview2PictureBox.Image = Nothing
             For rowIndex = 1 To 2
-                filledCount = CountFilledPages(rowIndex)
+                filledCount = SumFilledSlotWidths(rowIndex)
                 rowTotal = _rowTotals(rowIndex)
-                maxValue = GetMaxValue(rowIndex)
+                maxValue = GetMaxSlotHeight(rowIndex)
                 If filledCount <> 0 Then
                     ' A row with parts but a zero max value keeps the cleared picture, with no
                     ' frame.

@@ -30,7 +30,7 @@ Partial Public Class MainForm
             ' so the adds do not redraw one by one.
             BeadDirListBox.BeginUpdate()
             For index As Integer = 0 To cnt - 1
-                Dim returnvalue As Integer = BeadDirListBox.Items.Add(BeadFolders(index))
+                BeadDirListBox.Items.Add(BeadFolders(index))
             Next
             BeadDirListBox.EndUpdate()
 
@@ -71,7 +71,7 @@ Partial Public Class MainForm
                 If indexFound >= 0 Then
                     ' Folder i owns the range from _folderStarts(i) to _folderStarts(i + 1), so
                     ' _folderStarts needs one more entry than there are folders.
-                    RefreshSecondFileListBox(_folderStarts(indexFound), _
+                    RefreshBeadsCurrentListBox(_folderStarts(indexFound), _
                                              _folderStarts(indexFound + 1))
                     BeadDir3Label.Text = SelectedImageFilePath
                 End If
@@ -127,8 +127,8 @@ Partial Public Class MainForm
         slocation = FindFolderIndex(directoryName)
 
         If (slocation >= 0) Then
-            RefreshFileListBox(_folderStarts(slocation), _folderStarts(slocation + 1))
-            RefreshSecondFileListBox(_folderStarts(slocation), _folderStarts(slocation + 1))
+            RefreshBeadsListBox(_folderStarts(slocation), _folderStarts(slocation + 1))
+            RefreshBeadsCurrentListBox(_folderStarts(slocation), _folderStarts(slocation + 1))
             ' The preview counter follows the pattern count of the selected folder.
             _currentFolderFileCount = _folderFileCounts(slocation)
         End If
@@ -265,8 +265,8 @@ Partial Public Class MainForm
 
         Dim XLocationClicked As Integer = CInt(Me.MainXLabel.Text)
 
-        ' Nothing is placed unless CountFilledPages reports at least one filled page for this row.
-        shiftedvalue = CountFilledPages(row)
+        ' Nothing is placed unless SumFilledSlotWidths reports at least one filled page for this row.
+        shiftedvalue = SumFilledSlotWidths(row)
 
         If (shiftedvalue > 0) Then
 
@@ -354,8 +354,8 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub UpdateLabelColors(sender As Object, e As EventArgs) Handles LinearRadio.CheckedChanged
-        ' When GetSortOrder returns 2 or more, the colours and enabled state are left as they are.
-        Dim div As Integer = GetSortOrder()
+        ' When GetPatternMode returns 2 or more, the colours and enabled state are left as they are.
+        Dim div As Integer = GetPatternMode()
 
         If div < 2 Then
             RightHalfLabel.ForeColor = SystemColors.InactiveCaption
@@ -417,13 +417,13 @@ Partial Public Class MainForm
     Private Sub OnDuplicatePatternMenuClick(sender As Object, e As EventArgs) Handles DuplicatePatternMenuItem.Click
         ' The snapshot is saved before the pattern file is generated.
         SaveSnapshotCommand()
-        GeneratePatternFile(1, 2)
+        DuplicatePattern(1, 2)
     End Sub
 
     ''' <summary>
     ''' Copies slots 1 to DefaultBeadCount of one pattern row into another, then redraws.
     ''' </summary>
-    Private Sub GeneratePatternFile(ByVal sourceRow As Integer, ByVal targetRow As Integer)
+    Private Sub DuplicatePattern(ByVal sourceRow As Integer, ByVal targetRow As Integer)
         For slot As Integer = 1 To DefaultBeadCount
             ImagePaths(targetRow, slot) = ImagePaths(sourceRow, slot)
             ImageWidths(targetRow, slot) = ImageWidths(sourceRow, slot)

@@ -73,7 +73,6 @@ Partial Public NotInheritable Class MainForm
     Private Function CountImageFiles(ByVal folderPath As String, ByVal description As String) As Integer
         Dim files As IO.FileInfo()
         Dim imageFile As IO.FileInfo
-        Dim fullName As String
         Dim folderInfo As New IO.DirectoryInfo(folderPath)
         Dim count As Integer
 
@@ -82,7 +81,6 @@ Partial Public NotInheritable Class MainForm
             count = 0
 
             For Each imageFile In files
-                fullName = imageFile.FullName
                 count = count + 1
             Next
 
@@ -190,7 +188,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub RefreshFileListBox(ByVal startIndex As Integer, ByVal endIndex As Integer)
+    Private Sub RefreshBeadsListBox(ByVal startIndex As Integer, ByVal endIndex As Integer)
         BeadsListBox.BeginUpdate()
         BeadsListBox.Items.Clear()
         Dim fileName As String
@@ -206,7 +204,7 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
 
-    Private Sub RefreshSecondFileListBox(ByVal startIndex As Integer, ByVal endIndex As Integer)
+    Private Sub RefreshBeadsCurrentListBox(ByVal startIndex As Integer, ByVal endIndex As Integer)
         Me.BeadsCurrentListBox.BeginUpdate()
         Me.BeadsCurrentListBox.Items.Clear()
         Dim fileName As String

@@ -121,7 +121,7 @@ Partial Public NotInheritable Class MainForm
                 ' counter keeps counting past 25 but only the first 25 names are stored, so
                 ' ClaspFileNames needs at least 25 slots.
                 If counter < 25 Then 'store max files = 25
-                    Dim itemIndex = ClaspsListBox.Items.Add(claspFile.Name)
+                    ClaspsListBox.Items.Add(claspFile.Name)
                     ClaspFileNames(counter) = claspFile.Name
                 End If
 
@@ -153,7 +153,7 @@ Partial Public NotInheritable Class MainForm
             For Each crimpFile In crimpFiles
                 If counter < 25 Then 'store max files = 25
 
-                    Dim itemIndex = CrimpsListBox.Items.Add(crimpFile.Name)
+                    CrimpsListBox.Items.Add(crimpFile.Name)
                     CrimpFileNames(counter) = crimpFile.Name
                 End If
 
@@ -198,7 +198,7 @@ Partial Public NotInheritable Class MainForm
                 SaveSettings() ' record file pathsAndNamesToCurrentlyUsed folders
             End If
             If System.IO.Directory.Exists(BookMarksFolder) Then
-                LoadFileList() ' Load bookmark Dirs
+                LoadBookMarkList() ' Load bookmark Dirs
 
             End If
             UpdateDisplay()
@@ -269,7 +269,7 @@ Partial Public NotInheritable Class MainForm
             BeadDirListBox.BeginUpdate()
             BeadDirListBox.Items.Clear()
             For listIndex As Integer = 0 To BeadFolderCount - 1
-                Dim itemIndex = BeadDirListBox.Items.Add(BeadFolders(listIndex))
+                BeadDirListBox.Items.Add(BeadFolders(listIndex))
             Next
             BeadDirListBox.EndUpdate()
 

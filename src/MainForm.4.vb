@@ -46,10 +46,9 @@ Partial Class MainForm
         Loop
 
         'Remove Image from Preview Box 
-        Dim isMatch As Boolean = True
-        ' Select Case True runs the first Case whose condition is True. Row 1 clears
-        ' Preview1PictureBox, row 2 clears Preview2PictureBox, and any other row clears neither.
-        Select Case isMatch
+        ' Row 1 clears Preview1PictureBox, row 2 clears Preview2PictureBox, and any other row
+        ' clears neither.
+        Select Case True
             Case rowIndex = 1
                 Preview1PictureBox.Image = Nothing
             Case rowIndex = 2
@@ -84,10 +83,8 @@ Partial Class MainForm
         Bead11PictureBox.Image = Nothing
         Bead12PictureBox.Image = Nothing
         
-        ' Nothing is loaded unless SumPageScores returns more than zero.
-        Dim totalScore As Integer = SumPageScores(rowIndex)
-        Dim hasPictures As Boolean = (totalScore > 0)
-        If hasPictures Then
+        ' Nothing is loaded unless SumSlotWidths returns more than zero.
+        If SumSlotWidths(rowIndex) > 0 Then
             LoadPictureIntoSlot(1, rowIndex)
             LoadPictureIntoSlot(2, rowIndex)
             LoadPictureIntoSlot(3, rowIndex)
@@ -112,14 +109,12 @@ Partial Class MainForm
     Private Sub LoadPictureIntoSlot(ByVal slotIndex As Integer, ByVal rowIndex As Integer)
         Dim imagePath As String = ""
 
-        Dim isValidSlot As Boolean = (slotIndex <= DefaultBeadCount)
-        If isValidSlot Then
+        If slotIndex <= DefaultBeadCount Then
             Dim currentRowIndex As Integer = CurrentRow
             imagePath = ImagePaths(currentRowIndex, slotIndex)
             ' File.Exists is False for an empty path, so slots cleared to "" are skipped without
             ' an exception.
-            Dim fileFound As Boolean = System.IO.File.Exists(imagePath)
-            If fileFound Then
+            If System.IO.File.Exists(imagePath) Then
                 Dim nWidth As Integer = ImageWidths(currentRowIndex, slotIndex)
                 Dim nheight As Integer = ImageHeights(currentRowIndex, slotIndex)
 
@@ -153,8 +148,7 @@ Partial Class MainForm
                     'tool tips
                     HintTooltip.SetToolTip(Bead00PictureBox, System.IO.Path.GetFileName(imagePath))
 
-                    Dim autoAdvance As Boolean = AutoRefreshCheckBox.Checked
-                    If autoAdvance Then
+                    If AutoRefreshCheckBox.Checked Then
                         Call RefreshPreview()
                     End If
 
@@ -177,8 +171,7 @@ Partial Class MainForm
     ''' Slots outside 1 to 12 change nothing.
     ''' </summary>
     Private Sub SetSlotImage(ByVal slotIndex As Integer, ByVal imagePath As String)
-        Dim isValidSlot As Boolean = (slotIndex <= DefaultBeadCount)
-        If isValidSlot Then
+        If slotIndex <= DefaultBeadCount Then
             Try
             Select Case slotIndex
                 Case Is = 1
@@ -275,13 +268,12 @@ Partial Class MainForm
         ImagePaths(rowIndex, slotIndex) = ""
         ImageWidths(rowIndex, slotIndex) = 0
         ImageHeights(rowIndex, slotIndex) = 0
-        ' The width is zeroed before this call so CountFilledPages drops the slot from the count
+        ' The width is zeroed before this call so SumFilledSlotWidths drops the slot from the count
         ' and the total.
         UpdateSizeFields()
         RenderPreviews()
 
-        Dim autoAdvance As Boolean = AutoRefreshCheckBox.Checked
-        If autoAdvance Then
+        If AutoRefreshCheckBox.Checked Then
             Call RefreshPreview()
         End If
 
@@ -376,8 +368,7 @@ Partial Class MainForm
     ''' </summary>
     Private Sub SetPictureTooltip(ByVal slotIndex As Integer, ByVal imagePath As String)
         Dim tipText As String = StringPool.DecodeString(23732) + CStr(slotIndex) + StringPool.DecodeString(23777)
-        Dim fileFound As Boolean = System.IO.File.Exists(imagePath)
-        If fileFound Then
+        If System.IO.File.Exists(imagePath) Then
             tipText = System.IO.Path.GetFileName(imagePath)
         End If
 
@@ -560,8 +551,8 @@ Partial Class MainForm
         Dim barCount As Integer = 0
 
         'max width
-        totalWidth = CountFilledPages(rowIndex)
-        ' Must be read after CountFilledPages, which sets _rowTotals for this row. Reversing the
+        totalWidth = SumFilledSlotWidths(rowIndex)
+        ' Must be read after SumFilledSlotWidths, which sets _rowTotals for this row. Reversing the
         ' two reads a stale count.
         barCount = _rowTotals(rowIndex)
 
@@ -606,22 +597,21 @@ Partial Class MainForm
     ''' Returns the summed width of slots whose width is above 0, and stores how many there were in
     ''' _rowTotals. For example, widths 40, 0 and 35 give 75 with a count of 2.
     ''' </summary>
-    Private Function CountFilledPages(ByVal rowIndex As Integer) As Integer
-        Dim numBar As Integer = 0
-        Dim ciTotal As Integer = 0
+    Private Function SumFilledSlotWidths(ByVal rowIndex As Integer) As Integer
+        Dim filledCount As Integer = 0
+        Dim totalWidth As Integer = 0
         Dim slotIndex As Integer = 1
         Do While (slotIndex <= DefaultBeadCount)
             Dim slotWidth As Integer = ImageWidths(rowIndex, slotIndex)
-            Dim hasWidth As Boolean = (slotWidth > 0)
-            If hasWidth Then
-                ciTotal = ciTotal + slotWidth
-                numBar = numBar + 1
+            If slotWidth > 0 Then
+                totalWidth = totalWidth + slotWidth
+                filledCount = filledCount + 1
             End If
             slotIndex = slotIndex + 1
         Loop
-        _rowTotals(rowIndex) = numBar
+        _rowTotals(rowIndex) = filledCount
         'Return Total Width
-        Return ciTotal
+        Return totalWidth
     End Function
 #End Region
 
@@ -630,17 +620,14 @@ Partial Class MainForm
     ''' Returns the tallest height among slots 1 to DefaultBeadCount of the row, or 0 when none is
     ''' positive. For example, heights 20, 55 and 30 give 55.
     ''' </summary>
-    Private Function GetMaxValue(ByVal rowIndex As Integer) As Integer
+    Private Function GetMaxSlotHeight(ByVal rowIndex As Integer) As Integer
         Dim slotHeight As Integer = 0
-        Dim ciRelay As Integer = 0
         Dim maxHeight As Integer = 0
 
-        maxHeight = 0
         Dim slotIndex As Integer = 1
         Do While (slotIndex <= DefaultBeadCount)
             slotHeight = ImageHeights(rowIndex, slotIndex)
-            Dim isTaller As Boolean = (maxHeight < slotHeight)
-            If isTaller Then
+            If maxHeight < slotHeight Then
                 maxHeight = slotHeight
             End If
             slotIndex = slotIndex + 1

@@ -437,44 +437,43 @@ Partial Public NotInheritable Class MainForm
             Dim imageWidth As Integer
             Dim imageHeight As Integer
             Dim row As Integer = CurrentRow
-            Dim path As String = fileName
             ' A missing file still records its path, with width and height left at 0.
-            If System.IO.File.Exists(path) = True Then
-                Dim bitmap As New Bitmap(path)
+            If System.IO.File.Exists(fileName) = True Then
+                Dim bitmap As New Bitmap(fileName)
                 imageWidth = bitmap.Width
                 imageHeight = bitmap.Height
                 bitmap.Dispose()
                 Select Case slot
                     Case 1
-                        Bead01PictureBox.Image = Nothing : Bead01PictureBox.Image = System.Drawing.Image.FromFile(path)
+                        Bead01PictureBox.Image = Nothing : Bead01PictureBox.Image = System.Drawing.Image.FromFile(fileName)
                     Case 2
-                        Bead02PictureBox.Image = Nothing : Bead02PictureBox.Image = System.Drawing.Image.FromFile(path)
+                        Bead02PictureBox.Image = Nothing : Bead02PictureBox.Image = System.Drawing.Image.FromFile(fileName)
                     Case 3
-                        Bead03PictureBox.Image = Nothing : Bead03PictureBox.Image = System.Drawing.Image.FromFile(path)
+                        Bead03PictureBox.Image = Nothing : Bead03PictureBox.Image = System.Drawing.Image.FromFile(fileName)
                     Case 4
-                        Bead04PictureBox.Image = Nothing : Bead04PictureBox.Image = System.Drawing.Image.FromFile(path)
+                        Bead04PictureBox.Image = Nothing : Bead04PictureBox.Image = System.Drawing.Image.FromFile(fileName)
                     Case 5
-                        Bead05PictureBox.Image = Nothing : Bead05PictureBox.Image = System.Drawing.Image.FromFile(path)
+                        Bead05PictureBox.Image = Nothing : Bead05PictureBox.Image = System.Drawing.Image.FromFile(fileName)
                     Case 6
-                        Bead06PictureBox.Image = Nothing : Bead06PictureBox.Image = System.Drawing.Image.FromFile(path)
+                        Bead06PictureBox.Image = Nothing : Bead06PictureBox.Image = System.Drawing.Image.FromFile(fileName)
                     Case 7
-                        Bead07PictureBox.Image = Nothing : Bead07PictureBox.Image = System.Drawing.Image.FromFile(path)
+                        Bead07PictureBox.Image = Nothing : Bead07PictureBox.Image = System.Drawing.Image.FromFile(fileName)
                     Case 8
-                        Bead08PictureBox.Image = Nothing : Bead08PictureBox.Image = System.Drawing.Image.FromFile(path)
+                        Bead08PictureBox.Image = Nothing : Bead08PictureBox.Image = System.Drawing.Image.FromFile(fileName)
                     Case 9
-                        Bead09PictureBox.Image = Nothing : Bead09PictureBox.Image = System.Drawing.Image.FromFile(path)
+                        Bead09PictureBox.Image = Nothing : Bead09PictureBox.Image = System.Drawing.Image.FromFile(fileName)
                     Case 10
-                        Bead10PictureBox.Image = Nothing : Bead10PictureBox.Image = System.Drawing.Image.FromFile(path)
+                        Bead10PictureBox.Image = Nothing : Bead10PictureBox.Image = System.Drawing.Image.FromFile(fileName)
                     Case 11
-                        Bead11PictureBox.Image = Nothing : Bead11PictureBox.Image = System.Drawing.Image.FromFile(path)
+                        Bead11PictureBox.Image = Nothing : Bead11PictureBox.Image = System.Drawing.Image.FromFile(fileName)
                 End Select
             End If
 
             ' Set again for every slot, so the last slot loaded wins; -1 if the path is not in the
             ' list.
-            _beadOrder(2) = FindEntryIndex(path)
+            _beadOrder(2) = FindEntryIndex(fileName)
             UpdateSizeFields()
-            ImagePaths(row, slot) = path
+            ImagePaths(row, slot) = fileName
             ImageWidths(row, slot) = imageWidth
             ImageHeights(row, slot) = imageHeight
         End If
@@ -511,11 +510,10 @@ Partial Public NotInheritable Class MainForm
     Private Sub OnSelect01Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select01Button.Click
 
 
-        Dim level As Integer = 1
         ' The snapshot is taken before LoadSlot, so it holds the state from before the load.
         SaveSnapshotCommand()
 
-        LoadSlot(level)
+        LoadSlot(1)
 
         ClearSelection()
         RefreshCounts()
@@ -525,10 +523,9 @@ Partial Public NotInheritable Class MainForm
     Private Sub OnSelect02Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select02Button.Click
 
 
-        Dim level As Integer = 2
         SaveSnapshotCommand()
 
-        LoadSlot(level)
+        LoadSlot(2)
         ClearSelection()
         RefreshCounts()
 
@@ -537,10 +534,9 @@ Partial Public NotInheritable Class MainForm
     Private Sub OnSelect03Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select03Button.Click
 
 
-        Dim level As Integer = 3
         SaveSnapshotCommand()
 
-        LoadSlot(level)
+        LoadSlot(3)
         ClearSelection()
         RefreshCounts()
 
@@ -549,10 +545,9 @@ Partial Public NotInheritable Class MainForm
     Private Sub OnSelect04Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select04Button.Click
 
 
-        Dim level As Integer = 4
         SaveSnapshotCommand()
 
-        LoadSlot(level)
+        LoadSlot(4)
         ClearSelection()
         RefreshCounts()
 
@@ -561,10 +556,9 @@ Partial Public NotInheritable Class MainForm
     Private Sub OnSelect05Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select05Button.Click
 
 
-        Dim level As Integer = 5
         SaveSnapshotCommand()
 
-        LoadSlot(level)
+        LoadSlot(5)
         ClearSelection()
         RefreshCounts()
 
@@ -573,10 +567,9 @@ Partial Public NotInheritable Class MainForm
     Private Sub OnSelect06Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select06Button.Click
 
 
-        Dim level As Integer = 6
         SaveSnapshotCommand()
 
-        LoadSlot(level)
+        LoadSlot(6)
         ClearSelection()
         RefreshCounts()
 

@@ -258,20 +258,17 @@ Partial Public NotInheritable Class MainForm
     End Function
     Private Function FindFileIndex(ByVal fileName As String) As Integer
         Dim index As Integer = -1
-        Dim target As String = fileName
-        Dim current As String = _beadFilePaths(0)
         ' The bound is inclusive, so _lastBeadFileIndex must be a valid index of _beadFilePaths. Setting i to
         ' _lastBeadFileIndex ends the loop after the first match, so the lowest matching index wins.
         For i As Integer = 0 To _lastBeadFileIndex
-            current = _beadFilePaths(i)
-            If current = target Then
+            If _beadFilePaths(i) = fileName Then
                 index = i
                 i = _lastBeadFileIndex
             End If
         Next i
         Return index
     End Function
-    Private Function GetSortOrder() As Integer
+    Private Function GetPatternMode() As Integer
         ' Select Case True takes the first checked button. The result is 0 when neither of the two
         ' is checked.
         Dim mode As Integer = 0
@@ -281,7 +278,7 @@ Partial Public NotInheritable Class MainForm
         End Select
         Return mode
     End Function
-    Private Function GetSizeMode() As Integer
+    Private Function GetCrimpMode() As Integer
         ' The result is 0 when no size button is checked, the same as the small mode.
         Dim mode As Integer
         Select Case True
@@ -305,7 +302,7 @@ Partial Public NotInheritable Class MainForm
     ''' Sums the stored widths of slots 1 to 12 of one row and skips column 0, which holds the
     ''' current picture. For example, widths 40 and 60 with every other slot at 0 give 100.
     ''' </summary>
-    Private Function SumPageScores(ByVal row As Integer) As Integer
+    Private Function SumSlotWidths(ByVal row As Integer) As Integer
         Dim total As Integer = 0, value As Integer
         For i As Integer = 1 To DefaultBeadCount
             value = ImageWidths(row, i)
@@ -317,7 +314,7 @@ Partial Public NotInheritable Class MainForm
     ''' Counts the slots in a row with a width above 0. A slot still at the Integer default of 0 is
     ''' not counted.
     ''' </summary>
-    Private Function CountPositiveScores(ByVal row As Integer) As Integer
+    Private Function CountFilledSlots(ByVal row As Integer) As Integer
         Dim count As Integer = 0, value As Integer
         For i As Integer = 1 To DefaultBeadCount
             value = ImageWidths(row, i)

@@ -52,7 +52,7 @@ Partial Public NotInheritable Class MainForm
             RefreshCounts()
         End If
         RecalculateCount()
-        ClearSelection2()
+        ClearGroupNames()
         beadCount = 0
         If ManualModeRadio.Checked Then
             ' Cells 1 to 12 map to slots 0 to 11. Empty cells are skipped, so names and
@@ -196,7 +196,7 @@ Partial Public NotInheritable Class MainForm
                 If result < _capacity Then
                     Select Case True
                         Case ManualModeRadio.Checked
-                            pageScore = SumPageScores(2)
+                            pageScore = SumSlotWidths(2)
                             If pageScore > 0 Then
                                 ' Forcing bandCount to at least 1 keeps the division below
                                 ' from dividing by zero. pageScore is already known to be
@@ -222,8 +222,8 @@ Partial Public NotInheritable Class MainForm
                                 fitCount = 0
                                 If unitSize > 0 Then fitCount = Convert.ToInt32(requestedSize / unitSize)
 
-                                topCards = CountPositiveScores(1)
-                                bottomCards = CountPositiveScores(2)
+                                topCards = CountFilledSlots(1)
+                                bottomCards = CountFilledSlots(2)
                                 fittedSize = fitCount * unitSize
                                 ' CInt rounds halves to even. A fitCount of 1 gives 0, 2 gives
                                 ' 1, and both 5 and 6 give 2.

@@ -41,7 +41,7 @@ Partial Public NotInheritable Class MainForm
         Dim halfImageAngle As Single
         Dim imageHeight As Integer, sortOrder As Integer, centreOffset As Integer, imageSetting As Integer
         Dim patternLabels(13) As String
-        Dim columnCount As Integer, AddSubLeftBeadsLabel As Integer
+        Dim columnCount As Integer, patternWidth As Integer
         Dim patternCodes() As String
         Dim imageAngle As Single
         Dim selectedCount As Integer, imageWidth As Integer
@@ -98,7 +98,7 @@ Partial Public NotInheritable Class MainForm
         If selectedCount <= 0 Then
             '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
             'no images are selected for the bead rows
-            sortOrder = GetSortOrder()
+            sortOrder = GetPatternMode()
             ' Sort order 2 names column A; every other value names column B.
             Select Case sortOrder
                 Case 2
@@ -126,7 +126,7 @@ Partial Public NotInheritable Class MainForm
             primaryImage.Dispose()
         End If
 
-        AddSubLeftBeadsLabel = Convert.ToInt32(PatternPixelsLabel.Text)
+        patternWidth = Convert.ToInt32(PatternPixelsLabel.Text)
         '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         'Find the total ring thickness by summing the individual ring widths
         usedWidth = 0
@@ -164,7 +164,7 @@ Partial Public NotInheritable Class MainForm
         'initialise holder and bead dimensions
         holderWidth = 0
         holderHeight = 0
-        holderCount = GetSizeMode()
+        holderCount = GetCrimpMode()
 
         'Read holder dimensions
         If File.Exists(CrimpImagePath) Then
@@ -538,7 +538,7 @@ Partial Public NotInheritable Class MainForm
 
         '-------------------------------------------------------------------------------------------------------------------
         Dim ringNames() As String, tooltipText As String, nameCounts() As Integer
-        Dim nameCount As Integer, imageIndex As Integer, found As Integer, textLength As Integer, nameTotal As Integer, charPosition As Integer, LeftHalfLabel As Integer
+        Dim nameCount As Integer, imageIndex As Integer, found As Integer, textLength As Integer, nameTotal As Integer, charPosition As Integer, beadsInPattern As Integer
         Dim ringName As String, holderName As String, ringList As String, beadText As String, photoText As String, lineText As String
         Dim photoCount As Integer
         Dim clearIndex As Integer, ringIndex As Integer, compareIndex As Integer, countIndex As Integer, matchIndex As Integer, listIndex As Integer
@@ -552,7 +552,7 @@ Partial Public NotInheritable Class MainForm
         ReDim ringNames(30)
         ringList = ""
         ReDim nameCounts(30)
-        LeftHalfLabel = Convert.ToInt32(NumInPatternLabel.Text)
+        beadsInPattern = Convert.ToInt32(NumInPatternLabel.Text)
 
         For clearIndex = 0 To 29
             nameCounts(clearIndex) = 0

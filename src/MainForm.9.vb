@@ -231,8 +231,8 @@ Partial Public NotInheritable Class MainForm
         BodyBeadWidth = 0
         BodyBeadHeight = 0
         ' Check for the presence of the body image file
-        BodyBeadCount = GetSizeMode()
-        ' GetSizeMode gives the number of body beads drawn on each side of the strand.
+        BodyBeadCount = GetCrimpMode()
+        ' GetCrimpMode gives the number of body beads drawn on each side of the strand.
         If BodyBeadCount > 0 Then
             If File.Exists(CrimpImagePath) Then
                 ' Determine the size of the body bead
@@ -248,7 +248,7 @@ Partial Public NotInheritable Class MainForm
         End If
 
         ' Determine the total width (in pixels) of the images
-        BodyBeadCount = GetSizeMode()
+        BodyBeadCount = GetCrimpMode()
         If ClaspCheckBox.Checked = True Then
             ' The body beads are counted twice because BodyBeadCount of them are drawn before the
             ' strand and again after it. The end images and 5 extra units only count when they are
@@ -433,7 +433,7 @@ Partial Public NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub ClearSelection2()
+    Private Sub ClearGroupNames()
         ' Indexes 0 to 13 are cleared, so both arrays need at least 14 elements.
         _groupNames(0) = ""
         _groupNames(1) = ""
@@ -465,7 +465,7 @@ Partial Public NotInheritable Class MainForm
         _groupCodes(13) = 0
     End Sub
 
-    Private Sub LoadFileList()
+    Private Sub LoadBookMarkList()
         Dim Files() As FileInfo
         Dim FileItem As FileInfo
         Dim Folder As New DirectoryInfo(BookMarksFolder)
