@@ -52,17 +52,17 @@ Partial Public NotInheritable Class MainForm
             RefreshCounts()
         End If
         RecalculateCount()
-        ClearGroupNames()
+        ClearLayoutBeads()
         beadCount = 0
         If ManualModeRadio.Checked Then
             ' Cells 1 to 12 map to slots 0 to 11. Empty cells are skipped, so names and
-            ' _groupNames can have gaps.
+            ' _layoutBeadPaths can have gaps.
             For nameIndex = 1 To DefaultBeadCount
                 beadLabel = ImagePaths(1, nameIndex)
                 If beadLabel <> "" Then
                     names(nameIndex - 1) = beadLabel
-                    _groupNames(nameIndex - 1) = beadLabel
-                    _groupCodes(nameIndex - 1) = ImageWidths(1, nameIndex)
+                    _layoutBeadPaths(nameIndex - 1) = beadLabel
+                    _layoutBeadWidths(nameIndex - 1) = ImageWidths(1, nameIndex)
                     beadCount = beadCount + 1
                 End If
             Next
@@ -71,8 +71,8 @@ Partial Public NotInheritable Class MainForm
                 beadLabel = ImagePaths(CurrentRow, nameIndex)
                 If beadLabel <> "" Then
                     names(nameIndex - 1) = beadLabel
-                    _groupNames(nameIndex - 1) = beadLabel
-                    _groupCodes(nameIndex - 1) = ImageWidths(CurrentRow, nameIndex)
+                    _layoutBeadPaths(nameIndex - 1) = beadLabel
+                    _layoutBeadWidths(nameIndex - 1) = ImageWidths(CurrentRow, nameIndex)
                     beadCount = beadCount + 1
                 End If
             Next

@@ -470,9 +470,9 @@ Partial Public NotInheritable Class MainForm
         captionRect = New RectangleF(0.0F, 0.0F, captionWidth, captionHeight)
         outlinePen.DashStyle = Drawing2D.DashStyle.Dot
 
-        ' Besides returning the text, this call sets _beadSelectionText to the longest line and
-        ' _activeBeadIndex to the line estimate used in the fit below.
-        _captionText = BuildTooltipText(selectedCount, holderCount)
+        ' Besides returning the text, this call sets _longestCaptionLine to the longest line and
+        ' _captionLineCount to the line estimate used in the fit below.
+        _captionText = BuildMaterialsList(selectedCount, holderCount)
 
         textSize = New SizeF
         _fontSize = 2
@@ -484,11 +484,11 @@ Partial Public NotInheritable Class MainForm
             _fontSize = fontStep
             captionFont = New Font("Times New Roman", _fontSize, FontStyle.Bold Or FontStyle.Italic)
             canvasGraphics.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
-            textSize = canvasGraphics.MeasureString(_beadSelectionText, captionFont)
+            textSize = canvasGraphics.MeasureString(_longestCaptionLine, captionFont)
             textWidth = textSize.Width
             textHeight = textSize.Height
             ' The height estimate is lines × line height × 1.2, e.g. 12 × 15 = 216 pixels.
-            textBlockHeight = CSng(_activeBeadIndex * textHeight * 1.2)
+            textBlockHeight = CSng(_captionLineCount * textHeight * 1.2)
             captionFont.Dispose()
 
             If textWidth > captionWidth Or textBlockHeight > captionHeight Then
@@ -534,7 +534,7 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     'Universal pattern name allocation
-    Private Function BuildTooltipText(ByVal ringCount As Integer, ByVal placeHolderCount As Integer) As String
+    Private Function BuildMaterialsList(ByVal ringCount As Integer, ByVal placeHolderCount As Integer) As String
 
         '-------------------------------------------------------------------------------------------------------------------
         Dim ringNames() As String, tooltipText As String, nameCounts() As Integer
@@ -607,24 +607,24 @@ Partial Public NotInheritable Class MainForm
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         'Concatenate returned image count and name text
         ringList = ""
-        _maxLabelLength = 0
+        _longestLineLength = 0
         ' Starts at 9 and gains one per listed name. This is the line count the caption fit uses,
         ' not a ring index.
-        _activeBeadIndex = 9
+        _captionLineCount = 9
 
         For listIndex = 0 To nameTotal
             nameCount = nameCounts(listIndex)
             If nameCount <> 0 Then
                 'Image Exists 
                 ringName = ringNames(listIndex)
-                _activeBeadIndex = _activeBeadIndex + 1
+                _captionLineCount = _captionLineCount + 1
                 lineText = CStr(nameCount) & " * " & ringName
                 textLength = Len(lineText)
                 ' Only a strictly longer line replaces, so the first of equal-length lines is
                 ' kept. This line is the one measured for width.
-                If textLength > _maxLabelLength Then
-                    _maxLabelLength = textLength
-                    _beadSelectionText = lineText
+                If textLength > _longestLineLength Then
+                    _longestLineLength = textLength
+                    _longestCaptionLine = lineText
                 End If
                 ringList = ringList & Chr(13) & lineText
             End If
@@ -648,23 +648,23 @@ Partial Public NotInheritable Class MainForm
         End If
 
         textLength = Len(holderName)
-        If textLength > _maxLabelLength Then
-            _maxLabelLength = textLength
-            _beadSelectionText = holderName
+        If textLength > _longestLineLength Then
+            _longestLineLength = textLength
+            _longestCaptionLine = holderName
         End If
         'Get journey length
         beadText = CStr(placeHolderCount * 2) & " * Beads"
         textLength = Len(beadText)
-        If textLength > _maxLabelLength Then
-            _maxLabelLength = textLength
-            _beadSelectionText = beadText
+        If textLength > _longestLineLength Then
+            _longestLineLength = textLength
+            _longestCaptionLine = beadText
         End If
 
         photoText = photoText & " * Photos"
         textLength = Len(photoText)
-        If textLength > _maxLabelLength Then
-            _maxLabelLength = textLength
-            _beadSelectionText = photoText
+        If textLength > _longestLineLength Then
+            _longestLineLength = textLength
+            _longestCaptionLine = photoText
         End If
 
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++

@@ -433,36 +433,36 @@ Partial Public NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub ClearGroupNames()
+    Private Sub ClearLayoutBeads()
         ' Indexes 0 to 13 are cleared, so both arrays need at least 14 elements.
-        _groupNames(0) = ""
-        _groupNames(1) = ""
-        _groupNames(2) = ""
-        _groupNames(3) = ""
-        _groupNames(4) = ""
-        _groupNames(5) = ""
-        _groupNames(6) = ""
-        _groupNames(7) = ""
-        _groupNames(8) = ""
-        _groupNames(9) = ""
-        _groupNames(10) = ""
-        _groupNames(11) = ""
-        _groupNames(12) = ""
-        _groupNames(13) = ""
-        _groupCodes(0) = 0
-        _groupCodes(1) = 0
-        _groupCodes(2) = 0
-        _groupCodes(3) = 0
-        _groupCodes(4) = 0
-        _groupCodes(5) = 0
-        _groupCodes(6) = 0
-        _groupCodes(7) = 0
-        _groupCodes(8) = 0
-        _groupCodes(9) = 0
-        _groupCodes(10) = 0
-        _groupCodes(11) = 0
-        _groupCodes(12) = 0
-        _groupCodes(13) = 0
+        _layoutBeadPaths(0) = ""
+        _layoutBeadPaths(1) = ""
+        _layoutBeadPaths(2) = ""
+        _layoutBeadPaths(3) = ""
+        _layoutBeadPaths(4) = ""
+        _layoutBeadPaths(5) = ""
+        _layoutBeadPaths(6) = ""
+        _layoutBeadPaths(7) = ""
+        _layoutBeadPaths(8) = ""
+        _layoutBeadPaths(9) = ""
+        _layoutBeadPaths(10) = ""
+        _layoutBeadPaths(11) = ""
+        _layoutBeadPaths(12) = ""
+        _layoutBeadPaths(13) = ""
+        _layoutBeadWidths(0) = 0
+        _layoutBeadWidths(1) = 0
+        _layoutBeadWidths(2) = 0
+        _layoutBeadWidths(3) = 0
+        _layoutBeadWidths(4) = 0
+        _layoutBeadWidths(5) = 0
+        _layoutBeadWidths(6) = 0
+        _layoutBeadWidths(7) = 0
+        _layoutBeadWidths(8) = 0
+        _layoutBeadWidths(9) = 0
+        _layoutBeadWidths(10) = 0
+        _layoutBeadWidths(11) = 0
+        _layoutBeadWidths(12) = 0
+        _layoutBeadWidths(13) = 0
     End Sub
 
     Private Sub LoadBookMarkList()
@@ -503,8 +503,8 @@ Partial Public NotInheritable Class MainForm
         ' The prefix takes the first 5 characters of up to three non-empty names among indexes 0
         ' to 8, so it is at most 15 characters.
         For idx = 0 To 8
-            If _groupNames(idx) <> "" AndAlso NameCount < 3 Then
-                NamePart = Path.GetFileName(_groupNames(idx))
+            If _layoutBeadPaths(idx) <> "" AndAlso NameCount < 3 Then
+                NamePart = Path.GetFileName(_layoutBeadPaths(idx))
                 NamePrefix += Strings.Left(NamePart, 5)
                 NameCount = NameCount + 1
             End If

@@ -13,7 +13,7 @@ Partial Public NotInheritable Class MainForm
         ReDim BeadFolders(10), _folderStarts(10), _folderFileCounts(10)
         ReDim ImagePaths(7, DefaultBeadCount), ImageWidths(7, DefaultBeadCount), ImageHeights(7, DefaultBeadCount)
         ReDim _slotBeadIndexes(7, DefaultBeadCount + 1), _slotEdges(7, DefaultBeadCount + 1), _rowTotals(7)
-        ReDim SelectedFlags(13), _beadPositions(13), _groupNames(13), _groupCodes(13), _beadOrder(2), _imageOrder(1001)
+        ReDim SelectedFlags(13), _beadPositions(13), _layoutBeadPaths(13), _layoutBeadWidths(13), _beadOrder(2), _imageOrder(1001)
         ReDim _patternLines(120), _snapshotLines(120), _backupLines(120), ClaspFileNames(24), CrimpFileNames(24)
     End Sub
 
@@ -1833,9 +1833,9 @@ Partial Public NotInheritable Class MainForm
     Dim ClaspImagePath As String
     Dim CrimpImagePath As String
     Dim _captionText As String
-    Dim _maxLabelLength As Integer
-    Dim _beadSelectionText As String
-    Dim _activeBeadIndex As Integer
+    Dim _longestLineLength As Integer
+    Dim _longestCaptionLine As String
+    Dim _captionLineCount As Integer
     Dim _fontSize As Integer
     Dim InstallDate As Date
 
@@ -1851,8 +1851,8 @@ Partial Public NotInheritable Class MainForm
     Dim _beadPositions() As Integer
     Dim _positionCount As Integer
     Dim _beadOrder() As Integer
-    Dim _groupNames() As String
-    Dim _groupCodes() As Integer
+    Dim _layoutBeadPaths() As String
+    Dim _layoutBeadWidths() As Integer
     Dim _beadFilePaths() As String
     Dim _beadFileWidths() As Integer
     Dim _beadFileHeights() As Integer
